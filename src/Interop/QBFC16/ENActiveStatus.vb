@@ -1,0 +1,18 @@
+Option Explicit On
+Option Strict Off
+
+Imports System
+Imports System.Runtime.InteropServices
+
+
+Namespace Interop.QBFC16
+<System.Runtime.InteropServices.TypeIdentifier("1d05360b-2536-4277-83fd-bdf639e20f9e", "Interop.QBFC16.ENActiveStatus")>  _
+Public Enum ENActiveStatus
+	''' <summary>
+	''' The COM side sees only the number, so values 0 to 2 must match the library.
+	''' </summary>
+	asActiveOnly = 0
+	asInactiveOnly = 1
+	asAll = 2
+End Enum
+End Namespace
