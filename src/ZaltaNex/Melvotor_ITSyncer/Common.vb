@@ -496,7 +496,7 @@ L1:
 
         ' Timer counts seconds since midnight. S2 is the gap since the previous written line, e.g.
         ' 3.5 s gives "0003.50000". After midnight the gap comes out negative.
-        dbTimer = Timer
+        dbTimer = Microsoft.VisualBasic.Timer
         dTimeSinceLast = dbTimer - dTManyDebuggs
 
         If dTManyDebuggs = 0 Then

@@ -7,7 +7,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
         ''' DeletedListQuerySub continues with the next statement on this error number instead of
         ''' reporting it.
         ''' </summary>
-        Public Const qbErrNotInVer As Integer = &H8004030B
         Private Const ErrorC As String = "ERROR"
 
         ''' <summary>

@@ -12,7 +12,6 @@ Partial Module QBDAccess
 
 
 #Region " QB Who and Where vars"
-    Public Const qbErrNotInVer As Int32 = -2147220725
 
 #End Region
 

@@ -5,7 +5,6 @@ Partial Module QBDAccess
 
 #Region "Globals"
 
-    Private Const US As String = "US"
     Private Const CA As String = "CA"
 
 #End Region

@@ -10,13 +10,10 @@ Partial Module QBDAccess
     ''' <summary>
     ''' Both codes are resumed past in the GetQBPreferences handler instead of being reported.
     ''' </summary>
-    Public Const qbErrNotInVer As Int32 = -2147220725         'Is a Premier Only Item.  Set Earlier sets this to Error
-    Public Const qbErrFldNotSupported As Int32 = 438    'Does not suppor this field.  Set Earlier an Ordinary Sets this
 
     ''' <summary>
     ''' Compared with QBCountry to choose the non-US tax code fallback.
     ''' </summary>
-    Const US As String = "US"
 
 #Region "Commonly used data that is worth loading"
 

@@ -5,7 +5,6 @@ Imports QBData
 Namespace ZaltaNex.Melvotor_ITSyncer
 Partial Module QBDAccess
 
-    Private Const US As String = "US", CA As String = "CA", UK As String = "UK", NZ As String = "NZ", AU As String = "AU", SN As String = "SN"
 
     Public Function QBSetVal(ByVal pObj As Object, ByVal pDat As Object,
                              Optional ByVal pBlanksOK As Boolean = False, Optional ByVal pAsString As Boolean = False,

@@ -4,8 +4,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
 Partial Module QBDAccess
 
 
-    Public Const qbErrNotInVer As Integer = &H8004030B
-    Public Const qbErrXML As Integer = &H80040400
 
     ' This module encapsulates the access to Quickbooks.
 

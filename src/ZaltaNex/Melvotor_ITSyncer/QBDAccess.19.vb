@@ -17,7 +17,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
         ''' This is compared with Err.Number, which holds COM errors as negative Integers. The
         ''' literal must stay an Integer to match.
         ''' </summary>
-        Public Const qbErrNotInVer As Integer = &H8004030B 'Your QuickBooks does not support this...
 
 #Region "Const"
 

@@ -17,7 +17,6 @@ Partial Module QBDAccess
     ''' The error handler resumes at the next statement on this code, so a request field the
     ''' negotiated qbXML version rejects is skipped rather than aborting the query.
     ''' </summary>
-    Public Const qbErrNotInVer = &H8004030B ' DWORD decimal -2147220725
 
     ''' <summary>
     ''' Runs one EstimateQuery request and appends the results to the ByRef lists. Returns True when

@@ -11,7 +11,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
         ''' The error handler resumes at the next statement when this error is raised, so a field
         ''' the negotiated SDK version lacks is skipped instead of failing the query.
         ''' </summary>
-        Public Const qbErrNotInVer As Integer = &H8004030B
 
         'Global Variables
 

@@ -7,7 +7,6 @@ Partial Module QBDAccess
     ''' Both error handlers compare against this code and resume at the next statement instead of
     ''' failing the query, so a setter that raises it is simply skipped.
     ''' </summary>
-    Public Const qbErrNotInVer As Integer = &H8004030B
 
 
     ''' <summary>
