@@ -26,7 +26,7 @@ Namespace Interop.QBFC16
 
     Public Interface IQBDateTimeType
         Function GetValue() As Date
-        Sub SetValue(value As Date, Optional isDateOnly As Boolean = False)
+        Sub SetValue(value As Date, isDateOnly As Boolean)
     End Interface
 
     Public Interface IQBDateType

@@ -7,15 +7,18 @@ Imports System
 Namespace Interop.QBFC16
 
     Public Interface IMsgSetRequest
+        Function AppendCompanyQueryRq() As ICompanyQuery
         Function AppendCreditMemoAddRq() As ICreditMemoAdd
         Function AppendCreditMemoQueryRq() As ICreditMemoQuery
         Function AppendCustomerAddRq() As ICustomerAdd
         Function AppendCustomerQueryRq() As ICustomerQuery
         Function AppendCustomerTypeQueryRq() As ICustomerTypeQuery
         Function AppendDataExtAddRq() As IDataExtAdd
+        Function AppendDataExtDefQueryRq() As IDataExtDefQuery
         Function AppendDataExtModRq() As IDataExtMod
         Function AppendEstimateAddRq() As IEstimateAdd
         Function AppendEstimateQueryRq() As IEstimateQuery
+        Function AppendHostQueryRq() As IHostQuery
         Function AppendInventorySiteQueryRq() As IInventorySiteQuery
         Function AppendInvoiceAddRq() As IInvoiceAdd
         Function AppendInvoiceQueryRq() As IInvoiceQuery
@@ -39,9 +42,6 @@ Namespace Interop.QBFC16
         ReadOnly Property Attributes As IRqAttributes
         Sub ClearRequests()
         Function ToXMLString() As String
-        Function AppendCompanyQueryRq() As ICompanyQuery
-        Function AppendHostQueryRq() As IHostQuery
-        Function AppendDataExtDefQueryRq() As IDataExtDefQuery
     End Interface
 
     Public Interface IMsgSetResponse
@@ -60,10 +60,10 @@ Namespace Interop.QBFC16
         Function DoRequests(request As IMsgSetRequest) As IMsgSetResponse
         Function DoRequestsFromXMLString(qbXMLRequest As String) As IMsgSetResponse
         Sub EndSession()
+        Function GetCurrentCompanyFileName() As String
         Sub OpenConnection(appID As String, appName As String)
         Sub OpenConnection2(appID As String, appName As String, connType As ENConnectionType)
         Function QBXMLVersionsForSession() As String()
-        Function GetCurrentCompanyFileName() As String
     End Interface
 
     Public Interface IResponse
