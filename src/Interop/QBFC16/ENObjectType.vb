@@ -5,6 +5,10 @@ Imports System
 
 
 Namespace Interop.QBFC16
+''' <summary>
+''' The kind of object behind IQBBase.Type: one member per interface that inherits IQBBase, named ot
+''' and the interface name without its leading I. The numbering is this project's own.
+''' </summary>
 Public Enum ENObjectType
 	otAdditionalNotesRet = 0
 	otAdditionalNotesRetList = 1

@@ -49,6 +49,9 @@ Namespace Interop.QBFC16
         Function ToXMLString() As String
     End Interface
 
+    ''' <summary>
+    ''' Base of every request, response and list object; Type tells which kind it is.
+    ''' </summary>
     Public Interface IQBBase
         ReadOnly Property Type As IQBENObjectTypeType
     End Interface
@@ -66,6 +69,9 @@ Namespace Interop.QBFC16
         Function QBXMLVersionsForSession() As String()
     End Interface
 
+    ''' <summary>
+    ''' Not an IQBBase: its Type holds the ENResponseType of the response, not an ENObjectType.
+    ''' </summary>
     Public Interface IResponse
         ReadOnly Property Detail As IQBBase
         ReadOnly Property iteratorID As String
