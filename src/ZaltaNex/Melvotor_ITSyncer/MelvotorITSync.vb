@@ -359,8 +359,13 @@ Module MelvotorITSync
         Dim sReason As String = ""
         Dim bRet As Boolean = False
         Dim i As Integer
+        Dim SaveContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
         If booSyncingCurrentlyInProgress Then Return False
         booSyncingCurrentlyInProgress = True
+        ' A service call made on the window's thread under Mono waits for its reply to be posted
+        ' to the window's synchronization context, which never runs while the call waits. The
+        ' cycle runs without that context.
+        Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
         Try
             bStop = False
             RetB = 0
@@ -394,6 +399,7 @@ Module MelvotorITSync
             formMain.lblStatusMessage.Text = sReason
             bRet = False
         Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(SaveContext)
             booSyncingCurrentlyInProgress = False
             booUserForcingSync = False
             fnDebug("Do Sync Cycle Exit " & bRet & " " & pReason, 5, False, True, False, False, False, False, 3000000)
