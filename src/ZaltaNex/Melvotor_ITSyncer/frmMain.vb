@@ -11,8 +11,9 @@ Public Class frmMain
 
     Public Sub New()
         InitializeComponent()
-        ' The default instance (frmMain.) and formMain are the same window.
-        formMain = Me
+        ' The default instance (frmMain.), which the start shows, and formMain are the same
+        ' window. A window made later does not take formMain over until it is shown (Load).
+        If formMain Is Nothing Then formMain = Me
     End Sub
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
