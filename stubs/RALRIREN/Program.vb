@@ -1,0 +1,59 @@
+' Replaces the RALRIREN service: start-up of the stand-in server (ServiceHost over basicHttpBinding).
+Option Strict Off
+Option Explicit On
+
+Imports System.Runtime.Serialization
+Imports System.ServiceModel
+Imports ZaltaNex.RALRIREN
+
+Module Program
+
+    ''' <summary>
+    ''' RalrirenServer.exe &lt;address&gt; &lt;datafile&gt; &lt;outfolder&gt;
+    ''' RalrirenServer.exe --write-sample &lt;file&gt;
+    ''' Serves ICISM_V0001_001_QB on the address until Enter is pressed or stdin closes.
+    ''' </summary>
+    Function Main(ByVal args() As String) As Integer
+        If args.Length = 2 AndAlso args(0) = "--write-sample" Then
+            SampleData.Write(args(1))
+            Console.WriteLine("wrote " & args(1))
+            Return 0
+        End If
+        If args.Length <> 3 Then
+            Console.Error.WriteLine("usage: RalrirenServer.exe <address> <datafile> <outfolder>")
+            Console.Error.WriteLine("       RalrirenServer.exe --write-sample <file>")
+            Return 2
+        End If
+
+        Dim address As String = args(0)
+        Dim data As StandInData
+        Using fs As New FileStream(args(1), FileMode.Open, FileAccess.Read)
+            data = DirectCast(New DataContractSerializer(GetType(StandInData)).ReadObject(fs), StandInData)
+        End Using
+
+        Dim service As New RalrirenService(data, args(2))
+        Dim binding As New BasicHttpBinding()
+        binding.MaxReceivedMessageSize = Integer.MaxValue
+        binding.MaxBufferSize = Integer.MaxValue
+        binding.MaxBufferPoolSize = Integer.MaxValue
+        binding.ReaderQuotas.MaxArrayLength = Integer.MaxValue
+        binding.ReaderQuotas.MaxStringContentLength = Integer.MaxValue
+        binding.ReaderQuotas.MaxBytesPerRead = Integer.MaxValue
+        binding.ReaderQuotas.MaxNameTableCharCount = Integer.MaxValue
+        binding.ReaderQuotas.MaxDepth = Integer.MaxValue
+        binding.ReceiveTimeout = TimeSpan.FromMinutes(15)
+        binding.SendTimeout = TimeSpan.FromMinutes(15)
+
+        Dim host As New ServiceHost(service)
+        host.AddServiceEndpoint(GetType(ICISM_V0001_001_QB), binding, address)
+        host.Open()
+        Console.WriteLine("listening on " & address)
+        Console.Out.Flush()
+
+        Console.ReadLine()
+
+        host.Close()
+        Return 0
+    End Function
+
+End Module
