@@ -66,7 +66,7 @@ Public Class RalrirenService
                 Rows.Add(row)
             End If
             row.CompanyID = pCompanyID
-            row.QBID = pQBID
+            row.ID = pQBID
             row.SyncID = pSyncID
             row.ReceivedDT = Date.UtcNow
             row.DeletedDT = Nothing
@@ -76,7 +76,7 @@ Public Class RalrirenService
         Public Function MarkDeleted(pCompanyID As Integer, pQBID As String, pWhen As Date) As Boolean Implements ITable.MarkDeleted
             Dim found As Boolean = False
             For Each row In Rows
-                If row.CompanyID = pCompanyID AndAlso String.Equals(row.QBID, pQBID, StringComparison.OrdinalIgnoreCase) Then
+                If row.CompanyID = pCompanyID AndAlso String.Equals(row.ID, pQBID, StringComparison.OrdinalIgnoreCase) Then
                     row.DeletedDT = pWhen
                     found = True
                 End If

@@ -45,14 +45,15 @@ Public Class SyncStatusRow
 End Class
 
 ''' <summary>
-''' A record received from the program, kept under Key = company|QuickBooks ID[|part]. QBID is the
-''' ListID/TxnID the record belongs to (for a status, the record ID it reports on).
+''' A record received from the program, kept under Key = company|ID[|part]. ID is the QuickBooks
+''' ListID/TxnID the record belongs to; in the UpdateStatusFor… files it is the record ID the status
+''' reports on (IDofRecordBeingUpdated), in the UpdateDeleted… files the deleted QBID.
 ''' </summary>
 <DataContract(Name:="Stored{0}", [Namespace]:=StandInData.Ns)>
 Public Class StoredRecord(Of T)
     <DataMember(Order:=0)> Public Property Key As String
     <DataMember(Order:=1)> Public Property CompanyID As Integer
-    <DataMember(Order:=2)> Public Property QBID As String
+    <DataMember(Order:=2)> Public Property ID As String
     <DataMember(Order:=3)> Public Property SyncID As Long
     <DataMember(Order:=4)> Public Property ReceivedDT As Date
     <DataMember(Order:=5)> Public Property DeletedDT As Date?
