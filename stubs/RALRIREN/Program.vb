@@ -6,7 +6,7 @@ Imports System.Runtime.Serialization
 Imports System.ServiceModel
 Imports ZaltaNex.RALRIREN
 
-Module Program
+Public Module Program
 
     ''' <summary>
     ''' RalrirenServer.exe &lt;address&gt; &lt;datafile&gt; &lt;outfolder&gt;
@@ -31,7 +31,21 @@ Module Program
             data = DirectCast(New DataContractSerializer(GetType(StandInData)).ReadObject(fs), StandInData)
         End Using
 
-        Dim service As New RalrirenService(data, args(2))
+        Dim host As ServiceHost = StartHost(New RalrirenService(data, args(2)), address)
+        Console.WriteLine("listening on " & address)
+        Console.Out.Flush()
+
+        Console.ReadLine()
+
+        host.Close()
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Opens the service on the address over basicHttpBinding with the program's limits; the
+    ''' tests start it in their own process the same way.
+    ''' </summary>
+    Public Function StartHost(ByVal pService As RalrirenService, ByVal pAddress As String) As ServiceHost
         Dim binding As New BasicHttpBinding()
         binding.MaxReceivedMessageSize = Integer.MaxValue
         binding.MaxBufferSize = Integer.MaxValue
@@ -43,17 +57,10 @@ Module Program
         binding.ReaderQuotas.MaxDepth = Integer.MaxValue
         binding.ReceiveTimeout = TimeSpan.FromMinutes(15)
         binding.SendTimeout = TimeSpan.FromMinutes(15)
-
-        Dim host As New ServiceHost(service)
-        host.AddServiceEndpoint(GetType(ICISM_V0001_001_QB), binding, address)
+        Dim host As New ServiceHost(pService)
+        host.AddServiceEndpoint(GetType(ICISM_V0001_001_QB), binding, pAddress)
         host.Open()
-        Console.WriteLine("listening on " & address)
-        Console.Out.Flush()
-
-        Console.ReadLine()
-
-        host.Close()
-        Return 0
+        Return host
     End Function
 
 End Module

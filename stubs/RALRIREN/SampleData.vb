@@ -35,7 +35,9 @@ Module SampleData
             .PartialSyncIntervalMinutes = 30, .PartialSyncIntervalMinutesForUpload = 30, .PartialSyncIntervalMinutesForDownload = 30,
             .RegularSyncDays = "1234567", .RegularSyncStartMinute = 0,
             .BeginSyncHourInLocalTime = 0, .EndSyncHourInLocalTime = 23,
-            .DoFullSyncNextTime = False, .UploadLogsToRALRIREN = False, .LogVerbosity = 1}
+            .DoFullSyncNextTime = False, .UploadLogsToRALRIREN = False, .LogVerbosity = 1,
+            .UploadTheseEntities = "0,1,3,4,5,6,7,8,9,10,11,12,13,14,15,16,17,18,19,20,21,23,24,27,29",
+            .DownloadTheseEntities = "0,11,12,17,18,19,20,21,23,25,27"}
 
         d.SyncStatusRows = New List(Of SyncStatusRow)
 

@@ -1,0 +1,111 @@
+Imports System.Runtime.Serialization
+Imports System.ServiceModel
+Imports RalrirenServer
+Imports ZaltaNex.Melvotor_ITSyncer
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' One test's world: a QuickBooks company file for the QuickBooks stand-in, the RALRIREN stand-in
+''' on the tests' loopback address (tests/app.config), the settings file, and the main window. Both
+''' start from the stand-ins' sample files; a test edits Company and Data before it runs a cycle.
+''' </summary>
+Public Class SyncWorld
+    Implements IDisposable
+
+    Public Const Address As String = "http://127.0.0.1:8741/RALRIREN"
+    Public ReadOnly Folder As String
+    Public ReadOnly CompanyFile As String
+    Public ReadOnly OutFolder As String
+    Public ReadOnly Company As XDocument
+    Public ReadOnly Data As StandInData
+    Private Host As ServiceHost
+
+    ''' <summary>
+    ''' pUploads and pDownloads are the company's UploadTheseEntities and DownloadTheseEntities.
+    ''' </summary>
+    Public Sub New(ByVal pUploads As String, Optional ByVal pDownloads As String = "")
+        Folder = Path.Combine(Path.GetTempPath(), "syncworld-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        CompanyFile = Path.Combine(Folder, "company.xml")
+        OutFolder = Path.Combine(Folder, "ralriren")
+        Company = XDocument.Load(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample-company.xml"))
+        Using fs As FileStream = File.OpenRead(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sample-data.xml"))
+            Data = DirectCast(New DataContractSerializer(GetType(StandInData)).ReadObject(fs), StandInData)
+        End Using
+        Data.Settings.UploadTheseEntities = pUploads
+        Data.Settings.DownloadTheseEntities = pDownloads
+        RALRIRENCompanyDataPath = Folder
+        File.WriteAllLines(Path.Combine(Folder, "RALRIRENConfig.txt"), {"CompanyID=1", "CompanyPW=sample-company-pw", "SoftwarePartnerID=1", "SoftwarePartnerPW=sample-partner-pw", "QBCompanyFile=" & CompanyFile})
+        ' What an earlier test left in the program's globals.
+        Array.Clear(FromModDateTimeQBDtAR, 0, FromModDateTimeQBDtAR.Length)
+        Array.Clear(SyncIDUploadAR, 0, SyncIDUploadAR.Length)
+        Array.Clear(SyncIDDownloadAR, 0, SyncIDDownloadAR.Length)
+        booUserForcingSync = False
+        If formMain Is Nothing Then formMain = New frmMain
+    End Sub
+
+    ''' <summary>
+    ''' Writes the company file, starts the RALRIREN stand-in and runs one sync cycle through
+    ''' pRun (the program's DoSyncCycle by default), as the window does.
+    ''' </summary>
+    Public Function Cycle(Optional ByVal pRun As Func(Of Boolean) = Nothing) As Boolean
+        Company.Save(CompanyFile)
+        Host = Program.StartHost(New RalrirenService(Data, OutFolder), Address)
+        Try
+            Assert.Equal("", ReadConfig())
+            If pRun Is Nothing Then Return DoSyncCycle("Test")
+            Return pRun()
+        Finally
+            Host.Close()
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The records of one data contract type that the RALRIREN stand-in received.
+    ''' </summary>
+    Public Function Received(ByVal pType As String) As List(Of XElement)
+        Return Rows(pType & ".xml", "Record")
+    End Function
+
+    ''' <summary>
+    ''' The status rows of one table, oldest first.
+    ''' </summary>
+    Public Function StatusRows(ByVal pTable As String) As List(Of XElement)
+        Return Rows("SyncStatus.xml", "SyncStatusRow").Where(Function(r) Value(r, "TableName") = pTable).ToList
+    End Function
+
+    Public Function Rows(ByVal pFile As String, ByVal pElement As String) As List(Of XElement)
+        Dim sFFN As String = Path.Combine(OutFolder, pFile)
+        If Not File.Exists(sFFN) Then Return New List(Of XElement)
+        Return XDocument.Load(sFFN).Descendants().Where(Function(e) e.Name.LocalName = pElement).ToList
+    End Function
+
+    ''' <summary>
+    ''' The text of a record's first member of that name ("" when absent).
+    ''' </summary>
+    Public Shared Function Value(ByVal pRecord As XElement, ByVal pMember As String) As String
+        Dim e As XElement = pRecord.Descendants().FirstOrDefault(Function(d) d.Name.LocalName = pMember)
+        Return If(e Is Nothing, "", e.Value)
+    End Function
+
+    ''' <summary>
+    ''' The values of one member of every company-file record of the given kinds, sorted.
+    ''' </summary>
+    Public Function CompanyValues(ByVal pMember As String, ParamArray pKinds() As String) As List(Of String)
+        Return Company.Root.Elements().Where(Function(e) pKinds.Contains(e.Name.LocalName)).Select(Function(e) e.Element(pMember).Value).OrderBy(Function(s) s).ToList
+    End Function
+
+    Public Shared Function Sorted(ByVal pRecords As List(Of XElement), ByVal pMember As String) As List(Of String)
+        Return pRecords.Select(Function(r) Value(r, pMember)).OrderBy(Function(s) s).ToList
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If QBOpened Then QBClose()
+        Try
+            Directory.Delete(Folder, True)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+End Class
