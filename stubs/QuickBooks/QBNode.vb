@@ -2,6 +2,7 @@
 ' Interop.QBFC16 interface the program uses, over an element of a request, a response or the
 ' company file.
 Imports System.Reflection
+Imports System.Reflection.Emit
 Imports System.Runtime.Remoting
 Imports System.Runtime.Remoting.Messaging
 Imports System.Runtime.Remoting.Proxies
@@ -39,7 +40,7 @@ Namespace QuickBooksStandIn
 
         Private Sub New(t As Type, kind As NodeKind, el As XElement, owner As XElement, name As String,
                         isRet As Boolean, itemNames As String(), wrapsBranch As Boolean)
-            MyBase.New(t)
+            MyBase.New(FlatType(t))
             NodeType = t
             Me.Kind = kind
             Element = el
@@ -74,6 +75,55 @@ Namespace QuickBooksStandIn
         Public Shared Function Of_(proxy As Object) As QBNode
             If proxy Is Nothing OrElse Not RemotingServices.IsTransparentProxy(proxy) Then Return Nothing
             Return TryCast(RemotingServices.GetRealProxy(proxy), QBNode)
+        End Function
+
+        ' ---- the proxied type ----
+
+        Private Shared ReadOnly FlatTypes As New Dictionary(Of Type, Type)
+        Private Shared FlatModule As ModuleBuilder
+
+        ''' <summary>
+        ''' The type a node's proxy shows to GetType: an interface that inherits t and declares
+        ''' again every member of t and of the interfaces t inherits. The late binder looks only at
+        ''' the members a type declares itself, so without this an inherited member (IQBBase.Type,
+        ''' the item fields of IItemRetFields) would not be found on an Object.
+        ''' </summary>
+        Friend Shared Function FlatType(t As Type) As Type
+            If Not t.IsInterface OrElse Not t.GetInterfaces().Any(Function(i) i.GetMembers().Length > 0) Then Return t
+            SyncLock FlatTypes
+                Dim f As Type = Nothing
+                If FlatTypes.TryGetValue(t, f) Then Return f
+                If FlatModule Is Nothing Then
+                    Dim ab = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("QuickBooksStandIn.Flat"), AssemblyBuilderAccess.Run)
+                    FlatModule = ab.DefineDynamicModule("QuickBooksStandIn.Flat")
+                End If
+                Dim tb = FlatModule.DefineType("Interop.QBFC16.Flat." & t.Name, TypeAttributes.Public Or TypeAttributes.Interface Or TypeAttributes.Abstract)
+                tb.AddInterfaceImplementation(t)
+                Dim made As New Dictionary(Of String, MethodBuilder)(StringComparer.OrdinalIgnoreCase)
+                Dim props As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+                For Each i In {t}.Concat(t.GetInterfaces())
+                    For Each m In i.GetMethods()
+                        Dim key = m.Name & "/" & m.GetParameters().Length
+                        If made.ContainsKey(key) Then Continue For
+                        Dim mb = tb.DefineMethod(m.Name, MethodAttributes.Public Or MethodAttributes.Abstract Or MethodAttributes.Virtual Or MethodAttributes.HideBySig Or MethodAttributes.NewSlot Or (m.Attributes And MethodAttributes.SpecialName),
+                                                 m.ReturnType, m.GetParameters().Select(Function(p) p.ParameterType).ToArray())
+                        For Each p In m.GetParameters()
+                            mb.DefineParameter(p.Position + 1, p.Attributes, p.Name)
+                        Next
+                        made(key) = mb
+                    Next
+                    For Each p In i.GetProperties()
+                        If Not props.Add(p.Name) Then Continue For
+                        Dim pb = tb.DefineProperty(p.Name, PropertyAttributes.None, p.PropertyType, Nothing)
+                        Dim g As MethodBuilder = Nothing
+                        If p.CanRead AndAlso made.TryGetValue("get_" & p.Name & "/0", g) Then pb.SetGetMethod(g)
+                        If p.CanWrite AndAlso made.TryGetValue("set_" & p.Name & "/1", g) Then pb.SetSetMethod(g)
+                    Next
+                Next
+                f = tb.CreateType()
+                FlatTypes(t) = f
+                Return f
+            End SyncLock
         End Function
 
         ' ---- interface classification, by the QBFC16 naming ----
@@ -284,7 +334,17 @@ Namespace QuickBooksStandIn
             If vt Is QBType("ENResponseType") Then
                 text = Element.Name.LocalName
             Else
-                text = NodeType.Name.Substring(1)
+                ' The interface's own member of the enum, else that of an interface it inherits;
+                ' with neither the holder is unset.
+                text = Nothing
+                For Each i In {NodeType}.Concat(NodeType.GetInterfaces())
+                    Dim n = i.Name.Substring(1)
+                    If Not vt.IsEnum OrElse [Enum].GetNames(vt).Any(Function(e) QBValues.StripEnumPrefix(e) = n) Then
+                        text = n
+                        Exit For
+                    End If
+                Next
+                If text Is Nothing Then Return New QBNode(rt, NodeKind.Holder, Nothing, New XElement("Object"), "Type", True, Nothing, False).GetTransparentProxy()
             End If
             Return New QBNode(rt, NodeKind.Holder, New XElement("Type", text), Nothing, "Type", True, Nothing, False).GetTransparentProxy()
         End Function
