@@ -281,6 +281,7 @@ Namespace QuickBooksStandIn
                     l.AddFirst(New XElement("TxnLineID", NewID(False)))
                 Next
                 Totals(rec)
+                Defaults(rec)
             Else
                 Dim name = rec.Element("Name")?.Value
                 If String.IsNullOrEmpty(name) Then
@@ -309,6 +310,20 @@ Namespace QuickBooksStandIn
             Changed = True
             rs.Add(New XElement(rec))
             SetStatus(rs, 0, "Info", "Status OK")
+        End Sub
+
+        ''' <summary>The flags QuickBooks always returns on a stored transaction and its lines, when the add left them out.</summary>
+        Private Shared ReadOnly FlagDefaults As String(,) = {
+            {"InvoiceRet", "IsPending", "false"}, {"InvoiceRet", "IsFinanceCharge", "false"}, {"SalesReceiptRet", "IsPending", "false"},
+            {"CreditMemoRet", "IsPending", "false"}, {"SalesOrderRet", "IsManuallyClosed", "false"}, {"SalesOrderRet", "IsFullyInvoiced", "false"},
+            {"SalesOrderLineRet", "IsManuallyClosed", "false"}, {"SalesOrderLineRet", "Invoiced", "0"}, {"LineGroupRet", "IsPrintItemsInGroup", "false"}}
+
+        Private Shared Sub Defaults(rec As XElement)
+            For Each e In {rec}.Concat(rec.Descendants())
+                For i = 0 To FlagDefaults.GetLength(0) - 1
+                    If e.Name.LocalName.EndsWith(FlagDefaults(i, 0)) AndAlso e.Element(FlagDefaults(i, 1)) Is Nothing Then e.Add(New XElement(FlagDefaults(i, 1), FlagDefaults(i, 2)))
+                Next
+            Next
         End Sub
 
         ''' <summary>An add request as its Ret: ...Add names become ...Ret, DataExt becomes DataExtRet, unset parts go.</summary>
