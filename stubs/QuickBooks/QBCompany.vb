@@ -304,6 +304,7 @@ Namespace QuickBooksStandIn
                 head.Add(New XElement("Sublevel", fullName.Count(Function(c) c = ":"c).ToString(Inv)))
             End If
             rec.AddFirst(head)
+            ApplyPayments(rec)
 
             Dim last = Root.Elements(rec.Name).LastOrDefault()
             If last IsNot Nothing Then last.AddAfterSelf(rec) Else Root.Add(rec)
@@ -323,6 +324,21 @@ Namespace QuickBooksStandIn
                 For i = 0 To FlagDefaults.GetLength(0) - 1
                     If e.Name.LocalName.EndsWith(FlagDefaults(i, 0)) AndAlso e.Element(FlagDefaults(i, 1)) Is Nothing Then e.Add(New XElement(FlagDefaults(i, 1), FlagDefaults(i, 2)))
                 Next
+            Next
+        End Sub
+
+        ''' <summary>A payment's amounts applied to transactions come off their BalanceRemaining and add to their AppliedAmount.</summary>
+        Private Sub ApplyPayments(rec As XElement)
+            For Each a In rec.Elements("AppliedToTxnRet")
+                Dim amount = a.Element("PaymentAmount")
+                If amount Is Nothing Then Continue For
+                Dim paid = Decimal.Parse(amount.Value, Inv)
+                Dim txn = Root.Elements().First(Function(e) e.Element("TxnID")?.Value = a.Element("TxnID").Value)
+                Dim balance = txn.Element("BalanceRemaining")
+                If balance IsNot Nothing Then balance.Value = (Decimal.Parse(balance.Value, Inv) - paid).ToString(Inv)
+                Dim applied = If(txn.Element("AppliedAmount")?.Value, "0")
+                txn.SetElementValue("AppliedAmount", (Decimal.Parse(applied, Inv) - paid).ToString(Inv))
+                txn.SetElementValue("TimeModified", rec.Element("TimeModified").Value)
             Next
         End Sub
 

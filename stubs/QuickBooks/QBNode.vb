@@ -335,8 +335,8 @@ Namespace QuickBooksStandIn
                 text = Element.Name.LocalName
             Else
                 ' The interface's own member of the enum, else that of an interface it inherits;
-                ' with neither the holder is unset.
-                text = Nothing
+                ' with neither the holder is empty.
+                text = ""
                 For Each i In {NodeType}.Concat(NodeType.GetInterfaces())
                     Dim n = i.Name.Substring(1)
                     If Not vt.IsEnum OrElse [Enum].GetNames(vt).Any(Function(e) QBValues.StripEnumPrefix(e) = n) Then
@@ -344,7 +344,6 @@ Namespace QuickBooksStandIn
                         Exit For
                     End If
                 Next
-                If text Is Nothing Then Return New QBNode(rt, NodeKind.Holder, Nothing, New XElement("Object"), "Type", True, Nothing, False).GetTransparentProxy()
             End If
             Return New QBNode(rt, NodeKind.Holder, New XElement("Type", text), Nothing, "Type", True, Nothing, False).GetTransparentProxy()
         End Function
@@ -390,7 +389,7 @@ Namespace QuickBooksStandIn
             Element = el
             Select Case name.ToLowerInvariant()
                 Case "getvalue"
-                    If el Is Nothing Then Return Nothing
+                    If el Is Nothing Then Throw New InvalidOperationException("The value of " & Me.Name & " has not been set.")
                     Return QBValues.FromText(el.Value, If(mi.ReturnType Is GetType(Object), vt, mi.ReturnType))
                 Case "getasstring"
                     If el Is Nothing Then Return ""

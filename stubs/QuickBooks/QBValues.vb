@@ -117,7 +117,7 @@ Namespace QuickBooksStandIn
         ''' <summary>The stored text as a value of type rt.</summary>
         Public Function FromText(text As String, rt As Type) As Object
             If rt Is GetType(String) OrElse rt Is GetType(Object) Then Return text
-            If text Is Nothing Then Return Nothing
+            If text Is Nothing OrElse (text = "" AndAlso rt.IsEnum) Then Return Nothing
             If rt.IsEnum Then Return [Enum].Parse(rt, EnumName(text, rt))
             If rt Is GetType(Date) Then
                 If text = "" Then Return Nothing
