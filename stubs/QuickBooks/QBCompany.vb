@@ -109,11 +109,12 @@ Namespace QuickBooksStandIn
 
         Private Sub DoQuery(rq As XElement, kind As String, rs As XElement)
             Dim names = RecordNames(kind)
-            Dim iterator = rq.Element("iterator")?.Value
+            ' The iterator is a child of the request, or an attribute in qbXML given as text.
+            Dim iterator = If(rq.Element("iterator")?.Value, rq.Attribute("iterator")?.Value)
             Dim max = Desc(rq, "MaxReturned")
             Dim found As List(Of XElement)
             If iterator = "Continue" Then
-                Dim id = rq.Element("iteratorID")?.Value
+                Dim id = If(rq.Element("iteratorID")?.Value, rq.Attribute("iteratorID")?.Value)
                 If id Is Nothing OrElse Not Iterators.TryGetValue(id, found) Then
                     SetStatus(rs, 3170, "Error", "The iterator """ & id & """ is not valid or has expired.")
                     Return
@@ -277,6 +278,7 @@ Namespace QuickBooksStandIn
                 head.Add(New XElement("EditSequence", EditSequence(now)))
                 head.Add(New XElement("TxnNumber", (Root.Elements(rec.Name).Count() + 1).ToString(Inv)))
                 If rec.Element("TxnDate") Is Nothing Then head.Add(New XElement("TxnDate", now.ToString("yyyy-MM-dd", Inv)))
+                ExpandGroups(rec)
                 For Each l In rec.Descendants().Where(Function(e) e.Name.LocalName.EndsWith("LineRet") OrElse e.Name.LocalName.EndsWith("LineGroupRet")).ToList()
                     l.AddFirst(New XElement("TxnLineID", NewID(False)))
                 Next
@@ -339,6 +341,26 @@ Namespace QuickBooksStandIn
                 Dim applied = If(txn.Element("AppliedAmount")?.Value, "0")
                 txn.SetElementValue("AppliedAmount", (Decimal.Parse(applied, Inv) - paid).ToString(Inv))
                 txn.SetElementValue("TimeModified", rec.Element("TimeModified").Value)
+            Next
+        End Sub
+
+        ''' <summary>A group line gets the group item's component lines, priced at each item's SalesPrice.</summary>
+        Private Sub ExpandGroups(rec As XElement)
+            For Each g In rec.Elements().Where(Function(e) e.Name.LocalName.EndsWith("LineGroupRet")).ToList()
+                Dim lineName = g.Name.LocalName.Replace("LineGroupRet", "LineRet")
+                Dim groupID = g.Element("ItemGroupRef")?.Element("ListID")?.Value
+                Dim group = Root.Elements("ItemGroupRet").FirstOrDefault(Function(e) e.Element("ListID")?.Value = groupID)
+                If group Is Nothing OrElse g.Element(lineName) IsNot Nothing Then Continue For
+                Dim times = If(g.Element("Quantity") Is Nothing, 1D, Decimal.Parse(g.Element("Quantity").Value, Inv))
+                For Each part In group.Elements("ItemLineRet")
+                    Dim itemID = part.Element("ItemRef")?.Element("ListID")?.Value
+                    Dim item = Root.Elements().FirstOrDefault(Function(e) e.Name.LocalName.StartsWith("Item") AndAlso e.Element("ListID")?.Value = itemID)
+                    Dim line As New XElement(lineName, New XElement(part.Element("ItemRef")))
+                    If item?.Element("SalesDesc") IsNot Nothing Then line.Add(New XElement("Desc", item.Element("SalesDesc").Value))
+                    line.Add(New XElement("Quantity", (Decimal.Parse(If(part.Element("Quantity")?.Value, "1"), Inv) * times).ToString(Inv)))
+                    If item?.Element("SalesPrice") IsNot Nothing Then line.Add(New XElement("Rate", item.Element("SalesPrice").Value))
+                    g.Add(line)
+                Next
             Next
         End Sub
 
