@@ -183,6 +183,10 @@ Namespace QuickBooksStandIn
             If refNumbers.Count > 0 AndAlso Not refNumbers.Any(Function(n) Ci(n, rec.Element("RefNumber")?.Value)) Then Return False
             Dim byId = ids.Count + fullNames.Count + txnIds.Count + refNumbers.Count > 0
 
+            ' Custom field definitions: those of the owners asked for.
+            Dim owners = rq.Elements("OwnerID").Select(Function(e) e.Value).ToList()
+            If owners.Count > 0 AndAlso rec.Element("OwnerID") IsNot Nothing AndAlso Not owners.Contains(rec.Element("OwnerID").Value) Then Return False
+
             ' Active status: list records only, and not when asked for by ID or name.
             If Not byId AndAlso rec.Element("ListID") IsNot Nothing Then
                 Dim status = If(Desc(rq, "ActiveStatus")?.Value, "ActiveOnly")

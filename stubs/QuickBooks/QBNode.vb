@@ -72,7 +72,7 @@ Namespace QuickBooksStandIn
         End Function
 
         ''' <summary>The node behind a proxy, or Nothing.</summary>
-        Public Shared Function Of_(proxy As Object) As QBNode
+        Public Shared Function NodeOf(proxy As Object) As QBNode
             If proxy Is Nothing OrElse Not RemotingServices.IsTransparentProxy(proxy) Then Return Nothing
             Return TryCast(RemotingServices.GetRealProxy(proxy), QBNode)
         End Function
@@ -226,7 +226,7 @@ Namespace QuickBooksStandIn
             Dim name = mi.Name
             If mi.DeclaringType Is GetType(Object) Then
                 Select Case name
-                    Case "Equals" : Return args(0) IsNot Nothing AndAlso Of_(args(0)) IsNot Nothing AndAlso Of_(args(0)).Element Is Element
+                    Case "Equals" : Return args(0) IsNot Nothing AndAlso NodeOf(args(0)) IsNot Nothing AndAlso NodeOf(args(0)).Element Is Element
                     Case "GetHashCode" : Return If(Element Is Nothing, 0, Element.GetHashCode())
                     Case "ToString" : Return NodeType.Name
                     Case Else : Return Nothing

@@ -177,7 +177,7 @@ Namespace QBFC16
         End Function
 
         Public Function DoRequests(request As Object) As Object
-            Dim node = QBNode.Of_(request)
+            Dim node = QBNode.NodeOf(request)
             If node Is Nothing Then Throw New COMException("The request set was not made by this session manager.", &H80040400)
             Return Answer(node.Element)
         End Function
