@@ -62,10 +62,11 @@ Public Class SyncWorld
     End Function
 
     ''' <summary>
-    ''' The records of one data contract type that the RALRIREN stand-in received.
+    ''' The records of one data contract type that the RALRIREN stand-in received, each with its
+    ''' QuickBooks ID (ID) before the record itself.
     ''' </summary>
     Public Function Received(ByVal pType As String) As List(Of XElement)
-        Return Rows(pType & ".xml", "Record")
+        Return Rows(pType & ".xml", "Record").Select(Function(r) r.Parent).ToList
     End Function
 
     ''' <summary>
