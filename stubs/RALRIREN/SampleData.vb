@@ -59,18 +59,22 @@ Module SampleData
                 .ContactFirstName = "Contact", .ContactLastName = CStr(i), .ContactTitle = "Buyer"})
         Next
 
+        ' Two of each kind the program adds: invoices, sales receipts, estimates and credit memos.
         d.SalesTransactionChanges = New List(Of SalesTransactionTableChangesFromSP)
-        For i As Integer = 1 To 2
+        Dim txnTypes() As String = {"Invoice", "SalesReceipt", "Estimate", "CreditMemo"}
+        For i As Integer = 1 To 8
             Dim st As New SalesTransactionTableChangesFromSP With {
                 .STHFSP_ID = i, .ChangeType = "A", .SoftwarePartnerID = 1, .CompanyID = 1,
-                .CustomerListID = If(i = 1, Customer1, Customer2), .TxnType = "Invoice", .TxnDate = New Date(2026, 12, 1),
-                .RefNumber = "DL-INV-" & i, .PONumber = "PO-" & i, .Memo = "Downloaded invoice " & i,
+                .CustomerListID = If(i Mod 2 = 1, Customer1, Customer2), .TxnType = txnTypes((i - 1) \ 2), .TxnDate = New Date(2026, 12, 1),
+                .RefNumber = "DL-ST-" & i, .PONumber = "PO-" & i, .Memo = "Downloaded " & txnTypes((i - 1) \ 2) & " " & i,
                 .HeaderCustomFields = New List(Of SalesTransactionHeaderCustomFieldChangesFromSP),
                 .Lines = New List(Of STLineChangesFromSP)}
+            st.HeaderCustomFields.Add(New SalesTransactionHeaderCustomFieldChangesFromSP With {
+                .STHCFFSP_ID = i, .STHFSP_ID = i, .DataExtName = "Web Order", .DataExtValue = "WEB-" & i})
             st.Lines.Add(New STLineChangesFromSP With {
                 .STLFSP_ID = i, .STHFSP_ID = i, .SequentialLineNumber = 1,
-                .ItemRefListID = If(i = 1, Item1, Item2), .ItemRefFullName = "Sample Item " & i, .ItemType = "Service",
-                .Description = "Sample Item " & i, .QuantityOrdered = 2D, .Rate = 12.5D, .LineTotal = 25D,
+                .ItemRefListID = If(i Mod 2 = 1, Item1, Item2), .ItemRefFullName = "Sample Item " & (2 - i Mod 2), .ItemType = "Service",
+                .Description = "Sample Item " & (2 - i Mod 2), .QuantityOrdered = 2D, .Rate = 12.5D, .LineTotal = 25D,
                 .LineCustomFields = New List(Of SalesTransactionLineCustomFieldChangesFromSP)})
             d.SalesTransactionChanges.Add(st)
         Next
@@ -83,6 +87,8 @@ Module SampleData
                 .RefNumber = "DL-SO-" & i, .PONumber = "PO-SO-" & i, .Memo = "Downloaded sales order " & i,
                 .HeaderCustomFields = New List(Of SalesOrderHeaderCustomFieldChangesFromSP),
                 .Lines = New List(Of SOLineChangesFromSP)}
+            so.HeaderCustomFields.Add(New SalesOrderHeaderCustomFieldChangesFromSP With {
+                .SOHCFFSP_ID = i, .SOHFSP_ID = i, .DataExtName = "Web Order", .DataExtValue = "WEB-SO-" & i})
             so.Lines.Add(New SOLineChangesFromSP With {
                 .SOLFSP_ID = i, .SOHFSP_ID = i,
                 .ItemRefListID = If(i = 1, Item1, Item2), .ItemRefFullName = "Sample Item " & i, .ItemType = "Service",
