@@ -341,9 +341,9 @@ Namespace QuickBooksStandIn
                 Dim paid = Decimal.Parse(amount.Value, Inv)
                 Dim txn = Root.Elements().First(Function(e) e.Element("TxnID")?.Value = a.Element("TxnID").Value)
                 Dim balance = txn.Element("BalanceRemaining")
-                If balance IsNot Nothing Then balance.Value = (Decimal.Parse(balance.Value, Inv) - paid).ToString(Inv)
+                If balance IsNot Nothing Then balance.Value = (Decimal.Parse(balance.Value, Inv) - paid).ToString("0.00", Inv)
                 Dim applied = If(txn.Element("AppliedAmount")?.Value, "0")
-                txn.SetElementValue("AppliedAmount", (Decimal.Parse(applied, Inv) - paid).ToString(Inv))
+                txn.SetElementValue("AppliedAmount", (Decimal.Parse(applied, Inv) - paid).ToString("0.00", Inv))
                 txn.SetElementValue("TimeModified", rec.Element("TimeModified").Value)
             Next
         End Sub
@@ -393,7 +393,7 @@ Namespace QuickBooksStandIn
                              If a Is Nothing Then
                                  Dim q = l.Element("Quantity"), r = l.Element("Rate")
                                  If q Is Nothing OrElse r Is Nothing Then Return 0D
-                                 a = New XElement("Amount", Math.Round(Decimal.Parse(q.Value, Inv) * Decimal.Parse(r.Value, Inv), 2).ToString(Inv))
+                                 a = New XElement("Amount", (Decimal.Parse(q.Value, Inv) * Decimal.Parse(r.Value, Inv)).ToString("0.00", Inv))
                                  l.Add(a)
                              End If
                              Return Decimal.Parse(a.Value, Inv)
@@ -402,17 +402,18 @@ Namespace QuickBooksStandIn
             For Each l In rec.Elements()
                 If l.Name.LocalName.EndsWith("LineGroupRet") Then
                     Dim g = l.Elements().Where(Function(e) e.Name.LocalName.EndsWith("LineRet")).Sum(amount)
-                    l.SetElementValue("TotalAmount", g.ToString(Inv))
+                    l.SetElementValue("TotalAmount", g.ToString("0.00", Inv))
                     total += g
                 ElseIf l.Name.LocalName.EndsWith("LineRet") Then
                     total += amount(l)
                 End If
             Next
             If rec.Name.LocalName = "ReceivePaymentRet" Then Return
-            rec.SetElementValue("Subtotal", total.ToString(Inv))
-            rec.SetElementValue("TotalAmount", total.ToString(Inv))
-            If rec.Name.LocalName = "InvoiceRet" Then rec.SetElementValue("BalanceRemaining", total.ToString(Inv))
-            If rec.Name.LocalName = "CreditMemoRet" Then rec.SetElementValue("CreditRemaining", total.ToString(Inv))
+            Dim text = total.ToString("0.00", Inv)
+            rec.SetElementValue("Subtotal", text)
+            rec.SetElementValue("TotalAmount", text)
+            If rec.Name.LocalName = "InvoiceRet" Then rec.SetElementValue("BalanceRemaining", text)
+            If rec.Name.LocalName = "CreditMemoRet" Then rec.SetElementValue("CreditRemaining", text)
         End Sub
 
         ''' <summary>

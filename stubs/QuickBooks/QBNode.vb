@@ -247,6 +247,8 @@ Namespace QuickBooksStandIn
                     If r IsNot NotHandled Then Return r
             End Select
 
+            ' Lengths are not limited: holders and references take any text.
+            If name = "GetMaxLength" OrElse name = "GetMaxLengthByEdition" Then Return 99999
             If name = "ToXMLString" Then Return QBValues.ToXml(Element)
             If name = "ClearRequests" Then
                 Element.Elements().Where(Function(e) e.Name.LocalName.EndsWith("Rq")).Remove()
@@ -404,8 +406,6 @@ Namespace QuickBooksStandIn
                 Case "setempty"
                     SetText("")
                     Return Nothing
-                Case "getmaxlength", "getmaxlengthbyedition"
-                    Return 99999
             End Select
             Return NotHandled
         End Function
