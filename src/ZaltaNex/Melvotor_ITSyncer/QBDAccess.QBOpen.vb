@@ -13,7 +13,7 @@ Partial Module QBDAccess
     ''' Opens QuickBooks: creates the session manager, opens the connection, begins the session on
     ''' the company file (pCompanyFile, or QBDCompanyFile when blank), picks the qbXML version and
     ''' reads the company, the preferences and the custom field definitions. Does nothing and
-    ''' returns True while its session is open. On a failure QBOpened stays False, pConnected
+    ''' returns True when QuickBooks is already open. On a failure QBOpened stays False, pConnected
     ''' is False and pForceStop holds the reason; pErrorMsg also reports it through
     ''' DoErrorsNoReturn. pQBVersion returns the qbXML version in use. pReadCompany False skips the
     ''' company, preferences and custom field queries; pMultiUser opens the file multi-user.
@@ -30,8 +30,7 @@ Partial Module QBDAccess
         Dim aParts() As String
 
         pForceStop = ""
-        ' QBClose ends the session but leaves QBOpened set; the next cycle opens QuickBooks again.
-        If QBOpened AndAlso SessionStarted Then
+        If QBOpened Then
             pConnected = True
             pQBVersion = qbMaj & "." & qbMin
             Return True
