@@ -112,7 +112,7 @@ Public Class DownloadTests
         Using w As New SyncWorld("", "18,19")
             w.Data.Settings.RecordsPerBlock = 1
             w.Data.SalesTransactionChanges(0).CustomerListID = "80000999-0000000001"
-            Assert.True(w.Cycle())
+            Assert.False(w.Cycle())
             Dim result As XElement = w.Received("UpdateStatusForSalesTransactionChangesFromRALRIREN2QB").Single
             Assert.Equal("Error", SyncWorld.Value(result, "StatusFromQB"))
             Assert.Contains("3140", SyncWorld.Value(result, "MessageFromQB"))

@@ -46,11 +46,11 @@ Public Class SyncWorld
     End Sub
 
     ''' <summary>
-    ''' Writes the company file, starts the RALRIREN stand-in and runs one sync cycle through
+    ''' Writes the company file on the first cycle, starts the RALRIREN stand-in and runs one sync cycle through
     ''' pRun (the program's DoSyncCycle by default), as the window does.
     ''' </summary>
     Public Function Cycle(Optional ByVal pRun As Func(Of Boolean) = Nothing) As Boolean
-        Company.Save(CompanyFile)
+        If Not File.Exists(CompanyFile) Then Company.Save(CompanyFile)
         Host = Program.StartHost(New RalrirenService(Data, OutFolder), Address)
         Try
             Assert.Equal("", ReadConfig())
@@ -104,7 +104,7 @@ Public Class SyncWorld
     Public Sub Dispose() Implements IDisposable.Dispose
         If QBOpened Then QBClose()
         Try
-            Directory.Delete(Folder, True)
+            If Environment.GetEnvironmentVariable("KEEP") Is Nothing Then Directory.Delete(Folder, True)
         Catch ex As Exception
         End Try
     End Sub

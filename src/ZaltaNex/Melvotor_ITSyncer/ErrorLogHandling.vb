@@ -71,7 +71,7 @@ Module ErrorLogHandling
             ' In testing mode, or with pAddDateTime False, theDateTime stays Nothing and the name
             ' is just "Trns.Log", so every run appends to that one file.
             TheErrFn = "Trns" & theDateTime & ".Log"
-            TheErrFFn = RALRIRENCompanyDataPath & TheErrFn
+            TheErrFFn = RALRIRENCompanyDataPath & backSlash & TheErrFn
             ' Append keeps entries from earlier opens of the same name. Because the name comes
             ' from StartDateTime, reopening within one run reaches the same file.
             FileOpen(iErrLogFno, TheErrFFn, OpenMode.Append, , OpenShare.Default)
