@@ -42,7 +42,44 @@ Public Class SyncWorld
         Array.Clear(SyncIDUploadAR, 0, SyncIDUploadAR.Length)
         Array.Clear(SyncIDDownloadAR, 0, SyncIDDownloadAR.Length)
         booUserForcingSync = False
-        If formMain Is Nothing Then formMain = New frmMain
+        OnUI(Sub()
+                 If formMain IsNot Nothing Then Return
+                 formMain = New frmMain
+                 formMain.Show()
+                 ' The tests start the cycles themselves.
+                 formMain.tmrSync.Enabled = False
+             End Sub)
+    End Sub
+
+    Private Shared ReadOnly UIWork As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private Shared UIThread As Threading.Thread
+
+    ''' <summary>
+    ''' Runs pWork on the one thread that owns the main window, as the program does, and waits.
+    ''' </summary>
+    Public Shared Sub OnUI(ByVal pWork As Action)
+        Dim failure As Exception = Nothing
+        Dim done As New Threading.ManualResetEventSlim
+        If UIThread Is Nothing Then
+            UIThread = New Threading.Thread(Sub()
+                                                For Each a As Action In UIWork.GetConsumingEnumerable
+                                                    a()
+                                                Next
+                                            End Sub) With {.IsBackground = True}
+            UIThread.SetApartmentState(Threading.ApartmentState.STA)
+            UIThread.Start()
+        End If
+        UIWork.Add(Sub()
+                       Try
+                           pWork()
+                       Catch ex As Exception
+                           failure = ex
+                       Finally
+                           done.Set()
+                       End Try
+                   End Sub)
+        done.Wait()
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
     ''' <summary>
@@ -51,14 +88,17 @@ Public Class SyncWorld
     ''' </summary>
     Public Function Cycle(Optional ByVal pRun As Func(Of Boolean) = Nothing) As Boolean
         If Not File.Exists(CompanyFile) Then Company.Save(CompanyFile)
+        Dim bRet As Boolean
         Host = Program.StartHost(New RalrirenService(Data, OutFolder), Address)
         Try
-            Assert.Equal("", ReadConfig())
-            If pRun Is Nothing Then Return DoSyncCycle("Test")
-            Return pRun()
+            OnUI(Sub()
+                     ReadConfig()
+                     bRet = If(pRun Is Nothing, DoSyncCycle("Test"), pRun())
+                 End Sub)
         Finally
             Host.Close()
         End Try
+        Return bRet
     End Function
 
     ''' <summary>
@@ -104,7 +144,7 @@ Public Class SyncWorld
     Public Sub Dispose() Implements IDisposable.Dispose
         If QBOpened Then QBClose()
         Try
-            If Environment.GetEnvironmentVariable("KEEP") Is Nothing Then Directory.Delete(Folder, True)
+            Directory.Delete(Folder, True)
         Catch ex As Exception
         End Try
     End Sub

@@ -125,9 +125,18 @@ Module MelvotorITSync
     ''' </summary>
     <STAThread()>
     Public Sub Main()
-        Dim sMissing As String
         Application.EnableVisualStyles()
         Application.SetCompatibleTextRenderingDefault(False)
+        My.Forms.frmMain.lblStatusMessage.Text = StartUp()
+        Application.Run(My.Forms.frmMain)
+    End Sub
+
+    ''' <summary>
+    ''' The start-up routines before the window opens. Returns what the settings file lacks, or ""
+    ''' when it is complete.
+    ''' </summary>
+    Public Function StartUp() As String
+        Dim sMissing As String
         StartDateTime = Now
         ComputerName = Environment.MachineName
         RALRIRENProgramPath = My.Application.Info.DirectoryPath
@@ -147,9 +156,8 @@ Module MelvotorITSync
         DeleteOldFiles(RALRIRENCompanyDataPath, "Trns*.Log", 7)
         sMissing = ReadConfig()
         fnDebug("Read Config " & If(sMissing = "", "complete", sMissing), 5, False, True, False, False, False, False, 3000000)
-        My.Forms.frmMain.lblStatusMessage.Text = sMissing
-        Application.Run(My.Forms.frmMain)
-    End Sub
+        Return sMissing
+    End Function
 
     ''' <summary>
     ''' Turns a value from a RALRIREN record into text. Nothing, and a Nullable without a value,
