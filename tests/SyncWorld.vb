@@ -19,6 +19,10 @@ Public Class SyncWorld
     Public ReadOnly OutFolder As String
     Public ReadOnly Company As XDocument
     Public ReadOnly Data As StandInData
+    ''' <summary>
+    ''' The RALRIREN stand-in's service for the next cycle; a test may serve a derived one.
+    ''' </summary>
+    Public Service As RalrirenService
     Private Host As ServiceHost
 
     ''' <summary>
@@ -44,7 +48,7 @@ Public Class SyncWorld
         booUserForcingSync = False
         OnUI(Sub()
                  If formMain IsNot Nothing Then Return
-                 formMain = New frmMain
+                 formMain = My.MyProject.Forms.frmMain
                  formMain.Show()
                  ' The tests start the cycles themselves.
                  formMain.tmrSync.Enabled = False
@@ -89,7 +93,7 @@ Public Class SyncWorld
     Public Function Cycle(Optional ByVal pRun As Func(Of Boolean) = Nothing) As Boolean
         If Not File.Exists(CompanyFile) Then Company.Save(CompanyFile)
         Dim bRet As Boolean
-        Host = Program.StartHost(New RalrirenService(Data, OutFolder), Address)
+        Host = Program.StartHost(If(Service, New RalrirenService(Data, OutFolder)), Address)
         Try
             OnUI(Sub()
                      ReadConfig()

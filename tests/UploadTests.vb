@@ -1,3 +1,5 @@
+Imports ZaltaNex.Melvotor_ITSyncer
+
 ''' <summary>
 ''' Each upload job (QuickBooks to RALRIREN), run through the program's own cycle with only its
 ''' switches on: the RALRIREN stand-in must hold exactly the company's records of that kind, and
@@ -146,6 +148,76 @@ Public Class UploadTests
     Public Sub UploadsPurchaseOrders()
         Using w As SyncWorld = Upload("18,24", "PurchaseOrderHeaderFromQB", "UpdatePurchaseOrdersFromQB2RALRIREN", "TxnID", "PurchaseOrderRet")
             Assert.NotEmpty(w.Received("PurchaseOrderLineFromQB"))
+        End Using
+    End Sub
+
+End Class
+
+''' <summary>
+''' The rules the uploads rest on: a QuickBooks error status, a reply other than "success", the
+''' partial sync's modified-date window, and Stop during an upload.
+''' </summary>
+Public Class UploadRuleTests
+
+    ''' <summary>
+    ''' Answers the customers upload with Reply when it is set, and can press the window's Stop
+    ''' button while the call runs.
+    ''' </summary>
+    Private Class CustomersService
+        Inherits RalrirenServer.RalrirenService
+        Public Reply As String
+        Public PressStop As Boolean
+
+        Public Sub New(ByVal w As SyncWorld)
+            MyBase.New(w.Data, w.OutFolder)
+        End Sub
+
+        Public Overrides Function UpdateCustomersFromQB2RALRIREN(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal custs As List(Of ZaltaNex.RALRIREN.CustomerFromQB), ByVal ccs As List(Of ZaltaNex.RALRIREN.CustomerContactFromQB), ByVal stas As List(Of ZaltaNex.RALRIREN.ShipToAddressFromQB), ByVal ccfs As List(Of ZaltaNex.RALRIREN.CustomerCustomFieldFromQB), ByVal cns As List(Of ZaltaNex.RALRIREN.CustomerNoteFromQB), ByVal SyncID As Long) As String
+            Dim sRet As String = MyBase.UpdateCustomersFromQB2RALRIREN(RALRIRENCompanyID, CISMPW, SoftwarePartnerID, SPPW, custs, ccs, stas, ccfs, cns, SyncID)
+            If PressStop Then formMain.BeginInvoke(New Action(Sub() formMain.cmdStop.PerformClick()))
+            Return If(Reply, sRet)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub QuickBooksErrorStatusClosesTheRowWithError()
+        Using w As New SyncWorld("17,0")
+            w.Company.Root.Elements("CustomerRet").First.Element("TimeModified").Value = "not a date"
+            w.Cycle()
+            UploadTests.AssertClosed(w, "UpdateCustomersFromQB2RALRIREN", "Error")
+            Assert.Empty(w.Received("CustomerFromQB"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReplyOtherThanSuccessIsReportedInTheRow()
+        Using w As New SyncWorld("17,0")
+            w.Service = New CustomersService(w) With {.Reply = "database busy"}
+            w.Cycle()
+            Dim row As XElement = w.StatusRows("UpdateCustomersFromQB2RALRIREN").Single
+            Assert.Contains("ERROR: Customer Upload failed database busy", SyncWorld.Value(row, "SyncMessage"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PartialSyncUploadsOnlyWhatChangedSinceTheLastStart()
+        Using w As New SyncWorld("17,0")
+            w.Data.SyncStatusRows.Add(New RalrirenServer.SyncStatusRow With {.SyncID = 99, .CompanyID = 1, .TableName = "UpdateCustomersFromQB2RALRIREN", .SyncType = "P", .SyncStatus = "Success", .StartedDT = Date.UtcNow.AddHours(-2), .ClosedDT = Date.UtcNow.AddHours(-2)})
+            Dim changed As XElement = w.Company.Root.Elements("CustomerRet").Last
+            changed.Element("TimeModified").Value = Now.AddHours(-1).ToString("yyyy-MM-ddTHH:mm:ss")
+            Assert.True(w.Cycle())
+            Assert.Equal({changed.Element("ListID").Value}, SyncWorld.Sorted(w.Received("CustomerFromQB"), "ID"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StopDuringAnUploadClosesItsRowAndEndsTheCycle()
+        Using w As New SyncWorld("17,0,1")
+            w.Service = New CustomersService(w) With {.PressStop = True}
+            Assert.False(w.Cycle())
+            UploadTests.AssertClosed(w, "UpdateCustomersFromQB2RALRIREN", "User canceled sync")
+            Assert.Empty(w.StatusRows("UpdateItemsFromQB2RALRIREN"))
+            Assert.Equal("User canceled syncing", formMain.lblMsg.Text)
         End Using
     End Sub
 

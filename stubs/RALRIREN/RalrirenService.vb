@@ -338,7 +338,7 @@ Public Class RalrirenService
         Return "success"
     End Function
 
-    Public Function UpdateCustomersFromQB2RALRIREN(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal custs As List(Of CustomerFromQB), ByVal ccs As List(Of CustomerContactFromQB), ByVal stas As List(Of ShipToAddressFromQB), ByVal ccfs As List(Of CustomerCustomFieldFromQB), ByVal cns As List(Of CustomerNoteFromQB), ByVal SyncID As Long) As String Implements ICISM_V0001_001_QB.UpdateCustomersFromQB2RALRIREN
+    Public Overridable Function UpdateCustomersFromQB2RALRIREN(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal custs As List(Of CustomerFromQB), ByVal ccs As List(Of CustomerContactFromQB), ByVal stas As List(Of ShipToAddressFromQB), ByVal ccfs As List(Of CustomerCustomFieldFromQB), ByVal cns As List(Of CustomerNoteFromQB), ByVal SyncID As Long) As String Implements ICISM_V0001_001_QB.UpdateCustomersFromQB2RALRIREN
         CheckCompany(RALRIRENCompanyID, CISMPW, SoftwarePartnerID, SPPW)
         Dim n As Integer = Received(RALRIRENCompanyID, SyncID, custs, Function(r) r.CustomerListID)
         Received(RALRIRENCompanyID, SyncID, ccs, Function(r) r.CustomerListID, Function(r) r.ContactListID)
@@ -436,7 +436,7 @@ Public Class RalrirenService
         Return HandOut("GetCustomerAddsFromRALRIREN2QB", RALRIRENCompanyID, SyncID, BlockSize, Data.CustomerAdds, True)
     End Function
 
-    Public Function UpdateStatusForCustomerChangesFromRALRIREN2QB(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal SyncID As Long, ByVal ListOfUpdateStatusFromQB As List(Of CustomerInfoUpdateStatusFromQB)) As String Implements ICISM_V0001_001_QB.UpdateStatusForCustomerChangesFromRALRIREN2QB
+    Public Overridable Function UpdateStatusForCustomerChangesFromRALRIREN2QB(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal SyncID As Long, ByVal ListOfUpdateStatusFromQB As List(Of CustomerInfoUpdateStatusFromQB)) As String Implements ICISM_V0001_001_QB.UpdateStatusForCustomerChangesFromRALRIREN2QB
         CheckCompany(RALRIRENCompanyID, CISMPW, SoftwarePartnerID, SPPW)
         Return RecordResults("UpdateStatusForCustomerChangesFromRALRIREN2QB", RALRIRENCompanyID, SyncID, ListOfUpdateStatusFromQB, Data.CustomerAdds, "CCFSP_ID")
     End Function
