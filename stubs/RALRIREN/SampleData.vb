@@ -22,6 +22,7 @@ Module SampleData
     Public Sub Write(ByVal pFile As String)
         Dim settings As New XmlWriterSettings With {.Indent = True}
         Using w As XmlWriter = XmlWriter.Create(pFile, settings)
+            w.WriteComment(" Replaces the RALRIREN service: the sample data file of the stand-in in stubs/RALRIREN, written by its write-sample switch. ")
             Call New DataContractSerializer(GetType(StandInData)).WriteObject(w, Build())
         End Using
     End Sub
