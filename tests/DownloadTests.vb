@@ -155,6 +155,37 @@ Public Class DownloadTests
     End Sub
 
     ''' <summary>
+    ''' Presses the window's Stop button while the first customer's result is reported.
+    ''' </summary>
+    Private Class StopAfterFirstCustomerService
+        Inherits RalrirenServer.RalrirenService
+
+        Public Sub New(ByVal w As SyncWorld)
+            MyBase.New(w.Data, w.OutFolder)
+        End Sub
+
+        Public Overrides Function UpdateStatusForCustomerChangesFromRALRIREN2QB(ByVal RALRIRENCompanyID As Integer, ByVal CISMPW As String, ByVal SoftwarePartnerID As Integer, ByVal SPPW As String, ByVal SyncID As Long, ByVal ListOfUpdateStatusFromQB As List(Of ZaltaNex.RALRIREN.CustomerInfoUpdateStatusFromQB)) As String
+            formMain.BeginInvoke(New Action(Sub() formMain.cmdStop.PerformClick()))
+            Return MyBase.UpdateStatusForCustomerChangesFromRALRIREN2QB(RALRIRENCompanyID, CISMPW, SoftwarePartnerID, SPPW, SyncID, ListOfUpdateStatusFromQB)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Stop during a download: the record in hand is finished, the row is closed "User canceled
+    ''' sync" and the rest of the block is left.
+    ''' </summary>
+    <Fact>
+    Public Sub StopDuringADownloadClosesItsRow()
+        Using w As New SyncWorld("", "0,17")
+            w.Service = New StopAfterFirstCustomerService(w)
+            Assert.False(w.Cycle())
+            UploadTests.AssertClosed(w, "GetCustomerChangesFromRALRIREN2QB", "User canceled sync")
+            Assert.Single(Added(w, "Name", "Download Customer", "CustomerRet"))
+            Assert.Equal("User canceled syncing", formMain.lblMsg.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' When QuickBooks can't be opened the stream closes its row "QB not open", the change stays
     ''' with RALRIREN's answer, and the window says so.
     ''' </summary>
