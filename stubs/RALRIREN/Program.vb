@@ -10,18 +10,11 @@ Public Module Program
 
     ''' <summary>
     ''' RalrirenServer.exe &lt;address&gt; &lt;datafile&gt; &lt;outfolder&gt;
-    ''' RalrirenServer.exe --write-sample &lt;file&gt;
     ''' Serves ICISM_V0001_001_QB on the address until Enter is pressed or stdin closes.
     ''' </summary>
     Function Main(ByVal args() As String) As Integer
-        If args.Length = 2 AndAlso args(0) = "--write-sample" Then
-            SampleData.Write(args(1))
-            Console.WriteLine("wrote " & args(1))
-            Return 0
-        End If
         If args.Length <> 3 Then
             Console.Error.WriteLine("usage: RalrirenServer.exe <address> <datafile> <outfolder>")
-            Console.Error.WriteLine("       RalrirenServer.exe --write-sample <file>")
             Return 2
         End If
 

@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 
 Imports System.IO
-Imports System.Reflection
 Imports System.ServiceModel
 Imports ZaltaNex.Melvotor_ITSyncer.ErrorLogHandling
 Imports ZaltaNex.Melvotor_ITSyncer.QBDAccess
@@ -278,31 +277,6 @@ Module MelvotorITSync
             Threading.Thread.Sleep(50)
         Loop
     End Sub
-
-    ''' <summary>
-    ''' CreateObject("X.Y") makes the public class whose ProgId (or full name) is X.Y from an
-    ''' assembly in the program's folder, so a stand-in there plugs in unchanged. ServerName is not
-    ''' used.
-    ''' </summary>
-    Public Function CreateObject(ByVal ProgId As String, Optional ByVal ServerName As String = "") As Object
-        For Each sDll As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "*.dll")
-            Dim tTypes() As Type
-            Try
-                tTypes = Assembly.LoadFrom(sDll).GetExportedTypes()
-            Catch ex As Exception
-                Continue For
-            End Try
-            For Each t As Type In tTypes
-                If t.IsClass AndAlso Not t.IsAbstract Then
-                    Dim aProgId As Runtime.InteropServices.ProgIdAttribute = Attribute.GetCustomAttribute(t, GetType(Runtime.InteropServices.ProgIdAttribute))
-                    If (aProgId IsNot Nothing AndAlso String.Equals(aProgId.Value, ProgId, StringComparison.OrdinalIgnoreCase)) OrElse t.FullName = ProgId Then
-                        Return Activator.CreateInstance(t)
-                    End If
-                End If
-            Next
-        Next
-        Throw New Exception("Cannot create ActiveX component " & ProgId)
-    End Function
 
     ''' <summary>
     ''' Reads the company's settings from RALRIREN into the schedule, the switches and the sync type.
