@@ -186,16 +186,16 @@ Module Common
         On Error GoTo EDI_Err
         pOutReason = ""
 
+        If pFixVal Then
+            ' remove commas and $ and Trim
+            pS = Trim(Replace(Replace(pS, ",", ""), "$", ""))
+        End If
+
         ' A blank string passes only when pBlankOK is set, and it is never range-checked.
         If pS = "" Then
             CheckNumerics = pBlankOK
             If Not pBlankOK Then pOutReason = "Is Blank"
             Exit Function
-        End If
-
-        If pFixVal Then
-            ' remove commas and $ and Trim
-            pS = Trim(Replace(Replace(pS, ",", ""), "$", ""))
         End If
 
         ' Val stops at the first character it cannot read, so IsNumeric must pass first; otherwise
@@ -227,16 +227,17 @@ Module Common
 
             j = UBound(aDecimalSplit)
             ' Decimals are counted from the text after the first ".", so "1.50" has 2. With
-            ' pMaxDec = 1, pS becomes "1.5": the value is formatted to five places and trailing
+            ' pMaxDec = 1, pS becomes "1.5": the value is formatted to pMaxDec places and trailing
             ' zeros are dropped. The result is True unless pMaxDecIsErr.
             If j > 0 Then ' Has Decimals
                 ' Check the decimals length
-                S3 = Format(Val(pS), "0.00000")
+                S3 = Format(Val(pS), "0." & StrDup(CInt(pMaxDec), "0"))
                 DecLen = Len(S3)
                 For i = DecLen To 1 Step -1
-                    If Mid(S3, i, 1) <> "0" Then Exit For
+                    If Mid(S3, i, 1) <> "0" OrElse pMaxDec = 0 Then Exit For
                 Next i
                 S3 = Left(S3, i)
+                If Right(S3, 1) = "." Then S3 = Left(S3, Len(S3) - 1)
                 j = Len(aDecimalSplit(1))
                 If j > pMaxDec Then ' Too many Decimals
                     pOutReason = "Exceed Max Decimals"
@@ -589,7 +590,7 @@ L1:
             If pReset Then
                 S1 = S1 & "---DEBUGRESET---"
             End If
-            CloseingInputStream.WriteLine(TimeOfThisDebug)
+            CloseingInputStream.WriteLine(TimeOfThisDebug & S1)
             nBehind = nBehind + 1
 
         End If
