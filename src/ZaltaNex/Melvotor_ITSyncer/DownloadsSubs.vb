@@ -248,6 +248,7 @@ Finish:
 ErrHandler:
         Ern = Err.Number : Erd = Err.Description
         pOutReason = "Download Lists From RALRIREN 2 QB Sub Err=" & Ern & " " & Erd
+        DownloadListsFromRALRIREN2QBSub = False
         ' Resume Finish clears the error and jumps to the exit log, so no exception reaches
         ' DoDownloadCycle from this function.
         Resume Finish
@@ -408,6 +409,7 @@ ErrHandler:
         ' Otherwise control goes to Finish.
         If MyTesting Then Debugger.Break() : Resume
 
+        DownloadTrnsFromRALRIREN2QBSub = False
         Resume Finish
 
     End Function
@@ -532,6 +534,7 @@ ErrHandler:
         Catch ex As Exception
             Ern = Err.Number : Erd = Err.Description
             pOutReason = "Download Get Sales Transaction mySalesTransactionChangesFromSPLO From RALRIREN 2 QB  Err=" & Ern & " " & Erd
+            DownloadGetSalesTransactionChangesFromRALRIREN2QB = False
 
             ' Adding the inner exception details is wrapped in its own Try, so a failure while
             ' building the message cannot escape the Catch and skip the status report below.
@@ -647,6 +650,7 @@ ErrHandler:
         Catch ex As Exception
             Ern = Err.Number : Erd = Err.Description
             pOutReason = "Download Get Sales Orders mySalesOrderTableChangesFromSPLO From RALRIREN 2 QB  Err=" & Ern & " " & Erd
+            DownloadGetSalesOrderChangesFromRALRIREN2QB = False
 
             Try
                 pOutReason = pOutReason & ".   Message: " & ex.Message
@@ -754,6 +758,7 @@ ErrHandler:
         Catch ex As Exception
             Ern = Err.Number : Erd = Err.Description
             pOutReason = "Download Get Payment myPaymentChangesFromSPLO From RALRIREN 2 QB  Err=" & Ern & " " & Erd
+            DownloadGetPaymentChangesFromRALRIREN2QB = False
 
 
             Try
@@ -878,7 +883,7 @@ ErrHandler:
                 If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", "C", "", pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength, intSyncMessageMaxLength, pOutReason.Trim.Length))) : SyncIDDownloadAR(0) = 0
             End If
 
-            DownloadCustomersFromRALRIREN2QBSub = True
+            DownloadCustomersFromRALRIREN2QBSub = bFail
 
         Catch ex As Exception
             Ern = Err.Number : Erd = Err.Description
