@@ -104,8 +104,9 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                 ' Codes 0 and 530 go on to read whatever detail came back. Any other code above 1
                 ' goes to the error handler.
                 If qbStatusCode > 1 And qbStatusCode <> 530 Then 'An error occurred
-                    pOutReason = qbStatusCode & " " & qbStatusCode
-                    GoTo sowErr
+                    pOutReason = qbStatusCode & " " & qbStatusMessage
+                    UOMQuerySub = False
+                    Err.Raise(qbStatusCode, "UOMQuerySub", qbStatusMessage)
                 End If
                 If Not UOMSetRetList Is Nothing Then
                     If Not PopulateCISMUOMData(UOMSetRetList, pUOMSetFromQBLO, pUOMUnitFromQBLO, pOutReason) Then
@@ -224,17 +225,17 @@ sowErr:
             If IsDate(pFromModDate) OrElse IsDate(pToModDate) Then 'DeletedDateRangeFilter uses date/time but no hours or minutes, so leaving off time will include the entire day
                 If IsDate(pFromModDate) Then
                     d1 = pFromModDate
-                    DateAdj = ((pFromModDate = "") AndAlso ((Not pFromModDate.Contains("T")) AndAlso (Not pFromModDate.Contains(" "))))
-                    If DateAdj Then
+                    DateAdj = ((pFromModTime = "") AndAlso ((Not pFromModDate.Contains("T")) AndAlso (Not pFromModDate.Contains(" "))))
+                    If (pFromModTime <> "") Then
                         If (pFromModDate <> "") Then
-                            TempStr = Trim(pFromModDate & " " & pFromModDate)
+                            TempStr = Trim(pFromModDate & " " & pFromModTime)
                             If IsDate(TempStr) Then
                                 d1 = TempStr
                                 DateAdj = False
                             End If
                         End If
                     End If
-                    ListDeletedQueryRq.DeletedDateRangeFilter.FromDeletedDate.SetValue(CDate(pFromModDate), DateAdj)
+                    ListDeletedQueryRq.DeletedDateRangeFilter.FromDeletedDate.SetValue(d1, DateAdj)
 
                 End If
 
@@ -250,7 +251,7 @@ sowErr:
                             DateAdj = False
                         End If
                     End If
-                    ListDeletedQueryRq.DeletedDateRangeFilter.ToDeletedDate.SetValue(CDate(pToModDate), DateAdj)
+                    ListDeletedQueryRq.DeletedDateRangeFilter.ToDeletedDate.SetValue(d2, DateAdj)
                 End If
 
             End If
@@ -279,8 +280,8 @@ sowErr:
 
 
                 ElseIf qbStatusCode > 1 And qbStatusCode <> 530 Then  ' : 'An error occurred
-                    pOutReason = qbStatusCode & (" " * qbStatusCode)
-                    GoTo sldqErr
+                    pOutReason = qbStatusCode & " " & qbStatusMessage
+                    Err.Raise(qbStatusCode, "DeletedListQuerySub", qbStatusMessage)
                 End If
 
 
