@@ -140,8 +140,8 @@ Partial Module QBDAccess
                 GoTo ErrHandx
             ElseIf StatusCode > 1 And StatusCode <> 530 Then
                 ' The failing status code is kept in pOutReason before the handler runs.
-                pOutReason = CStr(StatusCode) & " " * StatusCode
-                GoTo ErrHand
+                pOutReason = CStr(StatusCode) & " " & StatusMessage
+                Err.Raise(StatusCode, "DeletedTransactionQuerySub", StatusMessage)
             End If
 
             ' Get response detail
@@ -256,7 +256,8 @@ ErrHand:
             ' method.
             WhereAt = "CustomerAddSub"
             If myReturn = False Then
-                Return myReturn
+                pOutReason = "Unable to copy customer fields. Melvotor-IT CCFSP_ID: " & pMyRALRIRENCustomer.CCFSP_ID.ToString()
+                Throw New Exception("Error when saving Customer: " & pOutReason)
             End If
             ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
             ' Check the response
@@ -298,8 +299,7 @@ ErrHand:
             MyISTACFSP.QBCreatedDT = Now()
             MyISTACFSP.QBModifiedDT = Now()
             ' Runs in Finally, so exactly one status record is added per call, including when
-            ' field population fails and the method returns early; in that case StatusFromQB is
-            ' never set on it.
+            ' field population fails; in that case it is marked as an error.
             myCICFSPStatusLO.Add(MyISTACFSP)
         End Try
 
