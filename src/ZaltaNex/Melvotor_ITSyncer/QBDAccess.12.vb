@@ -67,7 +67,7 @@ Partial Module QBDAccess
             If myOtherString <> "" Then
                 If myOtherString.Contains("QBASSIGN") Then
                     myInvNumValue = ""
-                    pMyRALRIRENTransaction.Other = pMyRALRIRENTransaction.Other.Replace("QBASSIGN", "")
+                    pMyRALRIRENTransaction.Other = Strings.Replace(pMyRALRIRENTransaction.Other, "QBASSIGN", "", 1, -1, CompareMethod.Text)
                 Else
                     myInvNumValue = myOtherString
                     pMyRALRIRENTransaction.Other = ""
@@ -239,9 +239,8 @@ Partial Module QBDAccess
 
                 Next
                 Dim myHCFResponseSet As IMsgSetResponse = Nothing
-                ' If DoRequests throws, the request XML is logged and the error is not rethrown.
-                ' The response set stays Nothing, so reading ResponseList below throws into the
-                ' outer Catch.
+                ' If DoRequests throws, the request XML is logged and the error is rethrown into
+                ' the outer Catch.
                 Try
                     myHCFResponseSet = QBSessionManager.DoRequests(myHCFRequestSet)
 
@@ -261,25 +260,28 @@ Partial Module QBDAccess
                         myDebugInfo = "myExtResponse is nothing"
                         fnDebug(myDebugInfo, 5, False, True, False, False, False, False, 3000000)
                     End If
+                    Throw
                 End Try
 
                 myResponseList = myHCFResponseSet.ResponseList
-                ' Only the first response in the custom field batch is checked.
-                Response = myResponseList.GetAt(0)
-                StatusCode = Response.StatusCode
-                StatusMessage = Response.StatusMessage
-                StatusSeverity = Response.StatusSeverity
+                ' Every response in the custom field batch is checked.
+                For myHCFIndex As Integer = 0 To myResponseList.Count - 1
+                    Response = myResponseList.GetAt(myHCFIndex)
+                    StatusCode = Response.StatusCode
+                    StatusMessage = Response.StatusMessage
+                    StatusSeverity = Response.StatusSeverity
 
-                ' Same success rule as the header: 0 or 530. The header status was already set to
-                ' Success, and the throw changes it to Error.
-                If Not (StatusCode = 0 OrElse StatusCode = 530) Then
-                    Msg = "Error occured.  Status Code = " & Response.StatusCode & ", Status Message = " & Response.StatusMessage &
-                        ", Status Severity = " & Response.StatusSeverity
-                    pOutReason = Msg
-                    myUpdateTransactioSuccess = False
-                    Throw New Exception("Error when saving custom field: " & pOutReason & " for Melvotor-IT Transaction number: " & pMyRALRIRENTransaction.RefNumber)
+                    ' Same success rule as the header: 0 or 530. The header status was already set to
+                    ' Success, and the throw changes it to Error.
+                    If Not (StatusCode = 0 OrElse StatusCode = 530) Then
+                        Msg = "Error occured.  Status Code = " & Response.StatusCode & ", Status Message = " & Response.StatusMessage &
+                            ", Status Severity = " & Response.StatusSeverity
+                        pOutReason = Msg
+                        myUpdateTransactioSuccess = False
+                        Throw New Exception("Error when saving custom field: " & pOutReason & " for Melvotor-IT Transaction number: " & pMyRALRIRENTransaction.RefNumber)
 
-                End If
+                    End If
+                Next
 
             End If
 
