@@ -87,7 +87,7 @@ Partial Module QBDAccess
                     ' A line without an item reference goes to the Else branch and becomes a
                     ' description-only line.
                     If Not MyLine.ItemRefListID Is Nothing AndAlso Not GetRALRIRENValue(MyLine.ItemRefListID).Trim = "" Then
-                        If MyLine.ItemType.ToLower.Trim = "group" Then
+                        If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "group" Then
                             ' Group lines get only the group reference here. Rate, tax code and
                             ' Other1/Other2 are set on plain lines only. Quantity, unit,
                             ' description and custom fields are set on both through pObject.
@@ -141,7 +141,7 @@ Partial Module QBDAccess
                         ' Applies only to company 202 and only to inventory items, and sets a
                         ' fixed site reference.
                         If pMyRALRIRENTransaction.CompanyID = 202 Then
-                            If MyLine.ItemType.ToLower.Trim = "inventory" Then
+                            If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "inventory" Then
                                 QBSetValFN(pObject.InventorySiteRef, "80000002-1632748412")
                             End If
                         End If
@@ -161,6 +161,7 @@ Partial Module QBDAccess
                         SalesTransactionLineCustomFieldsAddSub(pObject, pMyRALRIRENTransaction, MyLine, pmySTLCFStatusLO)
 
                     Else
+                        If pInvoiceLineAdd Is Nothing Then pInvoiceLineAdd = CallByName(ORInvoiceLineAdd2, pMyRALRIRENTransaction.TxnType & "LineAdd", CallType.Get)
                         pObject = pInvoiceLineAdd
                         If Not MyLine.Description Is Nothing AndAlso Not GetRALRIRENValue(MyLine.Description).Trim = "" Then
                             QBSetVal(pObject.Desc, GetRALRIRENValue(MyLine.Description), False, False, False, True)
