@@ -65,9 +65,11 @@ Public Class DownloadTests
     <Fact>
     Public Sub DownloadsSalesOrdersWithCustomFields()
         Using w As New SyncWorld("", "18,23")
+            w.Data.SalesOrderChanges(0).TermsRefListID = "8000000A-0000000001"
             Assert.True(w.Cycle())
             Dim orders As List(Of XElement) = Added(w, "RefNumber", "DL-SO-", "SalesOrderRet")
             Assert.Equal({"WEB-SO-1", "WEB-SO-2"}, CustomFields(orders, "Web Order"))
+            Assert.Equal({"Net 30"}, orders.Elements("TermsRef").Elements("FullName").Select(Function(e) e.Value))
             AssertReported(w, "SalesOrder", orders, "TxnID")
             UploadTests.AssertClosed(w, "GetSalesOrderChangesFromRALRIREN2QB", "")
         End Using

@@ -19,7 +19,7 @@ Namespace Interop.QBFC16
         ReadOnly Property RefNumber As IQBStringType
         ReadOnly Property ShipAddress As IAddress
         ReadOnly Property ShipDate As IQBDateType
-        ReadOnly Property TemplateRef As IQBBaseRef
+        ReadOnly Property TermsRef As IQBBaseRef
         ReadOnly Property TxnDate As IQBDateType
     End Interface
 

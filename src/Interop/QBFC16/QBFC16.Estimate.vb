@@ -17,7 +17,7 @@ Namespace Interop.QBFC16
         ReadOnly Property OREstimateLineAddList As IOREstimateLineAddList
         ReadOnly Property RefNumber As IQBStringType
         ReadOnly Property ShipAddress As IAddress
-        ReadOnly Property TemplateRef As IQBBaseRef
+        ReadOnly Property TermsRef As IQBBaseRef
         ReadOnly Property TxnDate As IQBDateType
     End Interface
 

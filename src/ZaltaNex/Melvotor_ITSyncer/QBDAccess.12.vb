@@ -114,10 +114,10 @@ Partial Module QBDAccess
             If pMyRALRIRENTransaction.Memo IsNot Nothing AndAlso GetRALRIRENValue(pMyRALRIRENTransaction.Memo).Trim() <> "" Then
                 QBSetVal(MyResponseDetail.Memo, GetRALRIRENValue(pMyRALRIRENTransaction.Memo), False, False, False, True)
             End If
-            ' The TermsRefListID value goes into TemplateRef. It is skipped for sales receipts.
+            ' Terms are skipped for sales receipts.
             If pMyRALRIRENTransaction.TxnType <> "SalesReceipt" Then
                 If pMyRALRIRENTransaction.TermsRefListID IsNot Nothing AndAlso GetRALRIRENValue(pMyRALRIRENTransaction.TermsRefListID).Trim() <> "" Then
-                    QBSetVal(MyResponseDetail.TemplateRef.ListID, GetRALRIRENValue(pMyRALRIRENTransaction.TermsRefListID), False, False, False, True)
+                    QBSetVal(MyResponseDetail.TermsRef.ListID, GetRALRIRENValue(pMyRALRIRENTransaction.TermsRefListID), False, False, False, True)
                 End If
             End If
             ' IsPending is not sent for estimates.

@@ -110,7 +110,7 @@ Partial Module QBDAccess
             End If
 
             If pMyRALRIRENOrder.TermsRefListID IsNot Nothing AndAlso GetRALRIRENValue(pMyRALRIRENOrder.TermsRefListID).Trim <> "" Then
-                QBSetVal(SOA.TemplateRef.ListID, GetRALRIRENValue(pMyRALRIRENOrder.TermsRefListID), False, False, False, True)
+                QBSetVal(SOA.TermsRef.ListID, GetRALRIRENValue(pMyRALRIRENOrder.TermsRefListID), False, False, False, True)
             End If
 
             If pMyRALRIRENOrder.Other IsNot Nothing AndAlso GetRALRIRENValue(pMyRALRIRENOrder.Other).Trim <> "" Then
@@ -235,29 +235,32 @@ Partial Module QBDAccess
                     Else
                         fnDebug("myExtResponse is nothing", 5, False, True, False, False, False, False, 3000000)
                     End If
+                    Throw
                 End Try
 
                 rsl = myExtResponse.ResponseList
 
-                Response = rsl.GetAt(0)
-                StatusCode = Response.StatusCode
-                StatusMessage = Response.StatusMessage
-                StatusSeverity = Response.StatusSeverity
+                For myExtIndex As Integer = 0 To rsl.Count - 1
+                    Response = rsl.GetAt(myExtIndex)
+                    StatusCode = Response.StatusCode
+                    StatusMessage = Response.StatusMessage
+                    StatusSeverity = Response.StatusSeverity
 
-                ' The status comes from the first custom-field response. A non-zero code other
-                ' than 530 throws, and the order status becomes Error even though the order itself
-                ' was saved.
-                If StatusCode <> 0 Then
-                    If StatusCode <> 530 Then
-                        Msg = "Error occured.  Status Code = " & Response.StatusCode & ", Status Message = " & Response.StatusMessage & ", Status Severity = " & Response.StatusSeverity
-                        pOutReason = Msg
-                        SalesOrderAddSub = False
+                    ' Every custom-field response is checked. A non-zero code other than 530
+                    ' throws, and the order status becomes Error even though the order itself was
+                    ' saved.
+                    If StatusCode <> 0 Then
+                        If StatusCode <> 530 Then
+                            Msg = "Error occured.  Status Code = " & Response.StatusCode & ", Status Message = " & Response.StatusMessage & ", Status Severity = " & Response.StatusSeverity
+                            pOutReason = Msg
+                            SalesOrderAddSub = False
 
-                        Dim strMSG As String = "Error when saving custom field: " & pOutReason & " for Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber
+                            Dim strMSG As String = "Error when saving custom field: " & pOutReason & " for Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber
 
-                        Throw New Exception(strMSG)
+                            Throw New Exception(strMSG)
+                        End If
                     End If
-                End If
+                Next
 
             End If ' Custom fields at the order level
 
@@ -349,7 +352,7 @@ Partial Module QBDAccess
                     If Line.ItemRefListID IsNot Nothing AndAlso GetRALRIRENValue(Line.ItemRefListID).Trim <> "" Then
                         ' Item type matching is case-insensitive and ignores surrounding spaces,
                         ' so " Group " is treated as a group line.
-                        If Line.ItemType.ToLower.Trim = "group" Then
+                        If Not Line.ItemType = Nothing AndAlso Line.ItemType.ToLower.Trim = "group" Then
                             SODGA = oSalesOrderLine.SalesOrderLineGroupAdd
                             QBSetVal(SODGA.ItemGroupRef.ListID, GetRALRIRENValue(Line.ItemRefListID), False, False, False, True)
                             xxx = SODGA
@@ -396,7 +399,7 @@ Partial Module QBDAccess
                         ' Only company 202 sets the inventory site, and only for lines whose
                         ' ItemType is inventory.
                         If pMyRALRIRENOrder.CompanyID = 202 Then
-                            If xxx.ItemType.ToLower.Trim = "inventory" Then
+                            If Not Line.ItemType = Nothing AndAlso Line.ItemType.ToLower.Trim = "inventory" Then
                                 QBSetValFN(xxx.InventorySiteRef, "80000002-1632748412")
                             End If
                         End If
