@@ -141,8 +141,8 @@ Namespace QBFC16
             Dim fileName = CStr(companyFile)
             If Not ConnectionOpen Then Throw New COMException("A connection has not been opened with QuickBooks.", &H80040401)
             If Company IsNot Nothing Then Throw New COMException("A session has already begun.", &H80040404)
-            If String.IsNullOrEmpty(fileName) Then Throw New COMException("No QuickBooks company data file is open: the company file must be named.", &H80040408)
-            If Not File.Exists(fileName) Then Throw New COMException("Could not find the QuickBooks company data file """ & fileName & """.", &H80040408)
+            If String.IsNullOrEmpty(fileName) Then Throw New COMException("No QuickBooks company data file is open: the company file must be named.", &H80040403)
+            If Not File.Exists(fileName) Then Throw New COMException("Could not find the QuickBooks company data file """ & fileName & """.", &H80040403)
             Company = New QBCompany(Path.GetFullPath(fileName))
         End Sub
 

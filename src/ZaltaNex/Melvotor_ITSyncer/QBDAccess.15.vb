@@ -33,6 +33,7 @@ Partial Module QBDAccess
         strDebugMessage = ""
         QBOpen("", "", True, False, False, True, False, "")
         Dim needToRetryIfInvoice As Boolean = False
+        Dim strInitialReason As String = ""
         While True
             Dim PaymentForWhat As String
             ' This is a case-insensitive substring test. Any memo containing "order", for example
@@ -119,7 +120,7 @@ Partial Module QBDAccess
                 ' becomes "Success" below, but this message tells the user to check how the
                 ' payment was applied.
                 If pMyPaymentStatus.StatusFromQB = "Error" Then
-                    pMyPaymentStatus.MessageFromQB = "Payment saved, but we did receive an error.  Make sure payment was applied correctly. Initial error when saving Payment: " & pOutReason & " Melvotor-IT Payment number: " & pMyRALRIRENPayment.RefNumber
+                    pMyPaymentStatus.MessageFromQB = "Payment saved, but we did receive an error.  Make sure payment was applied correctly. Initial error when saving Payment: " & strInitialReason & " Melvotor-IT Payment number: " & pMyRALRIRENPayment.RefNumber
                 End If
                 pMyPaymentStatus.QBID = QBGetStringVal(myPaymentRet.TxnID, 0)
                 pMyPaymentStatus.StatusFromQB = "Success"
@@ -133,6 +134,7 @@ Partial Module QBDAccess
                     ' Resetting these keeps a failed first pass from showing in the return value
                     ' or reason when the retry succeeds.
                     pReturn = True
+                    strInitialReason = pOutReason
                     pOutReason = ""
                     Continue While
                 End If
@@ -292,17 +294,17 @@ Partial Module QBDAccess
                 QBSessionManager.BeginSession(pCompFile, pOpenMode)
                 SessionStarted = True
             Catch ex As Exception
-                ' These tests read the module-level Msg, not this exception, so they match
-                ' whatever error text was last stored there. The restart follows the third and
-                ' final failure, so this call makes no attempt after it.
+                ' These tests read the error number and message of this exception. The restart
+                ' follows the third and final failure, so this call makes no attempt after it.
                 If intRetries = 2 Then
-                    If Msg.Contains("2147220463") Then
-                        strDebugMessage = "BeginTheSession - retries = 2,going to Restart RALRIREN.  Error: " & Msg
+                    Dim strErrText As String = Err.Number.ToString & " " & ex.Message
+                    If strErrText.Contains("2147220463") Then
+                        strDebugMessage = "BeginTheSession - retries = 2,going to Restart RALRIREN.  Error: " & strErrText
                         fnDebug(strDebugMessage, 2, False, True, False, False, False, False, 3000000)
                         MelvotorITSync.RestartRALRIRENClient()
                     End If
-                    If Msg.Contains("2147220472") Then
-                        strDebugMessage = "BeginTheSession - retries = 2,going to Restart RALRIREN.  Error: " & Msg
+                    If strErrText.Contains("2147220472") Then
+                        strDebugMessage = "BeginTheSession - retries = 2,going to Restart RALRIREN.  Error: " & strErrText
                         fnDebug(strDebugMessage, 2, False, True, False, False, False, False, 3000000)
                         MelvotorITSync.RestartRALRIRENClient()
                     End If
@@ -316,7 +318,7 @@ Partial Module QBDAccess
                         QBSessionManager.EndSession()
                         SessionStarted = False
                     Catch ex2 As Exception
-                        strDebugMessage = "BeginTheSession - retries = 1, trying to end the session but got an error - error: " & ex.InnerException.Message
+                        strDebugMessage = "BeginTheSession - retries = 1, trying to end the session but got an error - error: " & ex2.Message
                         fnDebug(strDebugMessage, 5, False, True, False, False, False, False, 3000000)
                     End Try
                 End If
