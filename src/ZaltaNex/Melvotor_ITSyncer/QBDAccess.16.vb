@@ -149,7 +149,7 @@ Partial Module QBDAccess
                             DefaultTaxableSalesTaxCode = PreferencesRet.SalesTaxPreferences.DefaultTaxableSalesTaxCodeRef.FullName.GetValue
                             ' HowPaySalesTax is not cleared beforehand, so a failed read keeps the
                             ' previous value.
-                            HowPaySalesTax = CType(PreferencesRet.SalesTaxPreferences.Type.GetValue, ENPaySalesTax)
+                            HowPaySalesTax = CType(PreferencesRet.SalesTaxPreferences.PaySalesTax.GetValue, ENPaySalesTax)
                             On Error GoTo ErrExit       'Return the error level
                             WhereAt = "GQBref, done"
                         End If
