@@ -57,6 +57,7 @@ Redo:
                 On Error Resume Next
                 Ln = pObj.GetMaxLengthByEdition(qev)
                 If Not Ln > 0 Then
+                    Err.Clear()
                     Ln = pObj.GetMaxLength
                     Ern = Err.Number
                     Erd = Err.Description
@@ -140,6 +141,7 @@ Err1:
         Ern = Err.Number
         Erd = Err.Description
         If Ern <> 0 Then
+            Err.Clear()
             Ln = pObj.GetMaxLength
             Ern = Err.Number
             Erd = Err.Description
