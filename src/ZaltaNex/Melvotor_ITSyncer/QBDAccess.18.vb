@@ -46,8 +46,8 @@ Partial Module QBDAccess
         ' SalesRepCollection.
         If pListID = "" AndAlso pName = "" Then
             CollectionClear(SalesRepCollection)
-
-        ElseIf pListID <> "" Then
+        End If
+        If pListID <> "" Then
             Emp.ORListQuery.ListIDList.Add(pListID)
         ElseIf pName <> "" Then
             Call QBAddVal(Emp.ORListQuery.FullNameList, pName, False)
@@ -117,7 +117,7 @@ Partial Module QBDAccess
                 End If
             End If
         Next
-        If Not SalesRepCollection Is Nothing AndAlso SalesRepCollection.Count > 0 Then
+        If SalesRepQuerySub AndAlso Not SalesRepCollection Is Nothing AndAlso SalesRepCollection.Count > 0 Then
             If Not PopulateRALRIRENSalesRepData(SalesRepCollection, pSalesRepFromQBLO, pOutReason) Then
                 ' The failure is logged unless the reason is exactly one space.
                 If pOutReason <> " " Then
@@ -433,7 +433,7 @@ DoPostAgain:
             ' TKNDoCnt is not reset, so each Yes gives exactly one more attempt.
             If pOutReason.Contains("Status: Code = 3175") Then
                 'Probably have no control over the record
-                Msg = "QB Message: " & Ern & " " & Erd
+                Msg = "QB Message: " & pOutReason
                 Call DoErrorsNoReturnCancelStop(Msg, ErrorC, "Hit YES to retry, No to Continue, Cancel to ABORT import", 3, -5, False, False, True, 1, False, Nothing)
                 If RetB = 6 Then
                     GoTo DoPostAgain
