@@ -258,6 +258,7 @@ L2:
 
             Catch ex As Exception
                 pOutReason = "Populate RALRIREN Terms MelvotorIt Terms Err=" & RetB & " " & pOutReason
+                RetB = False
                 Try
                     pOutReason &= ".   Message: " & ex.Message
                     pOutReason &= ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
@@ -346,6 +347,7 @@ DoneSalesRepObj:
 
             Catch ex As Exception
                 pOutReason = "Populate RALRIREN SalesRep MelvotorIt SalesRep Err=" & RetB & " " & pOutReason
+                RetB = False
                 Try
                     pOutReason &= ".   Message: " & ex.Message
                     pOutReason &= ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
@@ -424,6 +426,7 @@ DoneSalesRepObj:
 
             Catch ex As Exception
                 pOutReason = "Populate RALRIREN ShipMethod MelvotorIt ShipMethod Err=" & RetB & " " & pOutReason
+                RetB = False
                 Try
                     pOutReason &= ".   Message: " & ex.Message
                     pOutReason &= ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
@@ -524,6 +527,7 @@ DoneSalesRepObj:
 
             Catch ex As Exception
                 pOutReason = "Populate RALRIREN JobType MelvotorIt JobType Err=" & RetB & " " & pOutReason
+                RetB = False
                 Try
                     pOutReason &= ".   Message: " & ex.Message
                     pOutReason &= ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
