@@ -196,7 +196,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             ' Status 530 is let through like 0. Any other positive code goes to the error handler.
             If StatusCode > 1 And StatusCode <> 530 Then
                 pOutReason = StatusCode & " " & StatusCode
-                GoTo Err_Hand
+                Err.Raise(StatusCode, "SalesReceiptQuerySub", StatusMessage)
             End If
             If bIteratorInUse = True Then
                 ' The caller must pass this ID back on the next call to get the next page.
