@@ -67,6 +67,7 @@ Partial Module QBDAccess
             If functionReturnValue = False Then pOutReason = "Populating RALRIREN CustomerType info from QB data failed " + tmpstring
         Catch ex As Exception
             pOutReason = "Populate RALRIREN CustomerType MelvotorIt CustomerType Err=" & functionReturnValue & " " & pOutReason
+            functionReturnValue = False
             Try
                 pOutReason = pOutReason & ".   Message: " & ex.Message
                 pOutReason = pOutReason + ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
@@ -201,6 +202,7 @@ Partial Module QBDAccess
             If functionReturnValue = False Then pOutReason = "Populating RALRIREN UOM info from QB data failed " + tmpstring
         Catch ex As Exception
             pOutReason = "Populate RALRIREN UOM MelvotorIt UOM Err=" & functionReturnValue & " " & pOutReason
+            functionReturnValue = False
             Try
                 pOutReason = pOutReason & ".   Message: " & ex.Message
                 pOutReason = pOutReason + ".  InnerException: " & If(ex.InnerException Is Nothing, "n/a", ex.InnerException.ToString)
