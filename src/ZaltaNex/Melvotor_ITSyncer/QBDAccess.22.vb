@@ -165,8 +165,8 @@ Partial Module QBDAccess
             Dim mySaveReason As String = "Not assigned yet. "
             ' Each item site has its own Try, so one bad record is logged and skipped rather than
             ' ending the sync. A skipped record also skips the "success" marker and the cancel
-            ' check for that pass. The result depends only on the last record: if it fails the
-            ' call returns False, even when earlier ones worked.
+            ' check for that pass. If any record is skipped, the call returns False, even when
+            ' the others worked.
             For i As Integer = 0 To pItemSiteRetList.Count - 1
                 Try
                     Dim myItemSiteRet As Interop.QBFC16.IItemSitesRet = pItemSiteRetList.GetAt(i)
@@ -258,6 +258,7 @@ Partial Module QBDAccess
                     fnDebug("Populate ItemSites Error during 'For i = 0 To pItemSiteRetList.Count - 1' Loop: " & mySaveReason & pOutReason, 5, False, True, False, False, False, False, 3000000)
                     ' Continue For skips the cancel check for this pass, so a cancel is noticed
                     ' only after a record that reads cleanly.
+                    Success = False
                     Continue For
                 End Try
 
@@ -270,7 +271,7 @@ Partial Module QBDAccess
                     Success = False : RetB = 2 : pOutReason = "Populate ItemSites: User canceled sync" : Return Success
             Next i
 
-            Success = (pOutReason.ToLower = "success")
+            Success = Success AndAlso (pOutReason.ToLower = "success")
             pOutReason = ""
             If Not Success Then pOutReason = "Populating RALRIREN ItemSite info from QB data failed " & Messg
 
