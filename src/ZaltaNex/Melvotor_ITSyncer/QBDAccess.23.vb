@@ -182,7 +182,9 @@ Partial Module QBDAccess
 
                             End If
                             E = " Invoice IsPending"
-                            mSalesTransactionHeaderFromQB.IsPending = Convert.ToBoolean(mInvoiceRet.IsPending.GetValue)
+                            If mInvoiceRet.IsPending IsNot Nothing Then
+                                mSalesTransactionHeaderFromQB.IsPending = Convert.ToBoolean(mInvoiceRet.IsPending.GetValue)
+                            End If
 
                             E = " Invoice ShipMethodRef"
                             If mInvoiceRet.ShipMethodRef Is Nothing Then
