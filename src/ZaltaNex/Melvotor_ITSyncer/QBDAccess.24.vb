@@ -154,9 +154,8 @@ Partial Module QBDAccess
                         mySalesTransactionHeaderFromQB.TermsRefListID = ""
 
                         strErrStep = " SalesReceipt IsPending"
-                        ' IsPending is read without a Nothing check. If it is absent, the
-                        ' exception is reported below as a type-specific header failure.
-                        mySalesTransactionHeaderFromQB.IsPending = Convert.ToBoolean(rs.IsPending.GetValue)
+                        ' IsPending is False when the receipt does not carry it.
+                        mySalesTransactionHeaderFromQB.IsPending = If(rs.IsPending Is Nothing, False, Convert.ToBoolean(rs.IsPending.GetValue))
 
                         strErrStep = " SalesReceipt ShipMethodRef"
                         If rs.ShipMethodRef Is Nothing Then
@@ -677,6 +676,7 @@ Partial Module QBDAccess
             End If
 
         Catch ex As Exception
+            bSuccessful = False
             ' Wraps whatever text the failing section accumulated. This path always returns False.
             pOutReason = "Populate RALRIREN SalesReceipt Info Err=" & bSuccessful & " " & pOutReason
             Try
