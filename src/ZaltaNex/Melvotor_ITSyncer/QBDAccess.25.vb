@@ -296,9 +296,9 @@ Partial Module QBDAccess
                         End If
 
                         ' Linked transactions are collected only when pGetLinked is set and the
-                        ' list has entries. Any text that call leaves in pOutReason is replaced by
-                        ' "success" once the estimate completes.
-                        If (pGetLinked AndAlso Not myEstimateRet.LinkedTxnList Is Nothing AndAlso myEstimateRet.LinkedTxnList.Count > 0) Then PopulateRALRIRENLinkedTransactionData(pTranType, myEstimateRet.LinkedTxnList, pSalesTransactionLinkedTransactionFromQBLO, mySalesTransactionHeaderFromQB.CreatedDT, mySalesTransactionHeaderFromQB.ModifiedDT, mySalesTransactionHeaderFromQB.CustomerListID, mySalesTransactionHeaderFromQB.TxnID, mySalesTransactionHeaderFromQB.TxnDate.Value, mySalesTransactionHeaderFromQB.RefNumber, mySalesTransactionHeaderFromQB.TxnNumber, pOutReason)
+                        ' list has entries. If that call fails, the run ends with its text in
+                        ' pOutReason.
+                        If (pGetLinked AndAlso Not myEstimateRet.LinkedTxnList Is Nothing AndAlso myEstimateRet.LinkedTxnList.Count > 0) AndAlso Not CBool(PopulateRALRIRENLinkedTransactionData(pTranType, myEstimateRet.LinkedTxnList, pSalesTransactionLinkedTransactionFromQBLO, mySalesTransactionHeaderFromQB.CreatedDT, mySalesTransactionHeaderFromQB.ModifiedDT, mySalesTransactionHeaderFromQB.CustomerListID, mySalesTransactionHeaderFromQB.TxnID, mySalesTransactionHeaderFromQB.TxnDate.Value, mySalesTransactionHeaderFromQB.RefNumber, mySalesTransactionHeaderFromQB.TxnNumber, pOutReason)) Then Throw New Exception(pOutReason)
 
                         ' jj numbers the top-level lines of this estimate and ll numbers the items
                         ' inside one group. A group's header, items and footer all share the
