@@ -170,7 +170,11 @@ Partial Module QBDAccess
                     End If
 
                     sLoc = " CreditMemo IsPending"
-                    mySalesTransactionHeaderFromQB.IsPending = Convert.ToBoolean(QBCreditMemoWrapper.IsPending.GetValue)
+                    If QBCreditMemoWrapper.IsPending Is Nothing Then
+                        mySalesTransactionHeaderFromQB.IsPending = False
+                    Else
+                        mySalesTransactionHeaderFromQB.IsPending = Convert.ToBoolean(QBCreditMemoWrapper.IsPending.GetValue)
+                    End If
 
                     sLoc = " CreditMemo ShipMethodRef"
                     If QBCreditMemoWrapper.ShipMethodRef Is Nothing Then
