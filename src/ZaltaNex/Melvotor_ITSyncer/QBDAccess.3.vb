@@ -125,7 +125,7 @@ Partial Module QBDAccess
                                 bkilBlankTime = True
                             End If
                         End If
-                        If bkilBlankTime Then
+                        If pFromModTime <> "" Then
                             If pFromModTime <> "" Then
                                 s = Trim(pFromModDate & " " & pFromModTime)
                                 If IsDate(s) Then
@@ -234,8 +234,8 @@ Partial Module QBDAccess
             EstimateQuerySub = True
             pOutInIteratorRemaining = 0
         ElseIf StatusCode > 1 And StatusCode <> 530 Then
-            pOutReason = StatusCode & " " & StatusCode
-            GoTo ErrHandler
+            pOutReason = StatusCode & " " & StatusMessage
+            Err.Raise(StatusCode, "EstimateQuerySub", pOutReason)
         Else
             If bIterate Then
                 pOutInIteratorID = Response.iteratorID
@@ -267,8 +267,8 @@ Complete_Estimate_Query_Sub_Exit:
 
         Exit Function
 ErrHandler:
-        ' Reached both by runtime errors and by the status jump. In the jump case Err.Number may
-        ' be 0, and pOutReason is overwritten below.
+        ' Reached by runtime errors, including the one raised for a failing status, and
+        ' pOutReason is overwritten below.
         Ern = Err.Number
         Erd = Err.Description
         Msg = "Estimate Query Sub Err=" & Ern & " " & Erd
