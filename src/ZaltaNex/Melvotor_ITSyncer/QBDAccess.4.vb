@@ -221,10 +221,10 @@ Partial Module QBDAccess
                 pOutInIteratorRemaining = 0
             Else
                 ' Status 0 and 530 go on to read Detail, and any other non-zero status goes to the
-                ' error handler.
+                ' exit with its status message.
                 If RetCode > 1 And Not RetCode = 530 Then   '530 = orphaned account in Detail
-                    pOutReason = RetCode & " " & RetCode
-                    GoTo ErrorTrap
+                    pOutReason = RetCode & " " & RetMsg
+                    GoTo doneObjSub
                 End If
                 If pUseIterator = True Then
                     ' The caller must pass these back unchanged to fetch the next batch of up to
@@ -463,8 +463,8 @@ ErrorTrap:
             Else
                 ' Statuses other than 0, 1 and 530 are handled as errors.
                 If RetCode > 1 And Not RetCode = 530 Then   '530 = orphaned account in Detail
-                    pOutReason = RetCode & " " & RetCode
-                    GoTo ErrorTrap
+                    pOutReason = RetCode & " " & RetMsg
+                    GoTo doneObjSub
                 End If
                 If pUseIterator = True Then
                     ' These must be passed back unchanged on the next call to continue the batch.
