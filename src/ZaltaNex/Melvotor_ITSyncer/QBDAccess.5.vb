@@ -172,8 +172,8 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                     pOutInIteratorRemaining = 0
                 Else
                     If iStatusCode > 1 And Not (iStatusCode = 530) Then
-                        pOutReason = iStatusCode & " " & iStatusCode
-                        GoTo L3
+                        pOutReason = iStatusCode & " " & sStatusMessage
+                        GoTo L1
                     End If
                     If bUseIterator Then
                         pOutInIteratorID = Response.iteratorID
@@ -278,12 +278,12 @@ L3:
                 If pListID <> "" Then
                     QBAddVal(termsQuery.ORListQuery.ListIDList, pListID, False)
                 ElseIf pName <> "" Then
-                    QBAddVal(CObj(termsQuery.ORListQuery).ORListQuery.FullNameList, pName, False)
+                    QBAddVal(termsQuery.ORListQuery.FullNameList, pName, False)
                 Else
                     termsQuery.ORListQuery.ListFilter.ActiveStatus.SetValue(pActive)
                 End If
             ElseIf pName <> "" Then
-                QBAddVal(CObj(termsQuery.ORListQuery).ORListQuery.FullNameList, pName, False)
+                QBAddVal(termsQuery.ORListQuery.FullNameList, pName, False)
             Else
                 termsQuery.ORListQuery.ListFilter.ActiveStatus.SetValue(pActive)
                 ' An omitted Date parameter equals Date.MinValue, so that value means no bound on
@@ -314,8 +314,8 @@ L3:
                 pOutInIteratorRemaining = 0
             Else
                 If iStatusCode > 1 And Not (iStatusCode = 530) Then
-                    pOutReason = iStatusCode & " " & iStatusCode
-                    GoTo L3
+                    pOutReason = iStatusCode & " " & sStatusMessage
+                    GoTo L1
                 End If
                 respList = responseSet.ResponseList
                 termsRetList = Nothing
@@ -378,13 +378,13 @@ L3:
             If Common.Ern = qbErrNotInVer Then
                 Resume Next
             End If
-            If RequestMsgSet IsNot Nothing Then
-                Common.fnDebug(RequestMsgSet.ToXMLString(), 5, False, True, False, False, False, False, 3000000)
+            If requestSet IsNot Nothing Then
+                Common.fnDebug(requestSet.ToXMLString(), 5, False, True, False, False, False, False, 3000000)
             Else
                 Common.fnDebug("RequestMsgSet is nothing ", 5, False, True, False, False, False, False, 3000000)
             End If
-            If ResponseMsgSet IsNot Nothing Then
-                Common.fnDebug(ResponseMsgSet.ToXMLString(), 5, False, True, False, False, False, False, 3000000)
+            If responseSet IsNot Nothing Then
+                Common.fnDebug(responseSet.ToXMLString(), 5, False, True, False, False, False, False, 3000000)
             Else
                 Common.fnDebug("ResponseMsgSet is nothing", 5, False, True, False, False, False, False, 3000000)
             End If
