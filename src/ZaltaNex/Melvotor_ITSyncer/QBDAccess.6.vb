@@ -131,7 +131,9 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             CustomerQuery = RequestMsgSet.AppendCustomerQueryRq()
 
             '################################################################################################
-            CustomerQuery.ORCustomerListQuery.CustomerListFilter.ActiveStatus.SetValue(pActive)
+            If Len(pListID) = 0 AndAlso (Len(pName) = 0 OrElse Len(pMatchCriterion) > 0) Then
+                CustomerQuery.ORCustomerListQuery.CustomerListFilter.ActiveStatus.SetValue(pActive)
+            End If
             ' Filter precedence is ListID, then name, then modification dates, then active status
             ' alone.
             If Len(pListID) > 0 Then
@@ -240,7 +242,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                 pOutInIteratorRemaining = 0
             ElseIf StatusCode > 1 And StatusCode <> 530 Then
 
-                pOutReason = StatusCode & " " & StatusCode
+                pOutReason = StatusCode & " " & StatusMessage
 
                 GoTo Err_Renamed
 
@@ -301,10 +303,11 @@ Err_Renamed:
                 fnDebug("ResponseMsgSet is nothing")
             End If
 
-            pOutReason = Msg
+            If Ern <> 0 Then pOutReason = Msg
 
             Msg = "Unable to complete Customer Query " & NL & Msg
 
+            If Ern = 0 Then GoTo endsub
             Resume endsub
 
 
