@@ -218,10 +218,10 @@ Partial Module QBDAccess
 
             Case Else
                 ' Status 0, and 530 as a tolerated timeout, fall through as success. Every other
-                ' positive code goes to DisplayError.
+                ' positive code returns False with the code and message in pOutReason.
                 If ResValCode > 1 And ResValCode <> 530 Then ' ignore 530 tolerance timeout message
-                    pOutReason = ResValCode & " " & ResValCode
-                    GoTo DisplayError
+                    pOutReason = ResValCode & " " & ResValMsg
+                    GoTo ProgExit
                 End If
 
                 ' No problems found
@@ -430,10 +430,10 @@ CreateRq:
                 pOutInIteratorRemaining = 0
 
             Case Else
-                ' Status 0 and 530 count as success. Any other positive code goes to DisplayError.
+                ' Status 0 and 530 count as success. Any other positive code returns False with the code and message.
                 If ResValCode > 1 And ResValCode <> 530 Then ' ignore 530 tolerance timeout message
-                    pOutReason = ResValCode & " " & ResValCode
-                    GoTo DisplayError
+                    pOutReason = ResValCode & " " & ResValMsg
+                    GoTo ProgExit
                 End If
 
                 ' No problems found
