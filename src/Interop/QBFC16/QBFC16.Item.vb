@@ -66,7 +66,6 @@ Namespace Interop.QBFC16
 
         ReadOnly Property FromModifiedDate As IQBDateTimeType
         ReadOnly Property ORItemSitesFilter As IORItemSitesFilter
-        ReadOnly Property ORNameFilter As IORNameFilter
         ReadOnly Property ToModifiedDate As IQBDateTimeType
     End Interface
 

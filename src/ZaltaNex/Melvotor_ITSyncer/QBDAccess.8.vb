@@ -90,7 +90,7 @@ Partial Module QBDAccess
         ElseIf Len(pName) > 0 Then
             If Len(pMatchCriterion) > 0 Then
                 lItemSitesQuery.ORItemSitesQuery.ItemSitesFilter.ORItemSitesFilter.NameFilter.MatchCriterion.SetValue(pMatchCriterion)
-                lItemSitesQuery.ORItemSitesQuery.ItemSitesFilter.ORNameFilter.NameFilter.Name.SetValue(pName)
+                lItemSitesQuery.ORItemSitesQuery.ItemSitesFilter.ORItemSitesFilter.NameFilter.Name.SetValue(pName)
             Else
                 lItemSitesQuery.ORItemSitesQuery.FullNameList.Add(pName)
             End If
@@ -173,18 +173,20 @@ Partial Module QBDAccess
         lItemSiteRetList = Response.Detail
 
         ' Status 1 is treated as success with nothing more to read. Status 530 goes on like 0 and
-        ' its detail is processed. Any other code above 1 goes to the error handler.
+        ' its detail is processed. Any other code above 1 ends the query with its status as the reason.
         If lStatusCode = 1 Then
             Worked = True : pOutInIteratorRemaining = 0 : GoTo EXIT_ITEM
         ElseIf lStatusCode > 1 And lStatusCode <> 530 Then
-            pOutReason = lStatusCode & " " & lStatusCode
-            GoTo L3
+            pOutReason = lStatusCode & " " & lStatusMessage
+            GoTo EXIT_ITEM
         End If
         ' The iterator ID must be passed back unchanged on the next call to continue the same
         ' query.
         If bUseIterator Then
             pOutInIteratorID = Response.iteratorID
             pOutInIteratorRemaining = Response.iteratorRemainingCount
+        Else
+            pOutInIteratorRemaining = 0
         End If
         ' With no detail returned, Worked stays at its default of False.
         If lItemSiteRetList IsNot Nothing Then
@@ -296,8 +298,10 @@ L3:
         lRequestMsgSet.ClearRequests()
         lRequestMsgSet.Attributes.OnError = ENRqOnError.roeContinue
         lPriceLevelQuery = lRequestMsgSet.AppendPriceLevelQueryRq
-        ' The active-status filter is set before the branch on list ID, name or date.
-        lPriceLevelQuery.ORPriceLevelQuery.PriceLevelFilter.ActiveStatus.SetValue(pActive)
+        ' The active-status filter is set before the branch, except for a lookup by list ID or full name.
+        If Len(pListID) = 0 AndAlso (Len(pName) = 0 OrElse Len(pMatchCriterion) > 0) Then
+            lPriceLevelQuery.ORPriceLevelQuery.PriceLevelFilter.ActiveStatus.SetValue(pActive)
+        End If
         If Len(pListID) > 0 Then
             lPriceLevelQuery.ORPriceLevelQuery.ListIDList.Add(pListID)
         ElseIf Len(pName) > 0 Then
@@ -364,8 +368,9 @@ L3:
         If lStatusCode = 1 Then
             Worked = True : pOutInIteratorRemaining = 0 : GoTo EXIT_ITEM
         ElseIf lStatusCode > 1 And lStatusCode <> 530 Then
-            pOutReason = lStatusCode & " " & lStatusCode
-            GoTo L2
+            Worked = False
+            pOutReason = lStatusCode & " " & lStatusMessage
+            GoTo EXIT_ITEM
         End If
         ' The count is kept only for the exit log line.
         I = pPriceLevelRetList.Count
