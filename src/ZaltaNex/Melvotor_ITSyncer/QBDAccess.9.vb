@@ -123,7 +123,7 @@ Partial Module QBDAccess
         StatusMessage = Response.StatusMessage
         StatusSeverity = Response.StatusSeverity
         Msg = "ShipMethod Query Status: Code = " & StatusCode & ", Message = " & StatusMessage & ", Severity = " & StatusSeverity & vbCrLf
-        ' Preset to True. It becomes False only when populating the list fails.
+        ' Preset to True. It becomes False when the host reports an error or populating the list fails.
         ShipMethodQuerySub = True
         ' Enhanced Err handling - Reflects poss Test -  v1.1.0.8.1
         ShipMethodRetList = Response.Detail
@@ -137,7 +137,8 @@ Partial Module QBDAccess
             ' load whatever Detail holds.
             If StatusCode > 1 And StatusCode <> 530 Then        ' If StatusCode > 0 then an error occured and is reported in StatusMessage
                 pOutReason = StatusCode & " " & StatusMessage
-                GoTo ErrHandler1
+                ShipMethodQuerySub = False
+                Err.Raise(StatusCode, "ShipMethodQuerySub", StatusMessage)
             End If
             ' Detail can be Nothing even when the status is 0. The list then stays unchanged and
             ' the result stays True.
@@ -322,7 +323,8 @@ ErrHandler1:
             ' then takes the error path.
             If StatusCode > 1 And StatusCode <> 530 Then        ' If StatusCode > 0 then an error occured and is reported in StatusMessage
                 pOutReason = StatusCode & " " & StatusMessage
-                GoTo ErrHandler1
+                JobTypeQuerySub = False
+                Err.Raise(StatusCode, "JobTypeQuerySub", StatusMessage)
             End If
             If Not JobTypeRetList Is Nothing Then        ' This code execs when Status = 0
                 If Not PopulateRALRIRENJobTypeData(JobTypeRetList, pJobTypeFromQBLO, pOutReason) Then
@@ -499,7 +501,8 @@ ErrHandler1:
             ' then takes the error path.
             If StatusCode > 1 And StatusCode <> 530 Then        ' If StatusCode > 0 then an error occured and is reported in StatusMessage
                 pOutReason = StatusCode & " " & StatusMessage
-                GoTo ErrHandler1
+                CustomerTypeQuerySub = False
+                Err.Raise(StatusCode, "CustomerTypeQuerySub", StatusMessage)
             End If
             If Not CustomerTypeRetList Is Nothing Then        ' This code execs when Status = 0
                 If Not PopulateRALRIRENCustomerTypeData(CustomerTypeRetList, pCustomerTypeFromQBLO, pOutReason) Then
