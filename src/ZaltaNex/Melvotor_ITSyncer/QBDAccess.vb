@@ -728,8 +728,8 @@ Partial Module QBDAccess
                 ' Status 0 and warning 530 go on to read the data, and so do negative codes. Any
                 ' code above 1 other than 530 is treated as a failure.
                 If StatusCode > 1 And Not StatusCode = 530 Then
-                    pOutReason = StatusCode & " " & StatusCode
-                    GoTo L3
+                    pOutReason = StatusCode & " " & StatusMessage
+                    GoTo L1
                 End If
                 If bDoIterate Then
                     ' The iterator ID and remaining count are returned only when iterating. The
@@ -760,9 +760,8 @@ L1:
         Common.fnDebug("Invoice Query Sub exit " & CStr(InvoiceQuerySub) & " " & pOutReason & " count=" & Cnt, 5, False, True, False, False, False, False, 3000000)
         Exit Function
 L3:
-        ' L3 is reached by runtime errors and also by GoTo from the status check. In that second
-        ' case Err.Number is 0 and Err.Description is empty, and Msg and pOutReason are rebuilt
-        ' from those values.
+        ' L3 is reached by runtime errors, and Msg and pOutReason are rebuilt from Err.Number and
+        ' Err.Description.
         Common.Ern = Err.Number
         Common.Erd = Err.Description
         Msg = "Invoice Query Sub Err=" & Common.Ern & " " & Common.Erd
