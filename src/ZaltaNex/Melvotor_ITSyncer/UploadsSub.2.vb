@@ -21,6 +21,7 @@ Partial Module UploadsSub
             Call Application.DoEvents()
             If bStop = True Then
                 RetB = 2
+                DoUploadListsSub = False
                 Exit Function
             End If
 
@@ -823,7 +824,7 @@ Partial Module UploadsSub
                             End If
                         End If
                         SyncIDUploadAR(1) = 0
-                        FromModDateTimeQBDtAR(1) = Now.AddMinutes(-ListBackSeconds)
+                        FromModDateTimeQBDtAR(1) = Now.AddSeconds(-ListBackSeconds)
                         formMain.lblMsg.Text = "Doing Upload Items Sync Complete"
                         formMain.lblMsg.Refresh()
                         Call fnDebug(formMain.lblMsg.Text, 5, False, True, False, False, False, False, 3000000)

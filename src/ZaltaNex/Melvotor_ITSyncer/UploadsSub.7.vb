@@ -17,8 +17,8 @@ Partial Module UploadsSub
             ' RetB = 2 is set on every stop exit in this function.
             If MelvotorITSync.bStop = True Then
                 RetB = 2
-                ' Exit Function still runs the Finally below. The result stays True here, and the
-                ' stop is reported only through RetB.
+                ' Exit Function still runs the Finally below.
+                DoUploadTransactionsSub = False
                 Exit Function
             End If
 
