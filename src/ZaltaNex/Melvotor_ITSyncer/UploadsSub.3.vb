@@ -217,7 +217,10 @@ Partial Module UploadsSub
                 EMsgsgOut = client.UpdatePaymentTermsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mPaymentTermList, SyncIDUploadAR(7))
                 RecCount = RecCount + mPaymentTermList.Count
                 bRetBool = (EMsgsgOut.ToLower = "success")
-                If bRetBool = False Then pOutReason = "ERROR: Terms Upload failed " + EMsgsgOut
+                If bRetBool = False Then
+                    pOutReason = "ERROR: Terms Upload failed " + EMsgsgOut
+                    Exit Function
+                End If
             End If
             Application.DoEvents()
             If bStop = True Then
@@ -233,8 +236,8 @@ Partial Module UploadsSub
             bRetBool = True
 
         Catch ex As Exception
-            ' Unlike the deleted-list upload, bRetBool is not set here; it keeps the value it had
-            ' when the exception was thrown.
+            ' As in the deleted-list upload, bRetBool is set to False here.
+            bRetBool = False
             pOutReason = "Get Terms Err=" & Err.Number & " " & Err.Description
             Try
                 pOutReason = pOutReason + ".   Message: " + ex.Message
@@ -250,7 +253,8 @@ Partial Module UploadsSub
         Finally
             pOutReason = pOutReason + RecText
             ' Reached with a non-zero ID only when no earlier path reported a status, i.e. on
-            ' normal completion. It sends an empty status with the reason and record summary.
+            ' normal completion or a reply other than success. It sends an empty status with the
+            ' reason and record summary.
             If SyncIDUploadAR(7) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(7), "UpdatePaymentTermsFromQB2RALRIREN", gblSyncType, "", pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength, intSyncMessageMaxLength, pOutReason.Trim.Length)))
             SyncIDUploadAR(7) = 0
             ' Counts the terms fetched, not RecCount, so the logged count can be non-zero on a
@@ -323,7 +327,10 @@ Partial Module UploadsSub
                 ' Only a "success" reply in any letter case counts as success; a Nothing reply
                 ' throws and goes to Catch.
                 bRetBool = (EMsgsgOut.ToLower = "success")
-                If bRetBool = False Then pOutReason = "ERROR: SalesReps Upload failed " + EMsgsgOut
+                If bRetBool = False Then
+                    pOutReason = "ERROR: SalesReps Upload failed " + EMsgsgOut
+                    Exit Function
+                End If
             End If
 
             Application.DoEvents()
@@ -339,6 +346,7 @@ Partial Module UploadsSub
             bRetBool = True
 
         Catch ex As Exception
+            bRetBool = False
             pOutReason = "Get SalesReps Err=" & Err.Number & " " & Err.Description
             Try
                 pOutReason = pOutReason + ".   Message: " + ex.Message
@@ -408,7 +416,10 @@ Partial Module UploadsSub
                 ' The service reply must equal "success" ignoring case; any other text becomes the
                 ' error in pOutReason.
                 bRetBool = (EMsgsgOut.ToLower = "success")
-                If bRetBool = False Then pOutReason = "ERROR: ShipMethods Upload failed " + EMsgsgOut
+                If bRetBool = False Then
+                    pOutReason = "ERROR: ShipMethods Upload failed " + EMsgsgOut
+                    Exit Function
+                End If
             End If
 
             Application.DoEvents()
@@ -423,6 +434,7 @@ Partial Module UploadsSub
             RecText = RecText + "myShipMethods: " + RecCount.ToString.Trim
             bRetBool = True
         Catch exA As Exception
+            bRetBool = False
             pOutReason = "Do Upload Ship Methods Sub Err=" & Err.Number & " " & Err.Description
             Try
                 pOutReason = pOutReason + ".   Message: " + exA.Message
