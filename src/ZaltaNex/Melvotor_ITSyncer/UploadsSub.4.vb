@@ -75,6 +75,14 @@ Partial Module UploadsSub
                 DoUploadJobTypesSub = (strTmp.ToLower = "success")
                 If Not DoUploadJobTypesSub Then
                     pOutReason = "ERROR: JobTypes Upload failed " & strTmp
+                    If SyncIDUploadAR(6) > 0 Then
+                        client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(6), "UpdateJobTypesFromQB2RALRIREN",
+                                                gblSyncType, "Error",
+                                                pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength,
+                                                                                intSyncMessageMaxLength, pOutReason.Trim.Length)))
+                    End If
+                    SyncIDUploadAR(6) = 0
+                    Exit Function
                 End If
             End If
             ' Lets pending UI messages run, such as a cancel, before bStop is read. Cancel is
@@ -193,6 +201,14 @@ Partial Module UploadsSub
                 DoUploadCustomerTypesSub = (strTmp.ToLower = "success")
                 If Not DoUploadCustomerTypesSub Then
                     pOutReason = "ERROR: CustomerTypes Upload failed " & strTmp
+                    If SyncIDUploadAR(5) > 0 Then
+                        client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(5), "UpdateCustomerTypesFromQB2RALRIREN",
+                                                gblSyncType, "Error",
+                                                pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength,
+                                                                                intSyncMessageMaxLength, pOutReason.Trim.Length)))
+                    End If
+                    SyncIDUploadAR(5) = 0
+                    Exit Function
                 End If
             End If
             ' Pending UI messages are handled before bStop is tested, so a cancel takes effect
@@ -312,6 +328,14 @@ Partial Module UploadsSub
                 DoUploadUOMsSub = (strTmp.ToLower = "success")
                 If Not DoUploadUOMsSub Then
                     pOutReason = "ERROR: UOMs Upload failed " & strTmp
+                    If SyncIDUploadAR(10) > 0 Then
+                        client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(10), "UpdateUOMSetsFromQB2RALRIREN",
+                                                gblSyncType, "Error",
+                                                pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength,
+                                                                                intSyncMessageMaxLength, pOutReason.Trim.Length)))
+                    End If
+                    SyncIDUploadAR(10) = 0
+                    Exit Function
                 End If
             End If
             ' Pending UI messages run before bStop is read. A cancel here comes after the sets
