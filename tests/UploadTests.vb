@@ -195,7 +195,8 @@ Public Class UploadRuleTests
             w.Service = New CustomersService(w) With {.Reply = "database busy"}
             w.Cycle()
             Dim row As XElement = w.StatusRows("UpdateCustomersFromQB2RALRIREN").Single
-            Assert.Contains("ERROR: Customer Upload failed database busy", SyncWorld.Value(row, "SyncMessage"))
+            Assert.Equal("Error", SyncWorld.Value(row, "SyncStatus"))
+            Assert.Contains("Uploaded failed database busy", SyncWorld.Value(row, "SyncMessage"))
         End Using
     End Sub
 

@@ -69,6 +69,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             Dim sFromModDateE As String, sToModDateE As String, sFromCreateDateE As String, sToCreateDateE As String
             Dim bAllFieldsE As Boolean, iIterationMaxE As Integer, iIAddedE As Integer, bInactiveBothE As Boolean, bDoPrintE As Boolean
             Dim sDetailE As String, sInfoE As String
+            Dim bUploadFailed As Boolean = False
             WhereAt = "DoUploadCustomersSub"
             Try
                 MaxRecsLoops = 9999
@@ -163,6 +164,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                         bRet = (retS.ToLower = "success")
                         If Not bRet Then
                             pOutReason = "ERROR: Customer Upload failed " & retS
+                            bUploadFailed = True
                         End If
                         ' With 250 customers sent so far this reads "Doing Upload Customers Sync -
                         ' 250 uploaded so far".
@@ -190,7 +192,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                 ' pInfo is set only after the loop ends normally. On early exits and exceptions it
                 ' stays empty, so Finally appends nothing.
                 pInfo = pInfo & "Customers: " & iCustomerDetailCntr.ToString.Trim
-                bRet = True
+                bRet = Not bUploadFailed
                 If Not bRet Then
                     pOutReason = "Uploaded failed " & retS
                 End If
@@ -296,6 +298,7 @@ DoUploadCustomersSubExit:
             Dim sFromModDateE As String, sToModDateE As String, sFromCreateDateE As String, sToCreateDateE As String
             Dim bAllFieldsE As Boolean, iIterationMaxE As Integer, iIAddedE As Integer, bInactiveBothE As Boolean, bDoPrintE As Boolean
             Dim sDetailE As String, sInfoE As String
+            Dim bUploadFailed As Boolean = False
             WhereAt = "DoUploadItemsSub"
             Try
                 MaxRecsLoops = 9999
@@ -377,6 +380,7 @@ DoUploadCustomersSubExit:
                         bRet = (retS.ToLower = "success")
                         If Not bRet Then
                             pOutReason = "ERROR: Item Upload failed " & retS
+                            bUploadFailed = True
                         End If
                         formMain.lblMsg.Text = "Doing Upload Items Sync" & " - " & iItemDetailCntr.ToString.Trim & " uploaded so far"
                         formMain.lblMsg.Refresh()
@@ -399,7 +403,7 @@ DoUploadCustomersSubExit:
                 ' This is reached only after a normal run, so early exits add no count text to
                 ' pOutReason.
                 pInfo = pInfo & "Items: " & iItemDetailCntr.ToString.Trim
-                bRet = True
+                bRet = Not bUploadFailed
                 If Not bRet Then
                     pOutReason = "Uploaded failed " & retS
                 End If
@@ -472,6 +476,7 @@ DoUploadItemsSubExit:
             Dim iInventorySiteListCntr As Integer = 0
             Dim pInfo As String = ""
             Dim sSp As String
+            Dim bUploadFailed As Boolean = False
             WhereAt = "DoUploadInventorySitesSub"
             Try
                 tInventorySiteList = New List(Of ZaltaNex.RALRIREN.InventorySiteFromQB)
@@ -504,6 +509,7 @@ DoUploadItemsSubExit:
                     bRet = (retS.ToLower = "success")
                     If Not bRet Then
                         pOutReason = "ERROR: Inventory Sites Upload failed " & retS
+                        bUploadFailed = True
                     End If
                     formMain.lblMsg.Text = "Doing Upload Inventory Sites Sync" & " - " & iInventorySiteListCntr.ToString.Trim & " uploaded so far"
                     formMain.lblMsg.Refresh()
@@ -525,7 +531,7 @@ DoUploadItemsSubExit:
                 ' pInfo is set only when the function gets this far, so early exits append no
                 ' count.
                 pInfo = pInfo & "Inventory Sites: " & iInventorySiteListCntr.ToString.Trim
-                bRet = True
+                bRet = Not bUploadFailed
                 If Not bRet Then
                     pOutReason = "Uploaded failed " & retS
                 End If
@@ -616,6 +622,7 @@ DoUploadInventorySitesSubExit:
             Dim bNoSyncReqd As Boolean = False
             Dim pInfo As String = ""
             Dim sSp As String
+            Dim bUploadFailed As Boolean = False
             WhereAt = "DoUploadItemSitesSub"
             Try
                 MaxRecsLoops = 9999
@@ -652,6 +659,7 @@ DoUploadInventorySitesSubExit:
                         bRet = (retS.ToLower = "success")
                         If Not bRet Then
                             pOutReason = "ERROR: Item Sites Upload failed " & retS
+                            bUploadFailed = True
                         End If
                         formMain.lblMsg.Text = "Doing Upload Item Sites Sync" & " - " & ItemSiteListCntr.ToString.Trim & " uploaded so far"
                         formMain.lblMsg.Refresh()
@@ -673,7 +681,7 @@ DoUploadInventorySitesSubExit:
                 Loop
                 ' This is reached only after a normal run, so early exits append no count.
                 pInfo = pInfo & "Item Sites: " & ItemSiteListCntr.ToString.Trim
-                bRet = True
+                bRet = Not bUploadFailed
                 If Not bRet Then
                     pOutReason = "Uploaded failed " & retS
                 End If
