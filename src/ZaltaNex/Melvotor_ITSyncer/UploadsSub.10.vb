@@ -95,7 +95,7 @@ Partial Module UploadsSub
                         ' Any response other than "success", in any letter case, counts as
                         ' failure. The service's text goes into pOutReason.
                         lcReturn = (lcUpdateResponse.ToLower = "success")
-                        If Not lcReturn Then pOutReason = "ERROR: Sales Orders Upload failed " & lcUpdateResponse
+                        If Not lcReturn Then pOutReason = "ERROR: Sales Orders Upload failed " & lcUpdateResponse : Exit Do
                         formMain.lblMsg.Text = "Doing Upload Sales Orders Sync - " & lcNbrInBatch.ToString.Trim & " uploaded so far"
                         formMain.lblMsg.Refresh()
                         If booFullUploadSyncOfSpecificEntity Then
@@ -221,7 +221,7 @@ Partial Module UploadsSub
                                                             SyncIDUploadAR(15))
                         lcNbrInBatch += lcPurchaseOrderHeaderFromQB.Count
                         lcReturn = (lcUpdateResponse.ToLower = "success")
-                        If Not lcReturn Then pOutReason = "ERROR: Purchase Orders Upload failed " & lcUpdateResponse
+                        If Not lcReturn Then pOutReason = "ERROR: Purchase Orders Upload failed " & lcUpdateResponse : Exit Do
                         formMain.lblMsg.Text = "Doing Upload Purchase Orders Sync - " & lcNbrInBatch.ToString.Trim & " uploaded so far"
                         formMain.lblMsg.Refresh()
                         If booFullUploadSyncOfSpecificEntity Then

@@ -63,6 +63,7 @@ Partial Module UploadsSub
                     lRecCount += PriceLevelList.Count
                     ' The service reply is compared case-insensitively.
                     DoUploadPriceLevelsSub = (jRes.ToLower = "success")
+                    If Not DoUploadPriceLevelsSub Then Exit Do
                 Loop
                 If Not DoUploadPriceLevelsSub Then
                     pOutReason = "ERROR: Price Levels Upload failed " & jRes
@@ -88,7 +89,6 @@ Partial Module UploadsSub
 
             jHtmlF = jHtmlF & "Price Levels: " & lRecCount.ToString.Trim
 
-            DoUploadPriceLevelsSub = True
             If Not DoUploadPriceLevelsSub Then pOutReason = "Uploaded failed " & jRes
         Catch ex As Exception
             DoUploadPriceLevelsSub = False
