@@ -114,6 +114,7 @@ Partial Module UploadsSub
                         success = (strMsg.ToLower = "success")
                         If Not success Then
                             pOutReason = "ERROR: Invoices Upload failed " + strMsg
+                            GoTo GetOut
                         End If
                         '---------------Now Upload any Linked Transactions-1---------------
                         If Not LTList Is Nothing AndAlso LTList.Count > 0 Then
@@ -257,6 +258,7 @@ Partial Module UploadsSub
                         success = (strMsg.ToLower = "success")
                         If Not success Then
                             pOutReason = "ERROR: SalesReceipts Upload failed " + strMsg
+                            GoTo GetOut
                         End If
 
                         '---------------Now Upload any Linked Transactions-2---------------
@@ -378,6 +380,7 @@ Partial Module UploadsSub
                         success = (strMsg.ToLower = "success")
                         If Not success Then
                             pOutReason = "ERROR: CreditMemos Upload failed " + strMsg
+                            GoTo GetOut
                         End If
                         '---------------Now Upload any Linked Transactions-1---------------
                         If Not LTList Is Nothing AndAlso LTList.Count > 0 Then
@@ -496,6 +499,7 @@ Partial Module UploadsSub
                         success = (strMsg.ToLower = "success")
                         If Not success Then
                             pOutReason = "ERROR: Estimates Upload failed " + strMsg
+                            GoTo GetOut
                         End If
                         '---------------Now Upload any Linked Transactions-1---------------
                         If Not LTList Is Nothing AndAlso LTList.Count > 0 Then
