@@ -5,6 +5,7 @@ Partial Module UploadsSub
     Public Function DoUploadCycle(Optional ByRef pOutReason As String = "") As Boolean
         On Error GoTo ErrorHandler
         Dim RetVal As Boolean = True
+        Dim bUploadOk As Boolean = True
         Dim TempV As String
         pOutReason = ""
         TempV = "Starting upload cycle "
@@ -19,6 +20,7 @@ Partial Module UploadsSub
         If DoUploadAR(17) Then
             If Not DoUploadListsSub(pOutReason) Then
                 If bStop Then RetB = 2 : GoTo SkipAll
+                bUploadOk = False
             End If
         End If
 
@@ -27,10 +29,11 @@ Partial Module UploadsSub
             ' replaces the earlier one.
             If Not DoUploadTransactionsSub(pOutReason) Then
                 If bStop Then RetB = 2 : GoTo SkipAll
+                bUploadOk = False
             End If
         End If
 
-        RetVal = True
+        RetVal = bUploadOk
 
 
 SkipAll:
@@ -42,6 +45,9 @@ SkipAll:
             frmMain.lblMsg.Text = "User canceled syncing"
             formMain.Refresh()
 
+        ElseIf Not RetVal Then
+            formMain.lblMsg.Text = "Upload Syncs Failed " & pOutReason
+            formMain.lblMsg.Refresh()
         Else
             If intRegularSyncStartMinute = 99 Then
                 formMain.lblMsg.Text = "Upload Syncs Completed "
