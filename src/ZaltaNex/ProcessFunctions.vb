@@ -1,4 +1,5 @@
 Imports System.Runtime.InteropServices, Interop, System.Security.Principal
+Imports System.ComponentModel
 Namespace ZaltaNex
 Module ProcessFunctions
 #Region "Marshalling/pinvoke"
@@ -46,6 +47,10 @@ Module ProcessFunctions
     ' Retrieves the termination status of a process.
     <DllImport("kernel32.dll", SetLastError:=True)>
     Public Function GetExitCodeProcess(ByVal hProcess As IntPtr, ByRef lpExitCode As UInt32) As Boolean
+    End Function
+    ' Closes an open object handle.
+    <DllImport("kernel32.dll", SetLastError:=True)>
+    Private Function CloseHandle(ByVal hObject As IntPtr) As Boolean
     End Function
 
     ' The SID
@@ -146,35 +151,45 @@ Module ProcessFunctions
         Dim userSID As TOKEN_USER
         ' Zero means OpenProcess failed. That is the only failure reported as "<access denied>".
         If processHandle <> 0 Then
-            '# Read the process' primary access token embedded to our process handle.
-            OpenProcessToken(processHandle, &H8, ReturnedTokenHandle)
-            '# Read the length.
-            Dim tokenInfLen As Integer = 0
-            Dim success As Boolean
-            ' The first call passes no buffer, fails by design and writes the required size into
-            ' tokenInfLen, which sizes the allocation below.
-            success = GetTokenInformation(ReturnedTokenHandle, TOKEN_INFORMATION_CLASS.TokenUser, IntPtr.Zero, tokenInfLen, tokenInfLen)
-            '# Read the buffer.
-            Dim tokInf = Marshal.AllocHGlobal(tokenInfLen)
-            ' The second call fills the buffer. It begins with a TOKEN_USER whose SID pointer
-            ' refers into the same buffer.
-            success = GetTokenInformation(ReturnedTokenHandle, TOKEN_INFORMATION_CLASS.TokenUser, tokInf, tokenInfLen, tokenInfLen)
-            'Marshal the buffer. typeof(sid) = structure of type TOKEN_USER.
-            userSID = Marshal.PtrToStructure(tokInf, userSID.GetType())
-            '# Prepare to read the string representation.
-            Dim StringSid As String = "" : Dim TokenSidUsername As String = ""
-            '# Read the string representation. You can optionally read the domain name from this struct.
-            ConvertSidToStringSid(userSID.User.Sid, StringSid)
-            ' The SID goes through its string form to build a managed SecurityIdentifier.
-            Dim user As SecurityIdentifier = New SecurityIdentifier(StringSid)
-            ' Translate yields "DOMAIN\name" and throws IdentityNotMappedException when the SID
-            ' cannot be mapped to an account.
-            TokenSidUsername = user.Translate(GetType(NTAccount)).ToString
-            ' Keeps only the part after the backslash, e.g. "MYPC\Operator" becomes "Operator".
-            If TokenSidUsername.Contains("\") Then
-                TokenSidUsername = TokenSidUsername.Split("\")(1)
-            End If
-            Return TokenSidUsername
+            Try
+                '# Read the process' primary access token embedded to our process handle.
+                If Not OpenProcessToken(processHandle, &H8, ReturnedTokenHandle) Then Throw New Win32Exception(Marshal.GetLastWin32Error())
+                '# Read the length.
+                Dim tokenInfLen As Integer = 0
+                Dim success As Boolean
+                ' The first call passes no buffer, fails by design and writes the required size into
+                ' tokenInfLen, which sizes the allocation below.
+                success = GetTokenInformation(ReturnedTokenHandle, TOKEN_INFORMATION_CLASS.TokenUser, IntPtr.Zero, tokenInfLen, tokenInfLen)
+                '# Read the buffer.
+                Dim tokInf = Marshal.AllocHGlobal(tokenInfLen)
+                Try
+                    ' The second call fills the buffer. It begins with a TOKEN_USER whose SID pointer
+                    ' refers into the same buffer.
+                    success = GetTokenInformation(ReturnedTokenHandle, TOKEN_INFORMATION_CLASS.TokenUser, tokInf, tokenInfLen, tokenInfLen)
+                    If Not success Then Throw New Win32Exception(Marshal.GetLastWin32Error())
+                    'Marshal the buffer. typeof(sid) = structure of type TOKEN_USER.
+                    userSID = Marshal.PtrToStructure(tokInf, userSID.GetType())
+                    '# Prepare to read the string representation.
+                    Dim StringSid As String = "" : Dim TokenSidUsername As String = ""
+                    '# Read the string representation. You can optionally read the domain name from this struct.
+                    ConvertSidToStringSid(userSID.User.Sid, StringSid)
+                    ' The SID goes through its string form to build a managed SecurityIdentifier.
+                    Dim user As SecurityIdentifier = New SecurityIdentifier(StringSid)
+                    ' Translate yields "DOMAIN\name" and throws IdentityNotMappedException when the SID
+                    ' cannot be mapped to an account.
+                    TokenSidUsername = user.Translate(GetType(NTAccount)).ToString
+                    ' Keeps only the part after the backslash, e.g. "MYPC\Operator" becomes "Operator".
+                    If TokenSidUsername.Contains("\") Then
+                        TokenSidUsername = TokenSidUsername.Split("\")(1)
+                    End If
+                    Return TokenSidUsername
+                Finally
+                    Marshal.FreeHGlobal(tokInf)
+                End Try
+            Finally
+                If ReturnedTokenHandle <> 0 Then CloseHandle(New IntPtr(ReturnedTokenHandle))
+                CloseHandle(New IntPtr(processHandle))
+            End Try
         Else
             Return "<access denied>"
         End If
