@@ -62,12 +62,11 @@ Partial Module QBDAccess
             ' Nothing and an empty list are treated alike. The GoTo leaves the Try, so Finally
             ' still logs, and the call returns True because bGotOne starts True.
             If pInvoiceRetList Is Nothing OrElse pInvoiceRetList.Count < 1 Then
-                '18870 Get Invoiceonly 0 records
                 pOutReason = "no Invoices"
                 GoTo TidyUpAndExit
             End If
 
-            ' 17131 JKS put the guts of this inside of the loop so the last one updates the syncer datestamp not the first one
+            ' The guts of this are inside of the loop so the last one updates the syncer datestamp not the first one
             ' also don't let the datestamp advance for a voided invoice because those are never updated!!!!!
             For Counter As Integer = 0 To pInvoiceRetList.Count - 1
                 mInvoiceRet = pInvoiceRetList.GetAt(Counter)
@@ -368,8 +367,8 @@ Partial Module QBDAccess
                     ' row can be tied back to this invoice. TxnDate.Value relies on TxnDate having
                     ' been set in the first header block.
                     If pGetLinked = True Then
-                        ' 20638 Add Linked Transaction info to the Invoice data
-                        ' 17131 add in the header if appropriate
+                        ' Add Linked Transaction info to the Invoice data
+                        ' add in the header if appropriate
                         If mInvoiceRet.LinkedTxnList IsNot Nothing Then
                             If mInvoiceRet.LinkedTxnList.Count > 0 Then
                                 Call PopulateRALRIRENLinkedTransactionData(pTranType, mInvoiceRet.LinkedTxnList, pSalesTransactionLinkedTransactionFromQBLO, mSalesTransactionHeaderFromQB.CreatedDT, mSalesTransactionHeaderFromQB.ModifiedDT,
@@ -407,7 +406,7 @@ Partial Module QBDAccess
                             mSalesTransactionLineFromQB.InvoiceLineSeqNo = intLineNo
 
                             mSalesTransactionLineFromQB.TxnLineID = HttpUtility.HtmlDecode(QBGetStringVal(mInvoiceLineGroupRet.TxnLineID, 0).ToString.Replace("&quot;", """"))
-                            ' 16699 set values to add to the group footer so that we can base creating the footer on a non-empty list
+                            ' set values to add to the group footer so that we can base creating the footer on a non-empty list
                             Try
                                 ' CObj makes these calls late-bound, so a ret object without
                                 ' Other1 or Other2 fails at run time rather than at compile time.
@@ -536,7 +535,7 @@ Partial Module QBDAccess
                                     End If
                                 Next
                             End If
-                            ' 16699 add a group footer
+                            ' add a group footer
                             E = "create group footer"
                             ' A footer is added for every group, even one whose detail list is
                             ' Nothing. Its LineTotal is the group's TotalAmount; the group header

@@ -50,10 +50,8 @@ Partial Module QBDAccess
             Call QBOpen(QBDCompanyFile, "", True, False, True, True, False, "")
         End If
 
-        'Step1
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        ' Step 2
         If intLogVerbosity >= 3 Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
@@ -125,7 +123,6 @@ Partial Module QBDAccess
         Msg = "ShipMethod Query Status: Code = " & StatusCode & ", Message = " & StatusMessage & ", Severity = " & StatusSeverity & vbCrLf
         ' Preset to True. It becomes False when the host reports an error or populating the list fails.
         ShipMethodQuerySub = True
-        ' Enhanced Err handling - Reflects poss Test -  v1.1.0.8.1
         ShipMethodRetList = Response.Detail
         ' Status 1 is treated as success with nothing to load, and the list is left untouched.
         If StatusCode = 1 Then
@@ -243,10 +240,8 @@ ErrHandler1:
             Call QBOpen(QBDCompanyFile, "", True, False, True, True, False, "")
         End If
 
-        'Step1
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        ' Step 2
         If intLogVerbosity >= 3 Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
@@ -312,7 +307,6 @@ ErrHandler1:
         StatusSeverity = Response.StatusSeverity
         Msg = "JobType Query Status: Code = " & StatusCode & ", Message = " & StatusMessage & ", Severity = " & StatusSeverity & vbCrLf
         JobTypeQuerySub = True
-        ' Enhanced Err handling - Reflects poss Test -  v1.1.0.8.1
         JobTypeRetList = Response.Detail
         ' Status 1 means success with nothing to load.
         If StatusCode = 1 Then
@@ -421,10 +415,8 @@ ErrHandler1:
             Call QBOpen(QBDCompanyFile, "", True, False, True, True, False, "")
         End If
 
-        'Step1
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        ' Step 2
         If intLogVerbosity >= 3 Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
@@ -490,7 +482,6 @@ ErrHandler1:
         StatusSeverity = Response.StatusSeverity
         Msg = "CustomerType Query Status: Code = " & StatusCode & ", Message = " & StatusMessage & ", Severity = " & StatusSeverity & vbCrLf
         CustomerTypeQuerySub = True
-        ' Enhanced Err handling - Reflects poss Test -  v1.1.0.8.1
         CustomerTypeRetList = Response.Detail
         ' Status 1 means success with nothing to load.
         If StatusCode = 1 Then
