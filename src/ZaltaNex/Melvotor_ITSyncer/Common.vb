@@ -460,7 +460,7 @@ L1:
         Static FileCnt As Integer
         Static nBehind As Integer ' number of lines written to the current log file
         Static sSaveTheDebugFFN As String
-        Static CloseingInputStream As TextWriter
+        Static DebugStream As TextWriter
         Dim iPos As Integer = 0
         Dim S1 As String
         Dim S2 As String
@@ -509,9 +509,9 @@ L1:
         DebuggMayBeOpen = True
         If pMayBeOpened Then
             On Error Resume Next
-            If CloseingInputStream IsNot Nothing Then
-                CloseingInputStream.Close()
-                CloseingInputStream.Dispose()
+            If DebugStream IsNot Nothing Then
+                DebugStream.Close()
+                DebugStream.Dispose()
             End If
             On Error GoTo FnDebugErrChk
         End If
@@ -544,16 +544,16 @@ L1:
 
                 TheDebugFFN = RALRIRENCompanyDataPath & backSlash & TheDebugFN
                 ' Append mode: an existing file of the same name is extended, not replaced.
-                CloseingInputStream = New StreamWriter(TheDebugFFN, True)
+                DebugStream = New StreamWriter(TheDebugFFN, True)
 
-                CloseingInputStream.WriteLine(Today.Date & SP & TimeOfDay & SP & QBDAccess.Program & SP & My.Application.Info.AssemblyName & SP & My.Application.Info.DirectoryPath & T & "Testing=" & MyTesting & T & "PP=" & RALRIRENProgramPath)
+                DebugStream.WriteLine(Today.Date & SP & TimeOfDay & SP & QBDAccess.Program & SP & My.Application.Info.AssemblyName & SP & My.Application.Info.DirectoryPath & T & "Testing=" & MyTesting & T & "PP=" & RALRIRENProgramPath)
                 DebugOpenIO = True
             Else
                 If Not pOpen Then
                     On Error Resume Next
                 End If
 
-                CloseingInputStream = New StreamWriter(TheDebugFFN, True)
+                DebugStream = New StreamWriter(TheDebugFFN, True)
                 On Error GoTo FnDebugErrChk     'if the file is already open
                 DebugOpenIO = True
             End If
@@ -561,7 +561,7 @@ L1:
         ElseIf pOpen = True Then
             'Files don't get opened twice in a row
             On Error Resume Next
-            CloseingInputStream = New StreamWriter(TheDebugFFN, True)
+            DebugStream = New StreamWriter(TheDebugFFN, True)
             DebugOpenIO = True
         ElseIf pOpen = False Then
             iPos = iPos
@@ -571,14 +571,14 @@ L1:
 
         ' Text queued by a failed write is written ahead of the new line.
         If sBehind <> "" Then
-            CloseingInputStream.WriteLine(sBehind)
+            DebugStream.WriteLine(sBehind)
             sBehind = ""
             nBehind = nBehind + 1
         End If
 
         'wants to write the record to the debug log/file
         If pJustData Then
-            CloseingInputStream.WriteLine(pID)
+            DebugStream.WriteLine(pID)
             nBehind = nBehind + 1
 
         Else
@@ -590,40 +590,40 @@ L1:
             If pReset Then
                 S1 = S1 & "---DEBUGRESET---"
             End If
-            CloseingInputStream.WriteLine(TimeOfThisDebug & S1)
+            DebugStream.WriteLine(TimeOfThisDebug & S1)
             nBehind = nBehind + 1
 
         End If
         ' Put in a break line if previous line was more than a few seconds helping to chunk the log a bit
 
         If dTimeSinceLast > 25 AndAlso dTManyDebuggs > 0 Then
-            CloseingInputStream.WriteLine(">>>>>>>>>>>>>>>>>>>||||||||||<<<<<<<<<<<<<<<<<<<<<<<")
+            DebugStream.WriteLine(">>>>>>>>>>>>>>>>>>>||||||||||<<<<<<<<<<<<<<<<<<<<<<<")
             nBehind = nBehind + 1
         End If
 
         If pClose Then
             S3 = "Closing "
-            If CloseingInputStream IsNot Nothing Then
+            If DebugStream IsNot Nothing Then
                 ' AndAlso binds tighter than OrElse. A new file is started when more than
                 ' pMaxRecsPerFile lines have gone to this file and this call is not raw data, or
                 ' whenever pForceNewSuffix is set. The count is only checked on a closing call.
                 If nBehind > pMaxRecsPerFile AndAlso Not pJustData OrElse pForceNewSuffix Then
                     '///// TIME TO SWITCH FILES TO A LOG FILE WITH A HIGHER SUFFIX value/////
                     FileCnt += 1
-                    CloseingInputStream.WriteLine(Today & SP & TimeOfDay & SP & S2 & "- Switching Debug log to Suffix=" & FileCnt)
+                    DebugStream.WriteLine(Today & SP & TimeOfDay & SP & S2 & "- Switching Debug log to Suffix=" & FileCnt)
                     nBehind = 0
                     DebugOpenIO = False
                     TheDebugFN = ""
                     TheDebugFFN = ""
                 End If
-                CloseingInputStream.Flush()
-                CloseingInputStream.Dispose()
-                CloseingInputStream = Nothing
+                DebugStream.Flush()
+                DebugStream.Dispose()
+                DebugStream = Nothing
                 DebugOpenIO = False ' designed so that on next entry the next log file is opened on 1st Write or swap
             End If
         Else
             ' Each line is flushed while the writer stays open, so the log survives a crash.
-            CloseingInputStream.Flush()
+            DebugStream.Flush()
             iPos = iPos ' file is not closing so do nothing
         End If
 
@@ -662,7 +662,7 @@ FnDebugErrChk:
 
         ' if opening error because file is already open then note it in the debug file and go on
         If Ern = ErrFileAlreadyOpened OrElse Ern = 55 OrElse InStr(Erd, "File already open") > 0 Then
-            CloseingInputStream.WriteLine(Today & SP & TimeOfDay & SP & S2 & "-" & "**********Debug already opened*****************" & SP & WhereAt)
+            DebugStream.WriteLine(Today & SP & TimeOfDay & SP & S2 & "-" & "**********Debug already opened*****************" & SP & WhereAt)
 
             Resume Next
         End If

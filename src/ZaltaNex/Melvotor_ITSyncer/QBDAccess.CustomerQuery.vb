@@ -60,9 +60,9 @@ Namespace ZaltaNex.Melvotor_ITSyncer
 
             WhereAt = "CustomerQuerySub"
 
-            ' Errors go to Err_Renamed. qbErrNotInVer resumes at the following statement, and any
+            ' Errors go to ErrHandler. qbErrNotInVer resumes at the following statement, and any
             ' other error ends the call with pOutReason set.
-            On Error GoTo Err_Renamed
+            On Error GoTo ErrHandler
 
             Dim bMoreCusts As Boolean
             Dim CustomerRet As ICustomerRet
@@ -244,7 +244,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
 
                 pOutReason = StatusCode & " " & StatusMessage
 
-                GoTo Err_Renamed
+                GoTo ErrHandler
 
             Else ' have customers returned
                 If bMoreCusts Then
@@ -278,7 +278,7 @@ endsub:
             Return ReturnedComponent
 
 
-Err_Renamed:
+ErrHandler:
             Ern = Err.Number
             Erd = Err.Description
             Msg = "Customer Query Sub Err=" & Ern & " " & Erd

@@ -111,18 +111,18 @@ Partial Module QBDAccess
                 End If
             Else
                 If IsDate(pFromModDate) OrElse IsDate(pToModDate) Then
-                    Dim bkilBlankTime As Boolean
+                    Dim bDateOnly As Boolean
 
                     If IsDate(pFromModDate) Then
                         RightNow = CDate(pFromModDate)
-                        bkilBlankTime = False
+                        bDateOnly = False
                         ' The flag passed to SetValue is True only for a date with no "T" or space
                         ' and no separate time. For example, "yyyy-mm-dd" gives True, and
                         ' "yyyy-mm-ddThh:mm:ss" gives False.
                         If pFromModTime = "" Then
 
                             If Not (pFromModDate.Contains("T")) AndAlso Not (pFromModDate.Contains(" ")) Then
-                                bkilBlankTime = True
+                                bDateOnly = True
                             End If
                         End If
                         If pFromModTime <> "" Then
@@ -130,31 +130,31 @@ Partial Module QBDAccess
                                 s = Trim(pFromModDate & " " & pFromModTime)
                                 If IsDate(s) Then
                                     RightNow = CDate(s)
-                                    bkilBlankTime = False
+                                    bDateOnly = False
                                 End If
                             End If
                         End If
-                        EstimateQueryRq.ORTxnQuery.TxnFilter.ORDateRangeFilter.ModifiedDateRangeFilter.FromModifiedDate.SetValue(RightNow, bkilBlankTime)
+                        EstimateQueryRq.ORTxnQuery.TxnFilter.ORDateRangeFilter.ModifiedDateRangeFilter.FromModifiedDate.SetValue(RightNow, bDateOnly)
                     End If
 
                     If IsDate(pToModDate) Then
                         RightNow = CDate(pToModDate)
-                        bkilBlankTime = False
+                        bDateOnly = False
                         ' A separate time overrides the blank-time flag when the combined string
                         ' parses as a date.
                         If pToModTime = "" Then
                             If Not (pToModDate.Contains("T")) AndAlso Not (pToModDate.Contains(" ")) Then
-                                bkilBlankTime = True
+                                bDateOnly = True
                             End If
                         End If
                         If pToModTime <> "" Then
                             s = Trim(pToModDate & " " & pToModTime)
                             If IsDate(s) Then
                                 RightNow = CDate(s)
-                                bkilBlankTime = False
+                                bDateOnly = False
                             End If
                         End If
-                        EstimateQueryRq.ORTxnQuery.TxnFilter.ORDateRangeFilter.ModifiedDateRangeFilter.ToModifiedDate.SetValue(RightNow, bkilBlankTime)
+                        EstimateQueryRq.ORTxnQuery.TxnFilter.ORDateRangeFilter.ModifiedDateRangeFilter.ToModifiedDate.SetValue(RightNow, bDateOnly)
                     End If
                 Else
                     ' The transaction-date filter comes from MelvotorITSync.FromTxnDateTime. It

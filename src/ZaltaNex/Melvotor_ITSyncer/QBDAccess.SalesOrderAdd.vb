@@ -186,15 +186,15 @@ Partial Module QBDAccess
                 ' Each header field adds one entry to pMySOHCFStatusLO in Finally, even when
                 ' building it throws. The "Processed" text only means the request was built;
                 ' submission happens after the loop.
-                For Each Extremes In pMyRALRIRENOrder.HeaderCustomFields
+                For Each HeaderCustomField In pMyRALRIRENOrder.HeaderCustomFields
                     Try
                         myCustFieldStatus = ""
                         ' roeContinue lets the remaining custom-field requests run if an earlier
                         ' one in this set fails.
                         myExtReq.Attributes.OnError = ENRqOnError.roeContinue
                         Dim DataExtAdd As IDataExtAdd = myExtReq.AppendDataExtAddRq
-                        DataExtAdd.DataExtName.SetValue(Extremes.DataExtName)
-                        DataExtAdd.DataExtValue.SetValue(Extremes.DataExtValue)
+                        DataExtAdd.DataExtName.SetValue(HeaderCustomField.DataExtName)
+                        DataExtAdd.DataExtValue.SetValue(HeaderCustomField.DataExtValue)
                         ' OwnerID 0 addresses the QuickBooks custom fields rather than a private
                         ' data extension.
                         DataExtAdd.OwnerID.SetValue(0)
@@ -204,13 +204,13 @@ Partial Module QBDAccess
                         DataExtAdd = Nothing
                     Catch ex As Exception
                         SalesOrderAddSub = False
-                        fnDebug("Error adding custom field to sales order " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Custom field name: " & Extremes.DataExtName, 5, False, True, False, False, False, False, 3000000)
+                        fnDebug("Error adding custom field to sales order " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Custom field name: " & HeaderCustomField.DataExtName, 5, False, True, False, False, False, False, 3000000)
 
-                        myCustFieldStatus = "Error adding custom field to sales order " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Custom field name: " & Extremes.DataExtName
+                        myCustFieldStatus = "Error adding custom field to sales order " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Custom field name: " & HeaderCustomField.DataExtName
                     Finally
                         myRALRIRENOrdLineRet = New UpdateStatusFromQB
 
-                        myRALRIRENOrdLineRet.IDofRecordBeingUpdated = Extremes.SOHCFFSP_ID
+                        myRALRIRENOrdLineRet.IDofRecordBeingUpdated = HeaderCustomField.SOHCFFSP_ID
                         myRALRIRENOrdLineRet.QBID = "NA"
                         myRALRIRENOrdLineRet.StatusFromQB = myCustFieldStatus
                         myRALRIRENOrdLineRet.QBCreatedDT = Now
@@ -329,10 +329,10 @@ Partial Module QBDAccess
         Dim ErrList As String
         Dim ErrTxt As String
         Dim myRALRIRENOrdLineRet As UpdateStatusFromQB
-        ' xxx is late-bound so Quantity, UnitOfMeasure, Desc and DataExtList can be set the same
+        ' SOLineAdd is late-bound so Quantity, UnitOfMeasure, Desc and DataExtList can be set the same
         ' way on a group line or an item line. A member the object lacks throws at run time and is
         ' caught by the per-line Catch.
-        Dim xxx As Object = Nothing
+        Dim SOLineAdd As Object = Nothing
         Dim m_Item As ENORItemRet = ENORItemRet.orirNA
 
         WhereAt = "SalesOrderLineAddSub"
@@ -355,7 +355,7 @@ Partial Module QBDAccess
                         If Not Line.ItemType = Nothing AndAlso Line.ItemType.ToLower.Trim = "group" Then
                             SODGA = oSalesOrderLine.SalesOrderLineGroupAdd
                             QBSetVal(SODGA.ItemGroupRef.ListID, GetRALRIRENValue(Line.ItemRefListID), False, False, False, True)
-                            xxx = SODGA
+                            SOLineAdd = SODGA
                         Else
                             SODLA = oSalesOrderLine.SalesOrderLineAdd
                             QBSetVal(SODLA.ItemRef.ListID, GetRALRIRENValue(Line.ItemRefListID), False, False, False, True)
@@ -383,7 +383,7 @@ Partial Module QBDAccess
                                 QBSetVal(SODLA.Other2, GetRALRIRENValue(Line.Other2), False, False, False, True)
                             End If
 
-                            xxx = SODLA
+                            SOLineAdd = SODLA
                         End If
 
                         If Line.QuantityOrdered.HasValue AndAlso GetRALRIRENValue(Line.QuantityOrdered).Trim <> "" Then
@@ -393,29 +393,29 @@ Partial Module QBDAccess
                                 End If
                             End If
 
-                            QBSetVal(xxx.Quantity, Val, False, False, False, True)
+                            QBSetVal(SOLineAdd.Quantity, Val, False, False, False, True)
                         End If
 
                         ' Only company 202 sets the inventory site, and only for lines whose
                         ' ItemType is inventory.
                         If pMyRALRIRENOrder.CompanyID = 202 Then
                             If Not Line.ItemType = Nothing AndAlso Line.ItemType.ToLower.Trim = "inventory" Then
-                                QBSetValFN(xxx.InventorySiteRef, "80000002-1632748412")
+                                QBSetValFN(SOLineAdd.InventorySiteRef, "80000002-1632748412")
                             End If
                         End If
 
                         If Line.UOM IsNot Nothing AndAlso GetRALRIRENValue(Line.UOM).Trim <> "" Then
-                            QBSetVal(xxx.UnitOfMeasure, GetRALRIRENValue(Line.UOM), False, False, False, True)
+                            QBSetVal(SOLineAdd.UnitOfMeasure, GetRALRIRENValue(Line.UOM), False, False, False, True)
                         End If
 
                         If Line.Description IsNot Nothing AndAlso GetRALRIRENValue(Line.Description).Trim <> "" Then
-                            QBSetVal(xxx.Desc, GetRALRIRENValue(Line.Description), False, False, False, True)
+                            QBSetVal(SOLineAdd.Desc, GetRALRIRENValue(Line.Description), False, False, False, True)
                         End If
 
 
-                        ' Line custom fields are added to whichever line object xxx holds, group
+                        ' Line custom fields are added to whichever line object SOLineAdd holds, group
                         ' or item.
-                        SalesOrderLineCustomFieldsAddSub(xxx, pMyRALRIRENOrder, Line, pMySOLCFStatusLO)
+                        SalesOrderLineCustomFieldsAddSub(SOLineAdd, pMyRALRIRENOrder, Line, pMySOLCFStatusLO)
                     Else
                         With oSalesOrderLine.SalesOrderLineAdd
                             If Line.Description IsNot Nothing AndAlso GetRALRIRENValue(Line.Description).Trim <> "" Then
@@ -475,7 +475,7 @@ Partial Module QBDAccess
         Dim myRALRIRENOrdLineRet As New UpdateStatusFromQB
 
         If pMyRALRIRENOrderLine.LineCustomFields IsNot Nothing AndAlso pMyRALRIRENOrderLine.LineCustomFields.Count > 0 Then
-            For Each Extremes In pMyRALRIRENOrderLine.LineCustomFields
+            For Each HeaderCustomField In pMyRALRIRENOrderLine.LineCustomFields
 
                 ' Append sits outside the Try. If it fails, the exception reaches the caller's
                 ' per-line Catch, the whole line is marked as an error, and no status is added for
@@ -484,17 +484,17 @@ Partial Module QBDAccess
                 Try
 
                     Val = ""
-                    DataExtAdd.DataExtName.SetValue(Extremes.DataExtName)
-                    DataExtAdd.DataExtValue.SetValue(Extremes.DataExtValue)
+                    DataExtAdd.DataExtName.SetValue(HeaderCustomField.DataExtName)
+                    DataExtAdd.DataExtValue.SetValue(HeaderCustomField.DataExtValue)
                     DataExtAdd.OwnerID.SetValue(0)
                     Val = "Processed - check parent record for status"
                 Catch ex As Exception
                     SalesOrderLineCustomFieldsAddSub = False
-                    Val = "Error adding custom field to sales order line " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Order line number: " & pMyRALRIRENOrderLine.TxnLineID.ToString & " Custom field name: " & Extremes.DataExtName
+                    Val = "Error adding custom field to sales order line " & ex.Message & " Melvotor-IT order number: " & pMyRALRIRENOrder.RefNumber & " Order line number: " & pMyRALRIRENOrderLine.TxnLineID.ToString & " Custom field name: " & HeaderCustomField.DataExtName
                 Finally
                     myRALRIRENOrdLineRet = New UpdateStatusFromQB
 
-                    myRALRIRENOrdLineRet.IDofRecordBeingUpdated = Extremes.SOLCFFSP_ID
+                    myRALRIRENOrdLineRet.IDofRecordBeingUpdated = HeaderCustomField.SOLCFFSP_ID
                     myRALRIRENOrdLineRet.QBID = "NA"
                     myRALRIRENOrdLineRet.StatusFromQB = Val
                     myRALRIRENOrdLineRet.QBCreatedDT = Now

@@ -15,7 +15,7 @@ Partial Module UploadsSub
     ''' </summary>
     Private Function DoUploadDeletedListSub(Optional pFromModDate As Date = #12:00:00 AM#, Optional pFromModTime As String = "", Optional ByRef pOutReason As String = "") As Boolean
         Dim bRetBool As Boolean = True
-        Dim EMsgsgOut As String = ""
+        Dim EMsgOut As String = ""
         Dim RecCount As Integer = 0
         Dim RecText As String = ""
 
@@ -110,7 +110,7 @@ Partial Module UploadsSub
             'All done
             '-----------------------------------------------------------------------------------------------------------------------------
             bRetBool = True
-            If bRetBool = False Then pOutReason = "Upload failed " + EMsgsgOut
+            If bRetBool = False Then pOutReason = "Upload failed " + EMsgOut
 
         Catch ex As Exception
             bRetBool = False
@@ -130,11 +130,11 @@ Partial Module UploadsSub
             ' after any error or cancel text.
             pOutReason = pOutReason + RecText
 
-            EMsgsgOut = " None "
-            EMsgsgOut = " Count=" & RecCount.ToString
-            Common.fnDebug("Get Deleted List info Exit " & bRetBool & " " & pOutReason & EMsgsgOut, 5, False, True, False, False, False, False, 3000000)
+            EMsgOut = " None "
+            EMsgOut = " Count=" & RecCount.ToString
+            Common.fnDebug("Get Deleted List info Exit " & bRetBool & " " & pOutReason & EMsgOut, 5, False, True, False, False, False, False, 3000000)
             If intLogVerbosity >= 3 Then
-                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload Deleted List info " & " " & EMsgsgOut, False, "", "", "", "", "", "", "Added")
+                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload Deleted List info " & " " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
 
             Common.WhereAt = ""
@@ -150,7 +150,7 @@ Partial Module UploadsSub
     ''' </summary>
     Private Function DoUploadTermsSub(Optional pFromModDate As Date = #12:00:00 AM#, Optional pFromModTime As String = "", Optional ByRef pOutReason As String = "") As Boolean
         Dim bRetBool As Boolean = True
-        Dim EMsgsgOut As String = ""
+        Dim EMsgOut As String = ""
         Dim RecCount As Integer = 0
         Dim RecText As String = ""
         Dim bResult As Boolean = False
@@ -214,11 +214,11 @@ Partial Module UploadsSub
             If mPaymentTermList IsNot Nothing AndAlso mPaymentTermList.Count > 0 Then
                 ' Success needs the service to return "success" in any letter case. A Nothing
                 ' return would throw on ToLower and be handled by Catch.
-                EMsgsgOut = client.UpdatePaymentTermsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mPaymentTermList, SyncIDUploadAR(7))
+                EMsgOut = client.UpdatePaymentTermsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mPaymentTermList, SyncIDUploadAR(7))
                 RecCount = RecCount + mPaymentTermList.Count
-                bRetBool = (EMsgsgOut.ToLower = "success")
+                bRetBool = (EMsgOut.ToLower = "success")
                 If bRetBool = False Then
-                    pOutReason = "ERROR: Terms Upload failed " + EMsgsgOut
+                    pOutReason = "ERROR: Terms Upload failed " + EMsgOut
                     Exit Function
                 End If
             End If
@@ -259,11 +259,11 @@ Partial Module UploadsSub
             SyncIDUploadAR(7) = 0
             ' Counts the terms fetched, not RecCount, so the logged count can be non-zero on a
             ' failed or canceled run.
-            EMsgsgOut = " Count=" & mPaymentTermList.Count.ToString
+            EMsgOut = " Count=" & mPaymentTermList.Count.ToString
             If intLogVerbosity >= 3 Then
-                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Terms " & EMsgsgOut, False, "", "", "", "", "", "", "Added")
+                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Terms " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
-            Common.fnDebug("Update RALRIREN Terms Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Terms - count " & EMsgsgOut, 5, False, True, False, False, False, False, 3000000)
+            Common.fnDebug("Update RALRIREN Terms Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Terms - count " & EMsgOut, 5, False, True, False, False, False, False, 3000000)
         End Try
         Return (bRetBool)
 
@@ -275,7 +275,7 @@ Partial Module UploadsSub
     ''' </summary>
     Private Function DoUploadSalesRepsSub(Optional pFromModDate As Date = #12:00:00 AM#, Optional pFromModTime As String = "", Optional ByRef pOutReason As String = "") As Boolean
         Dim bRetBool As Boolean = True
-        Dim EMsgsgOut As String = ""
+        Dim EMsgOut As String = ""
         Dim RecCount As Integer = 0
         Dim RecText As String = ""
         Dim bResult As Boolean = False
@@ -322,13 +322,13 @@ Partial Module UploadsSub
                 Exit Function
             End If
             If mSalesRepList IsNot Nothing AndAlso mSalesRepList.Count > 0 Then
-                EMsgsgOut = client.UpdateSalesRepsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mSalesRepList, SyncIDUploadAR(3))
+                EMsgOut = client.UpdateSalesRepsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mSalesRepList, SyncIDUploadAR(3))
                 RecCount = RecCount + mSalesRepList.Count
                 ' Only a "success" reply in any letter case counts as success; a Nothing reply
                 ' throws and goes to Catch.
-                bRetBool = (EMsgsgOut.ToLower = "success")
+                bRetBool = (EMsgOut.ToLower = "success")
                 If bRetBool = False Then
-                    pOutReason = "ERROR: SalesReps Upload failed " + EMsgsgOut
+                    pOutReason = "ERROR: SalesReps Upload failed " + EMsgOut
                     Exit Function
                 End If
             End If
@@ -365,11 +365,11 @@ Partial Module UploadsSub
             If SyncIDUploadAR(3) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(3), "UpdateSalesRepsFromQB2RALRIREN", gblSyncType, "", pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength, intSyncMessageMaxLength, pOutReason.Trim.Length)))
             SyncIDUploadAR(3) = 0
             ' Uses the fetched list size, which can be non-zero when the run did not complete.
-            EMsgsgOut = " Count=" & mSalesRepList.Count.ToString
+            EMsgOut = " Count=" & mSalesRepList.Count.ToString
             If intLogVerbosity >= 3 Then
-                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Sales Reps " & EMsgsgOut, False, "", "", "", "", "", "", "Added")
+                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Sales Reps " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
-            Common.fnDebug("Update RALRIREN Sales Reps Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Sales Reps - count" & EMsgsgOut, 5, False, True, False, False, False, False, 3000000)
+            Common.fnDebug("Update RALRIREN Sales Reps Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Sales Reps - count" & EMsgOut, 5, False, True, False, False, False, False, 3000000)
         End Try
         Return (bRetBool)
 
@@ -381,7 +381,7 @@ Partial Module UploadsSub
     ''' </summary>
     Private Function DoUploadShipMethodsSub(Optional pFromModDate As Date = #12:00:00 AM#, Optional pFromModTime As String = "", Optional ByRef pOutReason As String = "") As Boolean
         Dim bRetBool As Boolean = True
-        Dim EMsgsgOut As String = ""
+        Dim EMsgOut As String = ""
         Dim RecCount As Integer = 0
         Dim RecText As String = ""
         Dim bResult As Boolean = False
@@ -411,13 +411,13 @@ Partial Module UploadsSub
                 Exit Function
             End If
             If mShipMethodList IsNot Nothing AndAlso mShipMethodList.Count > 0 Then
-                EMsgsgOut = client.UpdateShipMethodsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mShipMethodList, SyncIDUploadAR(4))
+                EMsgOut = client.UpdateShipMethodsFromQB2RALRIREN(MyCompanyId, MyPW, MySPID, MySPPW, mShipMethodList, SyncIDUploadAR(4))
                 RecCount = RecCount + mShipMethodList.Count
                 ' The service reply must equal "success" ignoring case; any other text becomes the
                 ' error in pOutReason.
-                bRetBool = (EMsgsgOut.ToLower = "success")
+                bRetBool = (EMsgOut.ToLower = "success")
                 If bRetBool = False Then
-                    pOutReason = "ERROR: ShipMethods Upload failed " + EMsgsgOut
+                    pOutReason = "ERROR: ShipMethods Upload failed " + EMsgOut
                     Exit Function
                 End If
             End If
@@ -452,11 +452,11 @@ Partial Module UploadsSub
             ' reported one and set the ID to 0.
             If SyncIDUploadAR(4) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(4), "UpdateShipMethodsFromQB2RALRIREN", gblSyncType, "", pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength, intSyncMessageMaxLength, pOutReason.Trim.Length)))
             SyncIDUploadAR(4) = 0
-            EMsgsgOut = " Count=" & mShipMethodList.Count.ToString
+            EMsgOut = " Count=" & mShipMethodList.Count.ToString
             If intLogVerbosity >= 3 Then
-                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN ShipMethods " & EMsgsgOut, False, "", "", "", "", "", "", "Added")
+                ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN ShipMethods " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
-            Common.fnDebug("Update RALRIREN ShipMethods Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN ShipMethods - count" & EMsgsgOut, 5, False, True, False, False, False, False, 3000000)
+            Common.fnDebug("Update RALRIREN ShipMethods Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN ShipMethods - count" & EMsgOut, 5, False, True, False, False, False, False, 3000000)
         End Try
         Return (bRetBool)
     End Function
