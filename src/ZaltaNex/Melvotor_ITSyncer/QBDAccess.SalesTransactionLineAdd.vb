@@ -39,47 +39,35 @@ Partial Module QBDAccess
                     Dim pInvoiceLineAdd As Object = Nothing
 
                     If pMyRALRIRENTransaction.TxnType = "Invoice" Then
-                        ORInvoiceLineAdd2 = DirectCast(pInvoiceLineAdd, QBFC16.IORInvoiceLineAdd)
                         ' Append adds a new OR wrapper to the request's line list. Only one of its
                         ' two inner objects, group or plain line, is filled per line.
                         ORInvoiceLineAdd2 = pSalesTransactionAdd.ORInvoiceLineAddList.Append
                         ' In VB, an empty ItemType compares equal to Nothing, so both empty and
                         ' Nothing count as a plain line.
                         If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "group" Then
-                            ORInvoiceLineAdd3 = DirectCast(pInvoiceLineAdd, QBFC16.IInvoiceLineGroupAdd)
                             ORInvoiceLineAdd3 = ORInvoiceLineAdd2.InvoiceLineGroupAdd
                         Else
-                            pInvoiceLineAdd = DirectCast(pInvoiceLineAdd, QBFC16.IInvoiceLineAdd)
                             pInvoiceLineAdd = ORInvoiceLineAdd2.InvoiceLineAdd
                         End If
                     ElseIf pMyRALRIRENTransaction.TxnType = "SalesReceipt" Then
-                        ORInvoiceLineAdd2 = DirectCast(pInvoiceLineAdd, QBFC16.IORSalesReceiptLineAdd)
                         ORInvoiceLineAdd2 = pSalesTransactionAdd.ORSalesReceiptLineAddList.Append
                         If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "group" Then
-                            ORInvoiceLineAdd3 = DirectCast(ORInvoiceLineAdd3, QBFC16.ISalesReceiptLineGroupAdd)
                             ORInvoiceLineAdd3 = ORInvoiceLineAdd2.SalesReceiptLineGroupAdd
                         Else
-                            pInvoiceLineAdd = DirectCast(pInvoiceLineAdd, QBFC16.ISalesReceiptLineAdd)
                             pInvoiceLineAdd = ORInvoiceLineAdd2.SalesReceiptLineAdd
                         End If
                     ElseIf pMyRALRIRENTransaction.TxnType = "Estimate" Then
-                        ORInvoiceLineAdd2 = DirectCast(pInvoiceLineAdd, QBFC16.IOREstimateLineAdd)
                         ORInvoiceLineAdd2 = pSalesTransactionAdd.OREstimateLineAddList.Append
                         If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "group" Then
-                            ORInvoiceLineAdd3 = DirectCast(ORInvoiceLineAdd3, QBFC16.IEstimateLineGroupAdd)
                             ORInvoiceLineAdd3 = ORInvoiceLineAdd2.EstimateLineGroupAdd
                         Else
-                            pInvoiceLineAdd = DirectCast(pInvoiceLineAdd, QBFC16.IEstimateLineAdd)
                             pInvoiceLineAdd = ORInvoiceLineAdd2.EstimateLineAdd
                         End If
                     ElseIf pMyRALRIRENTransaction.TxnType = "CreditMemo" Then
-                        ORInvoiceLineAdd2 = DirectCast(pInvoiceLineAdd, QBFC16.IORCreditMemoLineAdd)
                         ORInvoiceLineAdd2 = pSalesTransactionAdd.ORCreditMemoLineAddList.Append
                         If Not MyLine.ItemType = Nothing AndAlso MyLine.ItemType.ToLower.Trim = "group" Then
-                            ORInvoiceLineAdd3 = DirectCast(ORInvoiceLineAdd3, QBFC16.ICreditMemoLineGroupAdd)
                             ORInvoiceLineAdd3 = ORInvoiceLineAdd2.CreditMemoLineGroupAdd
                         Else
-                            pInvoiceLineAdd = DirectCast(pInvoiceLineAdd, QBFC16.ICreditMemoLineAdd)
                             pInvoiceLineAdd = ORInvoiceLineAdd2.CreditMemoLineAdd
                         End If
                     End If
