@@ -25,7 +25,7 @@ Module DownloadsSubs
 
     ''' <summary>
     ''' Runs the list step and then the transaction step, each gated by its own DoDownloadAR switch.
-    ''' Returns False when a step fails or the user cancels. RetB = 2 means stop the cycle.
+    ''' Returns False when a step fails or the user cancels. RetB = eRetB.Canceled means stop the cycle.
     ''' pOutReason holds the last step's reason, or the exception text.
     ''' </summary>
     Public Function DoDownloadCycle(Optional ByRef pOutReason As String = "") As Boolean
@@ -38,7 +38,7 @@ Module DownloadsSubs
             ' Cancel is checked before anything is logged or shown. The Finally block still runs
             ' and marks the cycle as canceled.
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 Exit Function
             End If
 
@@ -51,9 +51,9 @@ Module DownloadsSubs
             ' colon, belongs to the inner If. The RetB check therefore runs only when the list
             ' step returns False. A failed list step that did not set RetB to 2 still lets the
             ' transaction step below run.
-            If DoDownloadAR(17) Then If Not DownloadListsFromRALRIREN2QBSub(pOutReason) Then DoDownloadCycle = False : If RetB = 2 Then Exit Function
+            If DoDownloadAR(17) Then If Not DownloadListsFromRALRIREN2QBSub(pOutReason) Then DoDownloadCycle = False : If RetB = eRetB.Canceled Then Exit Function
 
-            If DoDownloadAR(18) Then If Not DownloadTrnsFromRALRIREN2QBSub(pOutReason) Then DoDownloadCycle = False : If RetB = 2 Then Exit Function
+            If DoDownloadAR(18) Then If Not DownloadTrnsFromRALRIREN2QBSub(pOutReason) Then DoDownloadCycle = False : If RetB = eRetB.Canceled Then Exit Function
 
 
         Catch ex As Exception
@@ -120,7 +120,7 @@ Module DownloadsSubs
 
         If bStop Then
             DownloadListsFromRALRIREN2QBSub = False
-            RetB = 2
+            RetB = eRetB.Canceled
             pOutReason = "Download cycle: User canceled sync"
             GoTo Finish
         End If
@@ -129,7 +129,7 @@ Module DownloadsSubs
 
             Application.DoEvents()
 
-            If bStop Then RetB = 2 : DownloadListsFromRALRIREN2QBSub = False : GoTo Finish
+            If bStop Then RetB = eRetB.Canceled : DownloadListsFromRALRIREN2QBSub = False : GoTo Finish
 
             ' The key string picks which stream's last successful start the service returns. Each
             ' list and transaction step passes its own key, so each is throttled on its own.
@@ -155,7 +155,7 @@ Module DownloadsSubs
                     ' A child function that returns False because of cancel has already reported
                     ' to the service. Here only the cancel reason and RetB are set, and the
                     ' function leaves without showing an error message.
-                    If bStop Then RetB = 2 : pOutReason = "Download customers: User canceled sync" : DownloadListsFromRALRIREN2QBSub = False : GoTo Finish
+                    If bStop Then RetB = eRetB.Canceled : pOutReason = "Download customers: User canceled sync" : DownloadListsFromRALRIREN2QBSub = False : GoTo Finish
 
                     DownloadListsFromRALRIREN2QBSub = False
                     j = j
@@ -181,7 +181,7 @@ Module DownloadsSubs
 
         If bStop Then
             DownloadListsFromRALRIREN2QBSub = False
-            RetB = 2
+            RetB = eRetB.Canceled
             pOutReason = "Download cycle: User canceled sync"
             GoTo Finish
         End If
@@ -190,7 +190,7 @@ Module DownloadsSubs
 
             Application.DoEvents()
 
-            If bStop Then RetB = 2 : GoTo Finish
+            If bStop Then RetB = eRetB.Canceled : GoTo Finish
 
             Dim datLastServerSuccessfulDownloadStartDT As DateTime = client.GetLastSuccessfulSyncStartDateTime(MyCompanyId, MyPW, MySPID, MySPPW, "getcustomernotechangesfromcism2qb")
 
@@ -213,7 +213,7 @@ Module DownloadsSubs
 
         If bStop Then
             DownloadListsFromRALRIREN2QBSub = False
-            RetB = 2
+            RetB = eRetB.Canceled
             pOutReason = "Download cycle: User canceled sync"
             GoTo Finish
         End If
@@ -222,7 +222,7 @@ Module DownloadsSubs
 
             Application.DoEvents()
 
-            If bStop Then RetB = 2 : GoTo Finish
+            If bStop Then RetB = eRetB.Canceled : GoTo Finish
 
             Dim datLastServerSuccessfulDownloadStartDT As DateTime = client.GetLastSuccessfulSyncStartDateTime(MyCompanyId, MyPW, MySPID, MySPPW, "getcustomercontactchangesfromcism2qb")
 
@@ -275,7 +275,7 @@ ErrHandler:
         Application.DoEvents()
 
         If bStop Then
-            RetB = 2
+            RetB = eRetB.Canceled
             DownloadTrnsFromRALRIREN2QBSub = False
             GoTo Finish
         End If
@@ -298,7 +298,7 @@ ErrHandler:
                 formMain.lblMsg.Refresh()
 
                 If Not DownloadGetSalesTransactionChangesFromRALRIREN2QB(pOutReason) Then
-                    If bStop Then RetB = 2 : DownloadTrnsFromRALRIREN2QBSub = False : pOutReason = "Download sales transactions: User canceled sync" : GoTo Finish
+                    If bStop Then RetB = eRetB.Canceled : DownloadTrnsFromRALRIREN2QBSub = False : pOutReason = "Download sales transactions: User canceled sync" : GoTo Finish
 
                     j = j
 
@@ -319,7 +319,7 @@ ErrHandler:
 
         If bStop Then
             DownloadTrnsFromRALRIREN2QBSub = False
-            RetB = 2
+            RetB = eRetB.Canceled
             pOutReason = "Download cycle: User canceled sync"
             GoTo Finish
         End If
@@ -338,7 +338,7 @@ ErrHandler:
                 formMain.lblMsg.Refresh()
 
                 If Not DownloadGetSalesOrderChangesFromRALRIREN2QB(pOutReason) Then
-                    If bStop Then RetB = 2 : DownloadTrnsFromRALRIREN2QBSub = False : pOutReason = "Download orders: User canceled sync" : GoTo Finish
+                    If bStop Then RetB = eRetB.Canceled : DownloadTrnsFromRALRIREN2QBSub = False : pOutReason = "Download orders: User canceled sync" : GoTo Finish
 
                     DownloadTrnsFromRALRIREN2QBSub = False
                     j = j
@@ -370,7 +370,7 @@ ErrHandler:
                 formMain.lblMsg.Refresh()
 
                 If Not DownloadGetPaymentChangesFromRALRIREN2QB(pOutReason) Then
-                    If bStop Then RetB = 2 : pOutReason = "Download payments: User canceled sync" : DownloadTrnsFromRALRIREN2QBSub = False : GoTo Finish
+                    If bStop Then RetB = eRetB.Canceled : pOutReason = "Download payments: User canceled sync" : DownloadTrnsFromRALRIREN2QBSub = False : GoTo Finish
 
                     DownloadTrnsFromRALRIREN2QBSub = False
                     j = j
@@ -391,7 +391,7 @@ ErrHandler:
 
         If bStop Then
             DownloadTrnsFromRALRIREN2QBSub = False
-            RetB = 2
+            RetB = eRetB.Canceled
             pOutReason = "Download cycle: User canceled sync"
             GoTo Finish
         End If
@@ -437,7 +437,7 @@ ErrHandler:
 
             If bStop Then
                 DownloadGetSalesTransactionChangesFromRALRIREN2QB = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Download sales transactions: User canceled sync"
                 ' This reports only if an ID from an earlier call is still open. The slot is
                 ' cleared in every case, so this run starts clean.
@@ -474,9 +474,9 @@ ErrHandler:
 
                 If Not QBOpened Then
                     DownloadGetSalesTransactionChangesFromRALRIREN2QB = False
-                    ' RetB = 2 is set both here and on user cancel. Callers that look only at RetB
+                    ' RetB = eRetB.Canceled is set both here and on user cancel. Callers that look only at RetB
                     ' cannot tell a failed open from a cancel; pOutReason carries the difference.
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download sales transactions: QB not open"
                     If SyncIDDownloadAR(13) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(13), "GetSalesTransactionChangesFromRALRIREN2QB", gblSyncType, "QB not open", "")
                     ' Zeroing the slot after reporting stops the Finally block from sending a
@@ -497,7 +497,7 @@ ErrHandler:
                     ' skipped and only the reason and return value are set.
                     If bStop Then
                         DownloadGetSalesTransactionChangesFromRALRIREN2QB = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Download sales transactions: User canceled sync"
                         If SyncIDDownloadAR(13) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(13), "GetSalesTransactionChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                         SyncIDDownloadAR(13) = 0
@@ -522,7 +522,7 @@ ErrHandler:
                 Application.DoEvents()
                 If bStop Then
                     DownloadGetSalesTransactionChangesFromRALRIREN2QB = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download sales transactions: User canceled sync"
                     If SyncIDDownloadAR(13) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(13), "GetSalesTransactionChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(13) = 0
@@ -583,7 +583,7 @@ ErrHandler:
 
             If bStop Then
                 DownloadGetSalesOrderChangesFromRALRIREN2QB = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Download orders: User canceled sync"
                 If SyncIDDownloadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(14), "GetSalesOrderChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                 SyncIDDownloadAR(14) = 0
@@ -608,7 +608,7 @@ ErrHandler:
 
                 If Not QBOpened Then
                     DownloadGetSalesOrderChangesFromRALRIREN2QB = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download sales Orders: QB not open"
                     If SyncIDDownloadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(14), "GetSalesOrderChangesFromRALRIREN2QB", gblSyncType, "QB not open", "")
                     SyncIDDownloadAR(14) = 0
@@ -621,7 +621,7 @@ ErrHandler:
 
                     If bStop Then
                         DownloadGetSalesOrderChangesFromRALRIREN2QB = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Download orders: User canceled sync"
                         If SyncIDDownloadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(14), "GetSalesOrderChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                         SyncIDDownloadAR(14) = 0
@@ -638,7 +638,7 @@ ErrHandler:
                 Application.DoEvents()
                 If bStop Then
                     DownloadGetSalesOrderChangesFromRALRIREN2QB = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download orders: User canceled sync"
                     If SyncIDDownloadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(14), "GetSalesOrderChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(14) = 0
@@ -691,7 +691,7 @@ ErrHandler:
 
             If bStop Then
                 DownloadGetPaymentChangesFromRALRIREN2QB = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Download payments: User canceled sync"
                 If SyncIDDownloadAR(16) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(16), "GetPaymentChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                 SyncIDDownloadAR(16) = 0
@@ -716,7 +716,7 @@ ErrHandler:
 
                 If Not QBOpened Then
                     DownloadGetPaymentChangesFromRALRIREN2QB = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download Payments: QB not open"
                     If SyncIDDownloadAR(16) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(16), "GetPaymentChangesFromRALRIREN2QB", gblSyncType, "QB not open", "")
                     SyncIDDownloadAR(16) = 0
@@ -730,7 +730,7 @@ ErrHandler:
 
                     If bStop Then
                         DownloadGetPaymentChangesFromRALRIREN2QB = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Download payments: User canceled sync"
                         If SyncIDDownloadAR(16) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(16), "GetPaymentChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                         SyncIDDownloadAR(16) = 0
@@ -746,7 +746,7 @@ ErrHandler:
                 Application.DoEvents()
                 If bStop Then
                     DownloadGetPaymentChangesFromRALRIREN2QB = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download payments: User canceled sync"
                     If SyncIDDownloadAR(16) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(16), "GetPaymentChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(16) = 0
@@ -804,7 +804,7 @@ ErrHandler:
 
             If bStop Then
                 DownloadCustomersFromRALRIREN2QBSub = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Download customers: User canceled sync"
                 If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                 SyncIDDownloadAR(0) = 0
@@ -828,7 +828,7 @@ ErrHandler:
 
                 If Not QBOpened Then
                     DownloadCustomersFromRALRIREN2QBSub = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download Customers: QB not open"
                     If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", gblSyncType, "QB not open", "")
                     SyncIDDownloadAR(0) = 0
@@ -845,7 +845,7 @@ ErrHandler:
 
                     If bStop Then
                         DownloadCustomersFromRALRIREN2QBSub = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Download customers: User canceled sync"
                         If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                         SyncIDDownloadAR(0) = 0
@@ -867,7 +867,7 @@ ErrHandler:
 
                 If bStop Then
                     DownloadCustomersFromRALRIREN2QBSub = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download customers: User canceled sync"
                     If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(0) = 0
@@ -969,7 +969,7 @@ ErrHandler:
 
             Application.DoEvents()
 
-            If bStop Then RetB = 2 : Exit Function
+            If bStop Then RetB = eRetB.Canceled : Exit Function
 
 
         Catch ex As Exception
@@ -1060,7 +1060,7 @@ ErrHandler:
                 ' finds bStop set and exits without a second report.
                 If bStop Then
                     BuildQBCustomerChangesFromRALRIREN = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download customers: User canceled sync"
                     If SyncIDDownloadAR(0) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(0), "GetCustomerChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(0) = 0
@@ -1143,7 +1143,7 @@ ErrHandler:
 
                 If bStop Then
                     BuildQBSalesTransactionAddFromRALRIREN = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download transactions: User canceled sync"
                     If SyncIDDownloadAR(13) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(13), "GetSalesTransactionChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(13) = 0
@@ -1217,7 +1217,7 @@ ErrHandler:
 
                 If bStop Then
                     BuildQBSalesOrderAddFromRALRIREN = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download orders: User canceled sync"
                     If SyncIDDownloadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(14), "GetSalesOrderChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(14) = 0
@@ -1284,7 +1284,7 @@ ErrHandler:
 
                 If bStop Then
                     BuildQBPaymentAddFromRALRIREN = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Download payments: User canceled sync"
                     If SyncIDDownloadAR(16) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDDownloadAR(16), "GetPaymentChangesFromRALRIREN2QB", gblSyncType, "User canceled sync", "")
                     SyncIDDownloadAR(16) = 0

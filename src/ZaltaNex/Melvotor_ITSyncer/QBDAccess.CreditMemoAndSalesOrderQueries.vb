@@ -205,7 +205,7 @@ Partial Module QBDAccess
         ' to 2 and the function returns False.
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
         Else
             ' Only one request was appended, so the single response sits at index 0.
             Response = ResponseMsgSet.ResponseList.GetAt(0)
@@ -240,7 +240,7 @@ Partial Module QBDAccess
                             fnDebug("PopulateRALRIRENCreditMemoData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         End If
                         CreditMemoQuerySub = False
-                        If RetB = 2 Then 'we've been asked to stop
+                        If RetB = eRetB.Canceled Then 'we've been asked to stop
                             GoTo doneObjSub
                         End If
                     Else
@@ -448,7 +448,7 @@ ErrorTrap:
         ' The stop flag is read after the round trip. The reply is dropped and RetB is set to 2.
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
         Else
             Response = ResponseMsgSet.ResponseList.GetAt(0)
             RetCode = Response.StatusCode
@@ -479,7 +479,7 @@ ErrorTrap:
                             fnDebug("PopulateRALRIRENSalesOrderData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         End If
                         SalesOrderQuerySub = False
-                        If RetB = 2 Then 'we've been asked to stop
+                        If RetB = eRetB.Canceled Then 'we've been asked to stop
                             GoTo doneObjSub
                         End If
                     Else

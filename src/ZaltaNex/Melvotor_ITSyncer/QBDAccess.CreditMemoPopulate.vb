@@ -306,7 +306,7 @@ Partial Module QBDAccess
                 End Try
 
                 If mySalesTransactionHeaderFromQB Is Nothing Then
-                    If Common.RetB = 2 Then
+                    If Common.RetB = eRetB.Canceled Then
                         GoTo NextQBCreditMemoWrapper
                     End If
                 End If
@@ -673,7 +673,7 @@ Partial Module QBDAccess
                 ' log before control reaches ExitFunction.
                 If MelvotorITSync.bStop Then
                     functionReturnValue = False
-                    Common.RetB = 2
+                    Common.RetB = eRetB.Canceled
                     pOutReason = "Populate CreditMemos: User canceled sync"
                     GoTo ExitFunction
                 End If

@@ -143,7 +143,7 @@ Partial Module QBDAccess
                 ' caller receives partial data.
                 If MelvotorITSync.bStop Then
                     bSuccess = False
-                    Common.RetB = 2
+                    Common.RetB = eRetB.Canceled
                     pOutReason = "Get Customers: User canceled sync"
                     Exit Try
                 End If
@@ -183,7 +183,7 @@ Partial Module QBDAccess
                 System.Windows.Forms.Application.DoEvents()
                 If MelvotorITSync.bStop Then
                     bSuccess = False
-                    Common.RetB = 2
+                    Common.RetB = eRetB.Canceled
                     pOutReason = "Get Customers: User canceled sync"
                     Exit Try
                 End If
@@ -230,7 +230,7 @@ Partial Module QBDAccess
                 System.Windows.Forms.Application.DoEvents()
                 If MelvotorITSync.bStop Then
                     bSuccess = False
-                    Common.RetB = 2
+                    Common.RetB = eRetB.Canceled
                     pOutReason = "Get Customers: User canceled sync"
                     Exit Try
                 End If
@@ -267,7 +267,7 @@ Partial Module QBDAccess
                 ' rather than "Get"), which shows where the cancel was seen.
                 If MelvotorITSync.bStop Then
                     bSuccess = False
-                    Common.RetB = 2
+                    Common.RetB = eRetB.Canceled
                     pOutReason = "Populate Customers: User canceled sync"
                     Exit Try
                 End If

@@ -217,10 +217,10 @@ Namespace ZaltaNex.Melvotor_ITSyncer
 
             ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
 
-            ' On stop, the response is discarded and the call returns False with RetB = 2.
+            ' On stop, the response is discarded and the call returns False with RetB = eRetB.Canceled.
             If MelvotorITSync.bStop Then
                 bStopIgnore = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 GoTo endsub
             End If
 
@@ -257,7 +257,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                     If Not PopulateRALRIRENCustomerData(CustomerRetList, pCustomerFromQBLO, pCustomerCustomFieldFromQBLO, pCustomerContactFromQBLO, pCustomerNoteFromQBLO, pShipToAddressFromQBLO, pOutReason) Then
                         If pOutReason <> " " Then fnDebug("Creating pCustomerFromQBList (PopulateRALRIRENCustomerData) failed " & pOutReason)
                         ReturnedComponent = False
-                        If RetB = 2 Then
+                        If RetB = eRetB.Canceled Then
                             GoTo endsub
                         End If
                     Else

@@ -50,11 +50,11 @@ Partial Module QBDAccess
                 pOutReason = "success"
                 System.Windows.Forms.Application.DoEvents()
                 ' DoEvents lets the form handle a Stop click that sets bStop. Records already
-                ' added, including the current one, stay in the output list. RetB = 2 marks the
+                ' added, including the current one, stay in the output list. RetB = eRetB.Canceled marks the
                 ' run as user-cancelled.
                 If bStop = True Then
                     functionReturnValue = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate CustomerType: User canceled sync"
                     Return functionReturnValue
                 End If
@@ -190,7 +190,7 @@ Partial Module QBDAccess
                 ' run keeps complete sets only.
                 If bStop = True Then
                     functionReturnValue = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate UOM: User canceled sync"
                     Return functionReturnValue
                 End If

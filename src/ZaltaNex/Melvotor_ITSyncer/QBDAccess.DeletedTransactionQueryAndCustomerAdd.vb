@@ -124,7 +124,7 @@ Partial Module QBDAccess
             ' through the normal log and return path without raising an error.
             If MelvotorITSync.bStop = True Then
                 bStopIgnore = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 GoTo ErrHandx
             End If
             Response = ResponseMsgSet.ResponseList.GetAt(0)

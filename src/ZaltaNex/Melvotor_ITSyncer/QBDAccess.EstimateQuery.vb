@@ -209,10 +209,10 @@ Partial Module QBDAccess
         ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
 
         ' The stop flag is checked after the round trip, so the response is discarded and the
-        ' function returns False with RetB = 2.
+        ' function returns False with RetB = eRetB.Canceled.
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo Complete_Estimate_Query_Sub_Exit
         End If
 
@@ -250,7 +250,7 @@ Partial Module QBDAccess
                     End If
 
                     EstimateQuerySub = False
-                    If RetB = 2 Then GoTo Complete_Estimate_Query_Sub_Exit
+                    If RetB = eRetB.Canceled Then GoTo Complete_Estimate_Query_Sub_Exit
 
                 Else
                     EstimateQuerySub = True

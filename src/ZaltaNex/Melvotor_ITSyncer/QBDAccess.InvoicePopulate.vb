@@ -325,7 +325,7 @@ Partial Module QBDAccess
                         Throw New Exception(pOutReason)
                     End Try
                     If mSalesTransactionHeaderFromQB Is Nothing Then
-                        If RetB = 2 Then
+                        If RetB = eRetB.Canceled Then
                             GoTo NextInvoice10
                         End If
                     End If
@@ -644,7 +644,7 @@ Partial Module QBDAccess
                     bGotOne = False
                     ' On cancel RetB is set to 2 and the function returns False. The GoTo leaves
                     ' the Try, so the Finally block still logs the exit.
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate Invoices: User canceled sync"
 
                     GoTo TidyUpAndExit

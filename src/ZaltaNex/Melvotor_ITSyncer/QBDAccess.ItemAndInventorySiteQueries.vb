@@ -193,10 +193,10 @@ Partial Module QBDAccess
         ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
 
         ' The stop flag is checked after DoRequests, so a stop discards the response already
-        ' received. RetB = 2 marks the stop and Retval stays False.
+        ' received. RetB = eRetB.Canceled marks the stop and Retval stays False.
         If MelvotorITSync.bStop = True Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo ProgExit
         End If
 
@@ -239,7 +239,7 @@ Partial Module QBDAccess
                             fnDebug("PopulateRALRIRENItemData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         End If
                         Retval = False
-                        If RetB = 2 Then
+                        If RetB = eRetB.Canceled Then
                             GoTo ProgExit
                         End If
                     Else
@@ -408,10 +408,10 @@ CreateRq:
 
         ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
 
-        ' A stop discards the response already received and returns False with RetB = 2.
+        ' A stop discards the response already received and returns False with RetB = eRetB.Canceled.
         If MelvotorITSync.bStop = True Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo ProgExit
         End If
 
@@ -449,7 +449,7 @@ CreateRq:
                             fnDebug("PopulateRALRIRENInventorySiteData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         End If
                         Retval = False
-                        If RetB = 2 Then
+                        If RetB = eRetB.Canceled Then
                             GoTo ProgExit
                         End If
                     Else

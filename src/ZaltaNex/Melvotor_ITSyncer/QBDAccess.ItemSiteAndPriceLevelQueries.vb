@@ -160,7 +160,7 @@ Partial Module QBDAccess
         ' Worked stays False.
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo EXIT_ITEM
         End If
 
@@ -195,7 +195,7 @@ Partial Module QBDAccess
                 Worked = False
                 ' The populate step uses the same RetB value of 2 to mark a stop, so no further
                 ' work is done.
-                If RetB = 2 Then GoTo EXIT_ITEM
+                If RetB = eRetB.Canceled Then GoTo EXIT_ITEM
             Else
                 Worked = True
             End If
@@ -352,7 +352,7 @@ L3:
         lResponseMsgSet = QBSessionManager.DoRequests(lRequestMsgSet)
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo EXIT_ITEM
         End If
 

@@ -105,7 +105,7 @@ Partial Module QBDAccess
             If bStop = True Then
                 success = False
                 ' On cancel RetB is set to 2 and the result is False.
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Populate SalesTransactionLinkedTransaction: User canceled sync"
                 Return success
             Else

@@ -154,7 +154,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             ' callers take as the stop signal.
             If MelvotorITSync.bStop Then
                 bStopIgnore = False
-                Common.RetB = 2
+                Common.RetB = eRetB.Canceled
             Else
                 ' Only one request was appended, so the first response is the whole result.
                 ' Response is the module field, so other code sees this call's last response.
@@ -186,7 +186,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                                 Common.fnDebug("PopulateRALRIRENPurchaseOrderData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                             End If
                             PurchaseOrderQuerySub = False
-                            If Common.RetB = 2 Then
+                            If Common.RetB = eRetB.Canceled Then
                                 GoTo L1
                             End If
                         Else
@@ -353,7 +353,7 @@ L3:
                         End If
                         bOK = False
                         ' RetB of 2 skips the end-of-query log and goes straight to the exit log.
-                        If Common.RetB = 2 Then
+                        If Common.RetB = eRetB.Canceled Then
                             GoTo L1
                         End If
                     Else

@@ -288,7 +288,7 @@ Partial Module QBDAccess
                     End Try
 
 
-                    If myPurchaseOrderHeaderFromQB Is Nothing AndAlso RetB = 2 Then
+                    If myPurchaseOrderHeaderFromQB Is Nothing AndAlso RetB = eRetB.Canceled Then
                         Continue For
                     End If
 
@@ -710,7 +710,7 @@ Partial Module QBDAccess
                 ' the cancel text.
                 If MelvotorITSync.bStop = True Then
                     xBoolRetBool = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate PurchaseOrders: User canceled sync"
                     Exit Try
                 End If

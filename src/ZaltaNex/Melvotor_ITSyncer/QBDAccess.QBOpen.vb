@@ -131,7 +131,7 @@ Partial Module QBDAccess
     ''' <summary>
     ''' Adds one ItemFromQB per item of every kind, one ItemCustomFieldFromQB per custom field and
     ''' one ItemLineFromQB per component line of a group or assembly. An empty or missing list
-    ''' returns True with "no Items". A cancel returns False with RetB = 2.
+    ''' returns True with "no Items". A cancel returns False with RetB = eRetB.Canceled.
     ''' </summary>
     Private Function PopulateRALRIRENItemData(ByVal pItemRetList As Interop.QBFC16.IORItemRetList,
                                               ByRef pItemFromQBLO As List(Of RALRIREN.ItemFromQB),
@@ -254,9 +254,9 @@ Partial Module QBDAccess
                 pOutReason = "success"
                 ' Enable the User to press the Preview Screen's Cancel button to stop
                 Application.DoEvents()
-                ' A cancel returns False with RetB = 2. Items already added remain in the lists.
+                ' A cancel returns False with RetB = eRetB.Canceled. Items already added remain in the lists.
                 If bStop Then _
-                    Success = False : RetB = 2 : pOutReason = "Populate Items: User canceled sync" : Return Success
+                    Success = False : RetB = eRetB.Canceled : pOutReason = "Populate Items: User canceled sync" : Return Success
             Next i
 
             Success = (pOutReason.ToLower = "success")

@@ -292,7 +292,7 @@ Partial Module QBDAccess
                 End Try
 
                 If SalesOrderHeaderFromQB Is Nothing Then
-                    If RetB = 2 Then
+                    If RetB = eRetB.Canceled Then
                         Continue For
                     End If
                 End If
@@ -626,7 +626,7 @@ Partial Module QBDAccess
                 ' RetB set to 2, and orders mapped before the cancel stay in the lists.
                 If MelvotorITSync.bStop Then
                     bGetError = False 'normal exit
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate SalesOrders: User canceled sync"
                     GoTo ExitProc
                 End If

@@ -314,7 +314,7 @@ Partial Module QBDAccess
                 End Try
 
                 If mySalesTransactionHeaderFromQB Is Nothing AndAlso
-                   RetB = 2 Then
+                   RetB = eRetB.Canceled Then
                     Continue For
                 End If
 
@@ -658,7 +658,7 @@ Partial Module QBDAccess
                 ' with RetB set to 2.
                 If bStop = True Then
                     bSuccessful = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Populate SalesReceipts: User canceled sync"
                     Exit Try
                 End If

@@ -172,10 +172,10 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             Dim ResponseMsgSet As QBFC16.IMsgSetResponse
             ResponseMsgSet = QBSessionManager.DoRequests(RequestMsgSet)
             ' The request has already run at this point. A stop discards its result, and the
-            ' function returns False with RetB = 2.
+            ' function returns False with RetB = eRetB.Canceled.
             If MelvotorITSync.bStop = True Then
                 bStopIgnore = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 GoTo Cleanup
             End If
             Response = ResponseMsgSet.ResponseList.GetAt(0)
@@ -218,7 +218,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                         fnDebug("PopulateRALRIRENSalesReceiptData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                     End If
                     SalesReceiptQuerySub = False
-                    If RetB = 2 Then
+                    If RetB = eRetB.Canceled Then
                         GoTo Cleanup
                     End If
                 Else

@@ -124,8 +124,8 @@ Partial Module QBDAccess
                     Call fnDebug("Creating pSalesRepFromQBLO from SalesRepCollection failed " & pOutReason)
                 End If
                 SalesRepQuerySub = False
-                ' RetB = 2 means abort. It skips the end-of-sub log line.
-                If RetB = 2 Then GoTo Exit_SalesRepQuerySub
+                ' RetB = eRetB.Canceled means abort. It skips the end-of-sub log line.
+                If RetB = eRetB.Canceled Then GoTo Exit_SalesRepQuerySub
             Else
                 SalesRepQuerySub = True
             End If
@@ -191,10 +191,10 @@ Exit_SalesRepQuerySub:
         If pClearDoing Then Doing = ""
 
 
-        ' A pending stop returns False with RetB = 2 before anything is sent.
+        ' A pending stop returns False with RetB = eRetB.Canceled before anything is sent.
         If bStop Then
             bStopIgnore = False     'Can ignore stop each time.
-            RetB = 2
+            RetB = eRetB.Canceled
             GoTo WrapUp
         End If
         ' The module-level request set is used unless the caller supplies one.
@@ -440,8 +440,8 @@ DoPostAgain:
                 End If
             End If
 
-            ' RetB = 2 is abort and returns False.
-            If RetB = 2 Then Exit Function   'ABORT
+            ' RetB = eRetB.Canceled is abort and returns False.
+            If RetB = eRetB.Canceled Then Exit Function   'ABORT
 
             ' On code 3120 the add falls back to a modify with a fresh request set. pDoModIfFails
             ' is passed as False, so the modify cannot loop back here.

@@ -146,7 +146,7 @@ Partial Module QBDAccess
                     End If
                     ShipMethodQuerySub = False
                     ' Jumps past the end-of-query log line straight to the exit logging.
-                    If RetB = 2 Then GoTo Err1
+                    If RetB = eRetB.Canceled Then GoTo Err1
                 Else
                     ShipMethodQuerySub = True
                 End If
@@ -327,7 +327,7 @@ ErrHandler1:
                     End If
                     JobTypeQuerySub = False
                     ' Skips the end-of-query log line.
-                    If RetB = 2 Then GoTo Err1
+                    If RetB = eRetB.Canceled Then GoTo Err1
                 Else
                     JobTypeQuerySub = True
                 End If
@@ -502,7 +502,7 @@ ErrHandler1:
                     End If
                     CustomerTypeQuerySub = False
                     ' Skips the end-of-query log line.
-                    If RetB = 2 Then GoTo Err1
+                    If RetB = eRetB.Canceled Then GoTo Err1
                 Else
                     CustomerTypeQuerySub = True
                 End If

@@ -109,9 +109,9 @@ Partial Module QBDAccess
                 pOutReason = "success"
                 ' Enable the User to press the Preview Screen's Cancel button to stop
                 Application.DoEvents()
-                ' A cancel returns False with RetB = 2. Sites already added remain in the list.
+                ' A cancel returns False with RetB = eRetB.Canceled. Sites already added remain in the list.
                 If bStop Then _
-                    Success = False : RetB = 2 : pOutReason = "Populate InventorySites: User canceled sync" : Return Success
+                    Success = False : RetB = eRetB.Canceled : pOutReason = "Populate InventorySites: User canceled sync" : Return Success
             Next i
 
             ' Every completed pass sets "success", so this is True whenever the loop finishes
@@ -265,10 +265,10 @@ Partial Module QBDAccess
                 pOutReason = "success"
                 ' Enable the User to press the Preview Screen's Cancel button to stop
                 Application.DoEvents()
-                ' A cancel returns False with RetB = 2. Item sites already added remain in the
+                ' A cancel returns False with RetB = eRetB.Canceled. Item sites already added remain in the
                 ' list.
                 If bStop Then _
-                    Success = False : RetB = 2 : pOutReason = "Populate ItemSites: User canceled sync" : Return Success
+                    Success = False : RetB = eRetB.Canceled : pOutReason = "Populate ItemSites: User canceled sync" : Return Success
             Next i
 
             Success = Success AndAlso (pOutReason.ToLower = "success")
@@ -410,7 +410,7 @@ Partial Module QBDAccess
                 ' Enable the User to press the Preview Screen's Cancel button to stop
                 Application.DoEvents()
                 If bStop Then _
-                    Success = False : RetB = 2 : pOutReason = "Populate PriceLevels: User canceled sync" : Return Success
+                    Success = False : RetB = eRetB.Canceled : pOutReason = "Populate PriceLevels: User canceled sync" : Return Success
             Next i
 
             ' Moving pBeginIndex forward lets the caller call again for the next batch. A cancel

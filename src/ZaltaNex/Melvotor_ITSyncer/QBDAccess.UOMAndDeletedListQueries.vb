@@ -112,7 +112,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                     If Not PopulateCISMUOMData(UOMSetRetList, pUOMSetFromQBLO, pUOMUnitFromQBLO, pOutReason) Then
                         If pOutReason <> " " Then Common.fnDebug("Creating pUOMFromQBLO from UOMRetList failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         UOMQuerySub = False
-                        If Common.RetB = 2 Then GoTo sowErrX
+                        If Common.RetB = eRetB.Canceled Then GoTo sowErrX
                     Else
                         UOMQuerySub = True
                     End If
@@ -268,7 +268,7 @@ sowErr:
                 Response = ResponseMsgSet.ResponseList.GetAt(Cntr)
                 ' A stop request leaves before the response is read, sets RetB to 2 and returns
                 ' False.
-                If MelvotorITSync.bStop Then bStopIgnore = False : Common.RetB = 2 : GoTo sldqExit
+                If MelvotorITSync.bStop Then bStopIgnore = False : Common.RetB = eRetB.Canceled : GoTo sldqExit
 
                 Response = ResponseMsgSet.ResponseList.GetAt(0)
                 Dim qbStatusCode As Integer = Response.StatusCode

@@ -708,7 +708,7 @@ Partial Module QBDAccess
         ' discarded, RetB becomes 2, and the function returns False with an empty reason.
         If MelvotorITSync.bStop Then
             bStopIgnore = False
-            Common.RetB = 2
+            Common.RetB = eRetB.Canceled
         Else
             ' Only one request is in the set, so its response is at index 0. Response is
             ' module-level and keeps this result after the function returns.
@@ -746,7 +746,7 @@ Partial Module QBDAccess
                         InvoiceQuerySub = False
                         ' RetB 2 marks a stop requested during population. Both this path and the
                         ' normal path end at L1.
-                        If Common.RetB = 2 Then
+                        If Common.RetB = eRetB.Canceled Then
                             GoTo L1
                         End If
                     Else

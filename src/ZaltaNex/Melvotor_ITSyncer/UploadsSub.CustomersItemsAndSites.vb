@@ -182,7 +182,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                     If bStop Then
                         bRet = False
                         ' RetB is set to 2 only on this cancel path.
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get Customers: User canceled sync"
                         If SyncIDUploadAR(Eunmupc.enumUC2RALRIRENCustomers) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(Eunmupc.enumUC2RALRIRENCustomers), "UpdateCustomersFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                         SyncIDUploadAR(Eunmupc.enumUC2RALRIRENCustomers) = 0
@@ -393,7 +393,7 @@ DoUploadCustomersSubExit:
                     Application.DoEvents()
                     If bStop Then
                         bRet = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get Items: User canceled sync"
                         If SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItems) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItems), "UpdateItemsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                         SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItems) = 0
@@ -522,7 +522,7 @@ DoUploadItemsSubExit:
                 Application.DoEvents()
                 If bStop Then
                     bRet = False
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     pOutReason = "Get Inventory Sites: User canceled sync"
                     If SyncIDUploadAR(Eunmupc.enumUC2RALRIRENInventorySites) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(Eunmupc.enumUC2RALRIRENInventorySites), "UpdateInventorySitesFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                     SyncIDUploadAR(Eunmupc.enumUC2RALRIRENInventorySites) = 0
@@ -672,7 +672,7 @@ DoUploadInventorySitesSubExit:
                     Application.DoEvents()
                     If bStop Then
                         bRet = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get Item Sites: User canceled sync"
                         If SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItemSites) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItemSites), "UpdateItemSitesFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                         SyncIDUploadAR(Eunmupc.enumUC2RALRIRENItemSites) = 0

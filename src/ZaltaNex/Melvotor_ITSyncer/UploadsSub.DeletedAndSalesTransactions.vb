@@ -62,8 +62,8 @@ Partial Module UploadsSub
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
                 DoUploadDeletedTransactions = False
-                ' RetB = 2 is the value every cancel path in this module sets.
-                RetB = 2
+                ' RetB = eRetB.Canceled is the value every cancel path in this module sets.
+                RetB = eRetB.Canceled
                 pOutReason = "Get Deleted transaction into: User canceled sync"
                 If SyncIDUploadAR(8) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(8), "UpdateDeletedTransactionsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(8) = 0
@@ -124,7 +124,7 @@ Partial Module UploadsSub
             ' or 18.
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
@@ -168,13 +168,13 @@ Partial Module UploadsSub
             End If
             '-------------------------------------------------------------SalesReceipts----
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
@@ -209,13 +209,13 @@ Partial Module UploadsSub
             End If
             '-------------------------------------------------------------CreditMemos----
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
@@ -247,13 +247,13 @@ Partial Module UploadsSub
                 End If
             End If
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
@@ -286,13 +286,13 @@ Partial Module UploadsSub
 
             End If
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If
             System.Windows.Forms.Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadSalesTransactions = False
                 Exit Function
             End If

@@ -95,7 +95,7 @@ Partial Module UploadsSub
             If bStop = True Then
                 bRetBool = False
                 ' Every cancel path in this module sets RetB to 2.
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get Deleted list into: User canceled sync"
                 If SyncIDUploadAR(8) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(8), "UpdateDeletedRecordsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(8) = 0
@@ -225,7 +225,7 @@ Partial Module UploadsSub
             Application.DoEvents()
             If bStop = True Then
                 bRetBool = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get Terms: User canceled sync"
                 If SyncIDUploadAR(7) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(7), "UpdatePaymentTermsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(7) = 0
@@ -336,7 +336,7 @@ Partial Module UploadsSub
             Application.DoEvents()
             If bStop = True Then
                 bRetBool = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get SalesReps: User canceled sync"
                 If SyncIDUploadAR(3) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(3), "UpdateSalesRepsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(3) = 0
@@ -425,7 +425,7 @@ Partial Module UploadsSub
             Application.DoEvents()
             If bStop = True Then
                 bRetBool = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get ShipMethods: User canceled sync"
                 If SyncIDUploadAR(4) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(4), "UpdateShipMethodsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(4) = 0

@@ -91,7 +91,7 @@ Partial Module UploadsSub
 
             If bStop Then
                 DoUploadJobTypesSub = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get JobTypes: User canceled sync"
                 If SyncIDUploadAR(6) > 0 Then
                     client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(6), "UpdateJobTypesFromQB2RALRIREN",
@@ -217,7 +217,7 @@ Partial Module UploadsSub
 
             If bStop Then
                 DoUploadCustomerTypesSub = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get CustomerTypes: User canceled sync"
                 If SyncIDUploadAR(5) > 0 Then
                     client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(5), "UpdateCustomerTypesFromQB2RALRIREN",
@@ -344,7 +344,7 @@ Partial Module UploadsSub
 
             If bStop Then
                 DoUploadUOMsSub = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get UOMs: User canceled sync"
                 If SyncIDUploadAR(10) > 0 Then
                     client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(10), "UpdateUOMSetsFromQB2RALRIREN",

@@ -20,7 +20,7 @@ Partial Module UploadsSub
             ' DoEvents lets a pending cancel click set bStop before any server call is made.
             Call Application.DoEvents()
             If bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadListsSub = False
                 Exit Function
             End If
@@ -34,7 +34,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         ' Exit Try skips the rest of this section, and the bStop test after End
                         ' Try then leaves the function.
                         Exit Try
@@ -145,13 +145,13 @@ Partial Module UploadsSub
                 ' The first check catches a cancel raised while the section ran. The second, after
                 ' DoEvents, catches a click that was still queued.
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -162,7 +162,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -240,13 +240,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(7) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -257,7 +257,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -331,13 +331,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(3) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -348,7 +348,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -418,13 +418,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(4) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -435,7 +435,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -505,13 +505,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(6) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -522,7 +522,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -590,13 +590,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(5) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -607,7 +607,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -675,13 +675,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(10) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -692,7 +692,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -756,13 +756,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(0) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -773,7 +773,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -837,13 +837,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(1) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -854,7 +854,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -920,13 +920,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(19) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -937,7 +937,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -1002,13 +1002,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(20) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
@@ -1019,7 +1019,7 @@ Partial Module UploadsSub
                 Try
                     Call Application.DoEvents()
                     If bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         Exit Try
                     End If
                     pOutReason = ""
@@ -1085,13 +1085,13 @@ Partial Module UploadsSub
                     SyncIDUploadAR(2) = 0
                 End Try
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If
                 Call Application.DoEvents()
                 If bStop = True Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadListsSub = False
                     Exit Function
                 End If

@@ -28,7 +28,7 @@ Partial Module UploadsSub
             Application.DoEvents()
             ' Checked before touching QuickBooks. Every cancel path here sets RetB to 2.
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If
@@ -108,7 +108,7 @@ Partial Module UploadsSub
                     Application.DoEvents()
                     If bStop Then
                         lcReturn = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get SalesOrders: User canceled sync"
                         If SyncIDUploadAR(14) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(14), "UpdateSalesOrdersFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                         SyncIDUploadAR(14) = 0
@@ -119,14 +119,14 @@ Partial Module UploadsSub
                 lcSummaryOfWork &= "SalesOrders: " & lcNbrInBatch.ToString.Trim
             End If
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If
 
             Application.DoEvents()
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If
@@ -167,7 +167,7 @@ Partial Module UploadsSub
         Try
             Application.DoEvents()
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If
@@ -232,7 +232,7 @@ Partial Module UploadsSub
                     Application.DoEvents()
                     If bStop Then
                         lcReturn = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get PurchaseOrders: User canceled sync"
                         If SyncIDUploadAR(15) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(15), "UpdatePurchaseOrdersFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                         SyncIDUploadAR(15) = 0
@@ -242,14 +242,14 @@ Partial Module UploadsSub
                 lcSummaryOfWork &= "PurchaseOrders: " & lcNbrInBatch.ToString.Trim
             End If
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If
 
             Application.DoEvents()
             If bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 lcReturn = False
                 Return False
             End If

@@ -53,9 +53,9 @@ Partial Module UploadsSub
                             fnDebug("PopulateRALRIRENPriceLevelData failed " & pOutReason, 5, False, True, False, False, False, False, 3000000)
                         End If
                         DoUploadPriceLevelsSub = False
-                        ' RetB = 2 means the user canceled, so leave quietly. Any other failure
+                        ' RetB = eRetB.Canceled means the user canceled, so leave quietly. Any other failure
                         ' throws so the Catch block builds the reason text.
-                        If RetB = 2 Then GoTo Exit_Function
+                        If RetB = eRetB.Canceled Then GoTo Exit_Function
                         Throw New System.Exception()
                     End If
                     DoUploadPriceLevelsSub = True
@@ -80,7 +80,7 @@ Partial Module UploadsSub
             System.Windows.Forms.Application.DoEvents()
             If bStop Then
                 DoUploadPriceLevelsSub = False
-                RetB = 2
+                RetB = eRetB.Canceled
                 pOutReason = "Get Price Levels: User canceled sync"
                 If SyncIDUploadAR(2) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(2), "UpdatePriceLevelsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
                 SyncIDUploadAR(2) = 0

@@ -188,7 +188,7 @@ Partial Module UploadsSub
                     If bStop Then
                         success = False
                         ' RetB is set to 2 on every user cancel in this function.
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get Invoices: User canceled sync"
                         If SyncIDUploadAR(13) > 0 Then
                             client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(13), "UpdateSalesTransactionsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
@@ -315,7 +315,7 @@ Partial Module UploadsSub
                     ' Same between-batch cancel check as the Invoices branch.
                     If bStop Then
                         success = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get SalesReceipts: User canceled sync"
                         If SyncIDUploadAR(13) > 0 Then
                             client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(13), "UpdateSalesTransactionsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
@@ -434,7 +434,7 @@ Partial Module UploadsSub
                     System.Windows.Forms.Application.DoEvents()
                     If bStop Then
                         success = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get CreditMemos: User canceled sync"
                         If SyncIDUploadAR(13) > 0 Then
                             client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(13), "UpdateSalesTransactionsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")
@@ -560,7 +560,7 @@ Partial Module UploadsSub
                     System.Windows.Forms.Application.DoEvents()
                     If bStop Then
                         success = False
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         pOutReason = "Get Estimates: User canceled sync"
                         If SyncIDUploadAR(13) > 0 Then
                             client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(13), "UpdateSalesTransactionsFromQB2RALRIREN", gblSyncType, "User canceled sync", "")

@@ -14,9 +14,9 @@ Partial Module UploadsSub
 
             'DO UPLOADS
             System.Windows.Forms.Application.DoEvents()
-            ' RetB = 2 is set on every stop exit in this function.
+            ' RetB = eRetB.Canceled is set on every stop exit in this function.
             If MelvotorITSync.bStop = True Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 ' Exit Function still runs the Finally below.
                 DoUploadTransactionsSub = False
                 Exit Function
@@ -31,7 +31,7 @@ Partial Module UploadsSub
                     Try
                         System.Windows.Forms.Application.DoEvents()
                         If MelvotorITSync.bStop = True Then
-                            RetB = 2
+                            RetB = eRetB.Canceled
                             GoTo SkipDeletedTrans
                         End If
 
@@ -160,13 +160,13 @@ SkipDeletedTrans:
             ' Checked before and after DoEvents so a stop request handled by the message loop ends
             ' the run before the next step starts.
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
             System.Windows.Forms.Application.DoEvents()
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
@@ -181,7 +181,7 @@ SkipDeletedTrans:
                 Try
                     System.Windows.Forms.Application.DoEvents()
                     If MelvotorITSync.bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         GoTo SkipSalesTrans
                     End If
 
@@ -332,13 +332,13 @@ SkipDeletedTrans:
                 End Try
 SkipSalesTrans:
                 If MelvotorITSync.bStop Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadTransactionsSub = False
                     Exit Try
                 End If
                 System.Windows.Forms.Application.DoEvents()
                 If MelvotorITSync.bStop Then
-                    RetB = 2
+                    RetB = eRetB.Canceled
                     DoUploadTransactionsSub = False
                     Exit Try
                 End If
@@ -348,7 +348,7 @@ SkipSalesTrans:
                 Try
                     System.Windows.Forms.Application.DoEvents()
                     If MelvotorITSync.bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         GoTo SkipSalesOrders
                     End If
 
@@ -436,13 +436,13 @@ SkipSalesTrans:
 SkipSalesOrders:
             End If
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
             System.Windows.Forms.Application.DoEvents()
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
@@ -452,7 +452,7 @@ SkipSalesOrders:
                 Try
                     System.Windows.Forms.Application.DoEvents()
                     If MelvotorITSync.bStop = True Then
-                        RetB = 2
+                        RetB = eRetB.Canceled
                         GoTo SkipPurchaseOrders
                     End If
                     pOutReason = ""
@@ -540,25 +540,25 @@ SkipSalesOrders:
 SkipPurchaseOrders:
             End If
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
             System.Windows.Forms.Application.DoEvents()
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
 
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If
             System.Windows.Forms.Application.DoEvents()
             If MelvotorITSync.bStop Then
-                RetB = 2
+                RetB = eRetB.Canceled
                 DoUploadTransactionsSub = False
                 Exit Try
             End If

@@ -15,11 +15,11 @@ Partial Module UploadsSub
         ' Lets pending window messages run so a cancel click can set bStop before any upload
         ' starts.
         Application.DoEvents()
-        If bStop Then RetB = 2 : GoTo SkipAll
+        If bStop Then RetB = eRetB.Canceled : GoTo SkipAll
 
         If DoUploadAR(17) Then
             If Not DoUploadListsSub(pOutReason) Then
-                If bStop Then RetB = 2 : GoTo SkipAll
+                If bStop Then RetB = eRetB.Canceled : GoTo SkipAll
                 bUploadOk = False
             End If
         End If
@@ -28,7 +28,7 @@ Partial Module UploadsSub
             ' Runs even when the list upload failed; only a cancel skips it, and its reason
             ' replaces the earlier one.
             If Not DoUploadTransactionsSub(pOutReason) Then
-                If bStop Then RetB = 2 : GoTo SkipAll
+                If bStop Then RetB = eRetB.Canceled : GoTo SkipAll
                 bUploadOk = False
             End If
         End If
