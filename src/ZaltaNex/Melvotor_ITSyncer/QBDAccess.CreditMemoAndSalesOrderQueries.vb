@@ -89,7 +89,7 @@ Partial Module QBDAccess
         ' The request is built for the country and SDK version found at open time. Fields newer
         ' than qbMaj.qbMin raise qbErrNotInVer.
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             RetStr = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             fnDebug(RetStr, 5, False, True, False, False, False, False, 3000000)
         End If
@@ -358,7 +358,7 @@ ErrorTrap:
         End If
 
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             RetStr = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             fnDebug(RetStr, 5, False, True, False, False, False, False, 3000000)
         End If

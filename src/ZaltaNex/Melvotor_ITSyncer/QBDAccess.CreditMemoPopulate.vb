@@ -340,7 +340,7 @@ Partial Module QBDAccess
                             If Not mySalesTransactionHeaderCustomFieldFromQB Is Nothing Then
                                 pSalesTransactionHeaderCustomFieldFromQBLO.Add(mySalesTransactionHeaderCustomFieldFromQB)
                                 ' Logged only at verbosity 3 or above.
-                                If intLogVerbosity >= 3 Then
+                                If intLogVerbosity >= eLogVerbosity.Debug Then
                                     Dim logM As String = "add CreditMemocustomfield " & mySalesTransactionHeaderCustomFieldFromQB.SalesTransactionHeaderTxnID & " " & mySalesTransactionHeaderCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionHeaderCustomFieldFromQB.DataExtValue.ToString
                                     fnDebug(logM, 5, False, True, False, False, False, False, 3000000)
                                 End If
@@ -449,7 +449,7 @@ Partial Module QBDAccess
 
                                     If Not mySalesTransactionLineCustomFieldFromQB Is Nothing Then
                                         pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromQB)
-                                        If intLogVerbosity >= 3 Then
+                                        If intLogVerbosity >= eLogVerbosity.Debug Then
                                             Dim logM As String = "add CreditMemolinecustomfield " & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromQB.DataExtValue.ToString
                                             fnDebug(logM, 5, False, True, False, False, False, False, 3000000)
                                         End If
@@ -541,7 +541,7 @@ Partial Module QBDAccess
 
                                             If Not mySalesTransactionLineCustomFieldFromIQB Is Nothing Then
                                                 pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromIQB)
-                                                If intLogVerbosity >= 3 Then
+                                                If intLogVerbosity >= eLogVerbosity.Debug Then
                                                     Dim logM As String = "add CreditMemolinecustomfield " & mySalesTransactionLineCustomFieldFromIQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromIQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromIQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromIQB.DataExtValue.ToString
                                                     fnDebug(logM, 5, False, True, False, False, False, False, 3000000)
                                                 End If
@@ -642,7 +642,7 @@ Partial Module QBDAccess
 
                                     If Not mySalesTransactionLineCustomFieldFromIQB Is Nothing Then
                                         pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromIQB)
-                                        If intLogVerbosity >= 3 Then
+                                        If intLogVerbosity >= eLogVerbosity.Debug Then
                                             Dim logM As String = "add CreditMemolinecustomfield " & mySalesTransactionLineCustomFieldFromIQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromIQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromIQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromIQB.DataExtValue.ToString
                                             fnDebug(logM, 5, False, True, False, False, False, False, 3000000)
                                         End If

@@ -219,7 +219,7 @@ Partial Module QBDAccess
                             If Common.intLogVerbosity = 5 Then ErrorLogHandling.WriteLog("Add customercontact: " & myCustomerContact.CompanyID.ToString & " " & myCustomerContact.CompanyID.ToString & " " & myCustomerContact.CustomerListID.ToString & " " & myCustomerContact.ContactListID.ToString & " " & myCustomerContact.CreatedDT.ToString & " " & myCustomerContact.ModifiedDT.ToString & " " & myCustomerContact.Name.ToString & " " & myCustomerContact.FullName.ToString & " " & myCustomerContact.ContactFirstName.ToString & " " & myCustomerContact.ContactMiddleName.ToString & " " & myCustomerContact.ContactLastName.ToString & " " & myCustomerContact.ContactTitle.ToString & " " & myCustomerContact.ContactSalutation.ToString & " " & myCustomerContact.Methods.ToString & " ", False, "", "", "", "", "", "", "Added")
                             If myCustomerContact IsNot Nothing Then
                                 pCustomerContactFromQBLO.Add(myCustomerContact)
-                                If Common.intLogVerbosity >= 3 Then ErrorLogHandling.WriteLog("Add customercontact " & myCustomerContact.CustomerListID.ToString & " " & myCustomerContact.ContactListID.ToString & " " & myCustomerContact.Name.ToString, False, "", "", "", "", "", "", "Added")
+                                If Common.intLogVerbosity >= eLogVerbosity.Debug Then ErrorLogHandling.WriteLog("Add customercontact " & myCustomerContact.CustomerListID.ToString & " " & myCustomerContact.ContactListID.ToString & " " & myCustomerContact.Name.ToString, False, "", "", "", "", "", "", "Added")
                             End If
                         Next
 
@@ -253,7 +253,7 @@ Partial Module QBDAccess
                         myCustomerCustomField.DataExtType = QBGetStringVal(pDataExt.DataExtType, 0)
                         If myCustomerCustomField IsNot Nothing Then
                             pCustomerCustomFieldFromQBLO.Add(myCustomerCustomField)
-                            If Common.intLogVerbosity >= 3 Then Common.fnDebug("add customercustomfield " & myCustomerCustomField.CustomerListID.ToString & " " & myCustomerCustomField.DataExtName.ToString & " " & myCustomerCustomField.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)
+                            If Common.intLogVerbosity >= eLogVerbosity.Debug Then Common.fnDebug("add customercustomfield " & myCustomerCustomField.CustomerListID.ToString & " " & myCustomerCustomField.DataExtName.ToString & " " & myCustomerCustomField.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)
                         End If
                     Next
                 End If

@@ -119,7 +119,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             'Create the request message set object
             RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 Dim S As String = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
                 fnDebug(S)
             End If

@@ -73,7 +73,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             ' send.
             If pClear OrElse pOutInRequestMsgSet Is Nothing Then
                 pOutInRequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-                If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
+                If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
                 ' roeContinue makes QuickBooks keep processing the other requests in the set when
                 ' one fails.
                 pOutInRequestMsgSet.Attributes.OnError = qbfc16.ENRqOnError.roeContinue

@@ -51,7 +51,7 @@ Partial Module QBDAccess
             QBOpen(MelvotorITSync.QBDCompanyFile, "", True, False, True, True, False, "")
         End If
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
         RequestMsgSet.ClearRequests()
         ' With roeContinue the SDK keeps processing the remaining requests in the set after one
         ' fails.
@@ -247,7 +247,7 @@ ErrHand:
             ' This local shadows the module-level RequestMsgSet and is always Nothing here, so a
             ' new request set is built on each call, using UseQBCountry.
             If RequestMsgSet Is Nothing Then RequestMsgSet = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
-            If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
+            If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
             RequestMsgSet.ClearRequests()
             RequestMsgSet.Attributes.OnError = ENRqOnError.roeContinue
             CustomerAddRq = RequestMsgSet.AppendCustomerAddRq

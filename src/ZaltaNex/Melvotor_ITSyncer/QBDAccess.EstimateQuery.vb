@@ -91,7 +91,7 @@ Partial Module QBDAccess
         ' This local request set hides the module-level one, so the handler logs the request built
         ' here.
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
 
         RequestMsgSet.ClearRequests()
         RequestMsgSet.Attributes.OnError = ENRqOnError.roeContinue

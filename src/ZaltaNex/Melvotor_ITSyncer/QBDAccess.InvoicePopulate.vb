@@ -352,7 +352,7 @@ Partial Module QBDAccess
                                 If mSalesTransactionHeaderCustomFieldFromQB IsNot Nothing Then
                                     pSalesTransactionHeaderCustomFieldFromQBLO.Add(mSalesTransactionHeaderCustomFieldFromQB)
                                     ' Logged only at verbosity 3 or higher.
-                                    If intLogVerbosity >= 3 Then
+                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                         fnDebug("add invoicecustomfield " & mSalesTransactionHeaderCustomFieldFromQB.SalesTransactionHeaderTxnID &
                                                                     " " & mSalesTransactionHeaderCustomFieldFromQB.DataExtName.ToString &
                                                                     " " & mSalesTransactionHeaderCustomFieldFromQB.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)
@@ -449,7 +449,7 @@ Partial Module QBDAccess
                                         mInvoiceLineCustomFieldRetFromQB.DataExtType = QBGetStringVal(mInvoiceLineDataExtRet.DataExtType, 0)
                                         If mInvoiceLineCustomFieldRetFromQB IsNot Nothing Then
                                             pSalesTransactionLineCustomFieldFromQBLO.Add(mInvoiceLineCustomFieldRetFromQB)
-                                            If intLogVerbosity >= 3 Then
+                                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                                 fnDebug("add Invoicelinecustomfield " & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnHeaderID & "/" & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnLineID &
                                                                             " " & mInvoiceLineCustomFieldRetFromQB.DataExtName.ToString &
                                                                             " " & mInvoiceLineCustomFieldRetFromQB.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)
@@ -524,7 +524,7 @@ Partial Module QBDAccess
                                                 mInvoiceLineCustomFieldRetFromQB.DataExtType = QBGetStringVal(mInvoiceLineDataExtRet.DataExtType, 0)
                                                 If mInvoiceLineCustomFieldRetFromQB IsNot Nothing Then
                                                     pSalesTransactionLineCustomFieldFromQBLO.Add(mInvoiceLineCustomFieldRetFromQB)
-                                                    If intLogVerbosity >= 3 Then
+                                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                                         fnDebug("add Invoicelinecustomfield " & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnHeaderID & "/" & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnLineID &
                                                                                     " " & mInvoiceLineCustomFieldRetFromQB.DataExtName.ToString &
                                                                                     " " & mInvoiceLineCustomFieldRetFromQB.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)
@@ -614,7 +614,7 @@ Partial Module QBDAccess
                                         mInvoiceLineCustomFieldRetFromQB.DataExtType = QBGetStringVal(mInvoiceLineDataExtRet.DataExtType, 0)
                                         If mInvoiceLineCustomFieldRetFromQB IsNot Nothing Then
                                             pSalesTransactionLineCustomFieldFromQBLO.Add(mInvoiceLineCustomFieldRetFromQB)
-                                            If intLogVerbosity >= 3 Then
+                                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                                 fnDebug("add invoicelinecustomfield " & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnHeaderID & "/" & mInvoiceLineCustomFieldRetFromQB.SalesTransactionLineTxnLineID &
                                                                                     " " & mInvoiceLineCustomFieldRetFromQB.DataExtName.ToString &
                                                                                     " " & mInvoiceLineCustomFieldRetFromQB.DataExtValue.ToString, 5, False, True, False, False, False, False, 3000000)

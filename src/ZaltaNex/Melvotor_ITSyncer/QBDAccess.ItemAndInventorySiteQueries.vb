@@ -88,7 +88,7 @@ Partial Module QBDAccess
         End If
 
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
         RequestMsgSet.ClearRequests()
         RequestMsgSet.Attributes.OnError = Interop.QBFC16.ENRqOnError.roeContinue
 
@@ -343,7 +343,7 @@ DisplayError:
         GoTo CreateRq
 CreateRq:
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
         RequestMsgSet.ClearRequests()
         RequestMsgSet.Attributes.OnError = Interop.QBFC16.ENRqOnError.roeContinue
 

@@ -76,7 +76,7 @@ Partial Module QBDAccess
         ' The country and version fields of this module must be set before this point, because
         ' every request is built from them.
         lRequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
 
         lRequestMsgSet.ClearRequests()
         ' Tells the SDK to go on after a failed request instead of stopping the whole set, so the
@@ -294,7 +294,7 @@ L3:
         pOutInIteratorRemaining = 0
 
         lRequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
+        If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin), 5, False, True, False, False, False, False, 3000000)
         lRequestMsgSet.ClearRequests()
         lRequestMsgSet.Attributes.OnError = ENRqOnError.roeContinue
         lPriceLevelQuery = lRequestMsgSet.AppendPriceLevelQueryRq

@@ -52,7 +52,7 @@ Partial Module QBDAccess
                     myRequestMsgSet = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
                 End If
 
-                If intLogVerbosity >= 3 Then
+                If intLogVerbosity >= eLogVerbosity.Debug Then
                     strDebugMessage = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
                     fnDebug(strDebugMessage, 5, False, True, False, False, False, False, 3000000)
                 End If

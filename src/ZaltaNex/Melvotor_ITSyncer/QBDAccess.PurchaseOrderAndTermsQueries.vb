@@ -77,7 +77,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             requestSet.Attributes.OnError = QBFC16.ENRqOnError.roeContinue
             ' Country and SDK version are logged because they decide which fields the request set
             ' accepts.
-            If Common.intLogVerbosity >= 3 Then
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then
                 Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
             End If
             poQuery = requestSet.AppendPurchaseOrderQueryRq()
@@ -258,11 +258,11 @@ L3:
             Dim iRespType, iTerm As Short
             Dim termsRetList As QBFC16.IORTermsRetList
             Dim termsRet As QBFC16.IORTermsRet
-            If Common.intLogVerbosity >= 3 Then
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then
                 Common.fnDebug("Terms Query Sub Entered " & pName & ", " & pListID, 5, False, True, False, False, False, False, 3000000)
             End If
             requestSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-            If Common.intLogVerbosity >= 3 Then
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then
                 Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
             End If
             requestSet.ClearRequests()

@@ -326,7 +326,7 @@ Partial Module QBDAccess
                                     pPurchaseOrderHeaderCustomFieldFromQBLO.Add(myPurchaseOrderHeaderCustomFieldFromQB)
                                     ' Each custom field is written to the debug log only when
                                     ' intLogVerbosity is 3 or more.
-                                    If intLogVerbosity >= 3 Then
+                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                         Dim xMsg As String = "add PurchaseOrdercustomfield " & myPurchaseOrderHeaderCustomFieldFromQB.PurchaseOrderHeaderTxnID & " " & myPurchaseOrderHeaderCustomFieldFromQB.DataExtName.ToString & " " & myPurchaseOrderHeaderCustomFieldFromQB.DataExtValue.ToString
                                         fnDebug(xMsg, 5, False, True, False, False, False, False, 3000000)
                                     End If
@@ -422,7 +422,7 @@ Partial Module QBDAccess
                                         If myPurchaseOrderLineCustomFieldFromQB Is Nothing Then
                                         Else
                                             pPurchaseOrderLineCustomFieldFromQBLO.Add(myPurchaseOrderLineCustomFieldFromQB)
-                                            If intLogVerbosity >= 3 Then
+                                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                                 Dim xMsg As String = "add PurchaseOrderlinecustomfield " & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnHeaderID & "/" & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnLineID & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtName.ToString & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtValue.ToString
                                                 fnDebug(xMsg, 5, False, True, False, False, False, False, 3000000)
                                             End If
@@ -541,7 +541,7 @@ Partial Module QBDAccess
                                                 If myPurchaseOrderLineCustomFieldFromQB Is Nothing Then
                                                 Else
                                                     pPurchaseOrderLineCustomFieldFromQBLO.Add(myPurchaseOrderLineCustomFieldFromQB)
-                                                    If intLogVerbosity >= 3 Then
+                                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                                         Dim xMsg As String = "add PurchaseOrderlinecustomfield " & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnHeaderID & "/" & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnLineID & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtName.ToString & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtValue.ToString
                                                         fnDebug(xMsg, 5, False, True, False, False, False, False, 3000000)
                                                     End If
@@ -674,7 +674,7 @@ Partial Module QBDAccess
                                         If myPurchaseOrderLineCustomFieldFromQB Is Nothing Then
                                         Else
                                             pPurchaseOrderLineCustomFieldFromQBLO.Add(myPurchaseOrderLineCustomFieldFromQB)
-                                            If intLogVerbosity >= 3 Then
+                                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                                 Dim xMsg As String = "add PurchaseOrderlinecustomfield " & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnHeaderID & "/" & myPurchaseOrderLineCustomFieldFromQB.PurchaseOrderLineTxnLineID & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtName.ToString & " " & myPurchaseOrderLineCustomFieldFromQB.DataExtValue.ToString
                                                 fnDebug(xMsg, 5, False, True, False, False, False, False, 3000000)
                                             End If

@@ -220,7 +220,7 @@ Partial Module QBDAccess
                             myItemCustomField.DataExtValue = QBGetStringVal(pDataExt.DataExtValue, 200)
                             myItemCustomField.DataExtType = QBGetStringVal(pDataExt.DataExtType, 0)
                             pItemCustomFieldFromQBLO.Add(myItemCustomField)
-                            If intLogVerbosity >= 3 Then fnDebug("add itemcustomfield " & myItemCustomField.ItemListID & " " & myItemCustomField.DataExtName & " " & myItemCustomField.DataExtValue, 5, False, True, False, False, False, False, 3000000)
+                            If intLogVerbosity >= eLogVerbosity.Debug Then fnDebug("add itemcustomfield " & myItemCustomField.ItemListID & " " & myItemCustomField.DataExtName & " " & myItemCustomField.DataExtValue, 5, False, True, False, False, False, False, 3000000)
                         Next
                     End If
 

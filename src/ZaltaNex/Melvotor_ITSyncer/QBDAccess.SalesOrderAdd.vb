@@ -55,7 +55,7 @@ Partial Module QBDAccess
                 myRequestMsgSet = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
             End If
 
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
 
                 pForceStop = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
                 fnDebug(pForceStop, 5, False, True, False, False, False, False, 3000000)
@@ -176,7 +176,7 @@ Partial Module QBDAccess
                 Dim myExtReq As IMsgSetRequest
                 myExtReq = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
 
-                If intLogVerbosity >= 3 Then
+                If intLogVerbosity >= eLogVerbosity.Debug Then
 
                     pForceStop = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
                     fnDebug(pForceStop, 5, False, True, False, False, False, False, 3000000)

@@ -323,7 +323,7 @@ Partial Module QBDAccess
                                 pSalesOrderHeaderCustomFieldFromQBLO.Add(an_SalesOrderHeaderCustomFieldFromQB)
                                 ' Logged only at verbosity 3 or higher. This runs once per custom
                                 ' field, so orders with many fields produce many log lines.
-                                If intLogVerbosity >= 3 Then
+                                If intLogVerbosity >= eLogVerbosity.Debug Then
                                     fnDebug("add SalesOrdercustomfield " & an_SalesOrderHeaderCustomFieldFromQB.SalesOrderHeaderTxnID & " " &
                                         an_SalesOrderHeaderCustomFieldFromQB.DataExtName.ToString & " " & an_SalesOrderHeaderCustomFieldFromQB.DataExtValue.ToString,
                                         5, False, True, False, False, False, False, 3000000)
@@ -412,7 +412,7 @@ Partial Module QBDAccess
                                     freeformCustomFieldRet.DataExtType = QBGetStringVal(qbCustomField.DataExtType, 0)
                                     If freeformCustomFieldRet IsNot Nothing Then
                                         pSalesOrderLineCustomFieldFromQBLO.Add(freeformCustomFieldRet)
-                                        If intLogVerbosity >= 3 Then
+                                        If intLogVerbosity >= eLogVerbosity.Debug Then
                                             fnDebug("add SalesOrderlinecustomfield " & freeformCustomFieldRet.SalesOrderLineTxnHeaderID & "/" & freeformCustomFieldRet.SalesOrderLineTxnLineID & " " &
                                                 freeformCustomFieldRet.DataExtName.ToString & " " & freeformCustomFieldRet.DataExtValue.ToString,
                                                 5, False, True, False, False, False, False, 3000000)
@@ -497,7 +497,7 @@ Partial Module QBDAccess
                                             freeformCustomFieldRet.DataExtType = QBGetStringVal(qbCustomField.DataExtType, 0)
                                             If freeformCustomFieldRet IsNot Nothing Then
                                                 pSalesOrderLineCustomFieldFromQBLO.Add(freeformCustomFieldRet)
-                                                If intLogVerbosity >= 3 Then
+                                                If intLogVerbosity >= eLogVerbosity.Debug Then
                                                     fnDebug("add SalesOrderlinecustomfield " & freeformCustomFieldRet.SalesOrderLineTxnHeaderID & "/" & freeformCustomFieldRet.SalesOrderLineTxnLineID & " " &
                                                         freeformCustomFieldRet.DataExtName.ToString & " " & freeformCustomFieldRet.DataExtValue.ToString,
                                                         5, False, True, False, False, False, False, 3000000)
@@ -599,7 +599,7 @@ Partial Module QBDAccess
                                     freeformCustomFieldRet.DataExtType = QBGetStringVal(qbCustomField.DataExtType, 0)
                                     If freeformCustomFieldRet IsNot Nothing Then
                                         pSalesOrderLineCustomFieldFromQBLO.Add(freeformCustomFieldRet)
-                                        If intLogVerbosity >= 3 Then
+                                        If intLogVerbosity >= eLogVerbosity.Debug Then
                                             fnDebug("add SalesOrderlinecustomfield " & freeformCustomFieldRet.SalesOrderLineTxnHeaderID & "/" & freeformCustomFieldRet.SalesOrderLineTxnLineID & " " &
                                                 freeformCustomFieldRet.DataExtName.ToString & " " & freeformCustomFieldRet.DataExtValue.ToString,
                                                 5, False, True, False, False, False, False, 3000000)

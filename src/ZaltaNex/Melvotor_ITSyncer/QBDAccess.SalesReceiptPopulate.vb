@@ -346,7 +346,7 @@ Partial Module QBDAccess
                         If Not mySalesTransactionHeaderCustomFieldFromQB Is Nothing Then
                             pSalesTransactionHeaderCustomFieldFromQBLO.Add(mySalesTransactionHeaderCustomFieldFromQB)
                             ' The per-field trace is written only at verbosity 3 or higher.
-                            If intLogVerbosity >= 3 Then
+                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                 strSimpleException = "add SalesReceiptcustomfield " & mySalesTransactionHeaderCustomFieldFromQB.SalesTransactionHeaderTxnID & " " & mySalesTransactionHeaderCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionHeaderCustomFieldFromQB.DataExtValue.ToString
                                 fnDebug(strSimpleException, 5, False, True, False, False, False, False, 3000000)
                             End If
@@ -441,7 +441,7 @@ Partial Module QBDAccess
                                 mySalesTransactionLineCustomFieldFromQB.DataExtType = QBGetStringVal(datext.DataExtType, 0)
                                 If Not mySalesTransactionLineCustomFieldFromQB Is Nothing Then
                                     pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromQB)
-                                    If intLogVerbosity >= 3 Then
+                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                         strSimpleException = "add SalesReceiptlinecustomfield " & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromQB.DataExtValue.ToString
                                         fnDebug(strSimpleException, 5, False, True, False, False, False, False, 3000000)
                                     End If
@@ -530,7 +530,7 @@ Partial Module QBDAccess
                                         mySalesTransactionLineCustomFieldFromQB.DataExtType = QBGetStringVal(datext.DataExtType, 0)
                                         If Not mySalesTransactionLineCustomFieldFromQB Is Nothing Then
                                             pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromQB)
-                                            If intLogVerbosity >= 3 Then
+                                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                                 strSimpleException = "add SalesReceiptlinecustomfield " & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromQB.DataExtValue.ToString
                                                 fnDebug(strSimpleException, 5, False, True, False, False, False, False, 3000000)
                                             End If
@@ -631,7 +631,7 @@ Partial Module QBDAccess
                                 mySalesTransactionLineCustomFieldFromQB.DataExtType = QBGetStringVal(datext.DataExtType, 0)
                                 If Not mySalesTransactionLineCustomFieldFromQB Is Nothing Then
                                     pSalesTransactionLineCustomFieldFromQBLO.Add(mySalesTransactionLineCustomFieldFromQB)
-                                    If intLogVerbosity >= 3 Then
+                                    If intLogVerbosity >= eLogVerbosity.Debug Then
                                         strSimpleException = "add SalesReceiptlinecustomfield " & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnHeaderID & "/" & mySalesTransactionLineCustomFieldFromQB.SalesTransactionLineTxnLineID & " " & mySalesTransactionLineCustomFieldFromQB.DataExtName.ToString & " " & mySalesTransactionLineCustomFieldFromQB.DataExtValue.ToString
                                         fnDebug(strSimpleException, 5, False, True, False, False, False, False, 3000000)
                                     End If

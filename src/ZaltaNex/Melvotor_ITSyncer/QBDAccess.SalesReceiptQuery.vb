@@ -71,7 +71,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             ' by this call.
             Dim RequestMsgSet As QBFC16.IMsgSetRequest
             RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 Dim strTempStr As String
                 strTempStr = "QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin)
                 fnDebug(strTempStr, 5, False, True, False, False, False, False, 3000000)

@@ -16,7 +16,7 @@ Partial Module QBDAccess
     ''' </summary>
     Public Function SalesRepQuerySub(ByRef pSalesRepFromQBLO As List(Of RALRIREN.SalesRepFromQB), Optional ByRef pName As String = "", Optional ByRef pListID As String = "", Optional ByRef pActive As ENActiveStatus = ENActiveStatus.asAll, Optional pFromModDateTime As Date = Nothing, Optional ByVal pToModDateTime As Date = Nothing, Optional pIterationMax As Integer = 300, Optional ByRef pOutInIteratorID As String = "", Optional ByRef pOutInIteratorRemaining As Integer = 0, Optional ByRef pOutReason As String = "") As Boolean
 
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             Call fnDebug("Sales Rep Query Sub Entered - NOT using iteration " & pName & ", " & pListID & " Mod From=" & pFromModDateTime & " Mod to=" & pToModDateTime)
         End If
         WhereAt = "SalesRepQuerySub"
@@ -32,7 +32,7 @@ Partial Module QBDAccess
         End If
         'Contruct the request message set, needs a request, can query several things.  Can specify iterator, wher to start, return number requested.
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             Call fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin))
         End If
 
@@ -131,7 +131,7 @@ Partial Module QBDAccess
             End If
         End If
 
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             Call fnDebug("Sales rep Query Sub end sub")
         End If
 Exit_SalesRepQuerySub:
@@ -140,7 +140,7 @@ Exit_SalesRepQuerySub:
         If Not SalesRepCollection Is Nothing Then
             msg2 = " count=" & SalesRepCollection.Count
         End If
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             Call fnDebug("Sales Rep Query Sub Exit " & SalesRepQuerySub & " " & pOutReason & msg2)
         End If
     End Function
@@ -380,7 +380,7 @@ Err1:
         ' rather than a new one.
         If pClear = True OrElse pOutInRequestMsgSet Is Nothing Then
             pOutInRequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 Call fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin))
             End If
 

@@ -48,7 +48,7 @@ Partial Module QBDAccess
             If myRequestMsgSet Is Nothing Then
                 myRequestMsgSet = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
             End If
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 myDebugInfo = "QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin)
                 fnDebug(myDebugInfo, 5, False, True, False, False, False, False, 3000000)
             End If
@@ -183,7 +183,7 @@ Partial Module QBDAccess
                 Dim myHCFRequestSet As IMsgSetRequest
                 myHCFRequestSet = QBSessionManager.CreateMsgSetRequest(UseQBCountry, qbMaj, qbMin)
 
-                If intLogVerbosity >= 3 Then
+                If intLogVerbosity >= eLogVerbosity.Debug Then
                     myDebugInfo = "QBCountry = " & QBCountry & ", qbMaj = " & CStr(qbMaj) & ", qbMin = " & CStr(qbMin)
                     fnDebug(myDebugInfo, 5, False, True, False, False, False, False, 3000000)
                 End If

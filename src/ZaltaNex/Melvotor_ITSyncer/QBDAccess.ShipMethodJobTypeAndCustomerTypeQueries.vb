@@ -37,7 +37,7 @@ Partial Module QBDAccess
         Dim items1() As String
         Dim ln As String
 
-        If Common.intLogVerbosity >= 3 Then
+        If Common.intLogVerbosity >= eLogVerbosity.Debug Then
             ln = "ShipMethod Query Sub Entered - NOT using iteration " & pName & ", " & pListID & " Mod From=" & pFromModDateTime & " Mod to=" & pToModDateTime
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
         End If
@@ -52,7 +52,7 @@ Partial Module QBDAccess
 
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
         End If
@@ -153,7 +153,7 @@ Partial Module QBDAccess
             Else
                 ' Must handle no items returned - Status = 0 - F ShipMethod Initial data load with start date - no items returned
             End If
-            If intLogVerbosity >= 3 Then Call fnDebug("ShipMethod Query Sub end sub", 5, False, True, False, False, False, False, 3000000)
+            If intLogVerbosity >= eLogVerbosity.Debug Then Call fnDebug("ShipMethod Query Sub end sub", 5, False, True, False, False, False, False, 3000000)
         End If
 
 ' Shared exit for success, failure and the return from ErrHandler1. The count is of the raw list
@@ -167,7 +167,7 @@ Err1:
         Else
             lc = " Count=" & ShipMethodRetList.Count
         End If
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             Call fnDebug("ShipMethod Query Sub Exit " & lc, 5, False, True, False, False, False, False, 3000000)
         End If
 
@@ -242,7 +242,7 @@ ErrHandler1:
 
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
         End If
@@ -417,7 +417,7 @@ ErrHandler1:
 
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
 
-        If intLogVerbosity >= 3 Then
+        If intLogVerbosity >= eLogVerbosity.Debug Then
             ln = "QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin
             Call fnDebug(ln, 5, False, True, False, False, False, False, 3000000)
         End If

@@ -33,7 +33,7 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             If QBOpened = False Then QBOpen(MelvotorITSync.QBDCompanyFile, "", True, False, True, True, False, "")
 
             RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-            If Common.intLogVerbosity >= 3 Then Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
             ' Errors inside a request come back as response status codes, and the checks below
             ' decide the outcome.
             RequestMsgSet.Attributes.OnError = QBFC16.ENRqOnError.roeContinue
@@ -171,7 +171,7 @@ sowErr:
             Dim RequestMsgSet As QBFC16.IMsgSetRequest
             Dim ResponseMsgSet As QBFC16.IMsgSetResponse
             Dim Response As QBFC16.IResponse
-            If Common.intLogVerbosity >= 3 Then Common.fnDebug("Deleted List Query Sub entry ", 5, False, True, False, False, False, False, 3000000)
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then Common.fnDebug("Deleted List Query Sub entry ", 5, False, True, False, False, False, False, 3000000)
 
 
             pOutReason = ""
@@ -183,7 +183,7 @@ sowErr:
             If QBOpened = False Then QBOpen(MelvotorITSync.QBDCompanyFile, "", True, False, True, True, False, "")
 
             RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-            If Common.intLogVerbosity >= 3 Then Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
 
             RequestMsgSet.ClearRequests()
 
@@ -321,7 +321,7 @@ sowErr:
             ' too and can make the result True with no new records.
             DeletedListQuerySub = ((pOutNdx) > 0)
 sldqExit:
-            If Common.intLogVerbosity >= 3 Then Common.fnDebug("Deleted List Query Sub Exit=" & DeletedListQuerySub & " " & pOutReason & " count=" & DeletedCount, 5, False, True, False, False, False, False, 3000000)
+            If Common.intLogVerbosity >= eLogVerbosity.Debug Then Common.fnDebug("Deleted List Query Sub Exit=" & DeletedListQuerySub & " " & pOutReason & " count=" & DeletedCount, 5, False, True, False, False, False, False, 3000000)
             Exit Function
 sldqErr:
             Common.Ern = Err.Number

@@ -595,7 +595,7 @@ Partial Module QBDAccess
         ' The qbXML version of the request set comes from qbMaj and qbMin, and QBCountry selects
         ' the edition.
         RequestMsgSet = QBSessionManager.CreateMsgSetRequest(QBCountry, qbMaj, qbMin)
-        If Common.intLogVerbosity >= 3 Then
+        If Common.intLogVerbosity >= eLogVerbosity.Debug Then
             Common.fnDebug("QBCountry = " & QBCountry & ", qbMaj = " & qbMaj & ", qbMin = " & qbMin, 5, False, True, False, False, False, False, 3000000)
         End If
         RequestMsgSet.ClearRequests()

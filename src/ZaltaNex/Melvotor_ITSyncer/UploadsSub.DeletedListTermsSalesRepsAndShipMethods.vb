@@ -133,7 +133,7 @@ Partial Module UploadsSub
             EMsgOut = " None "
             EMsgOut = " Count=" & RecCount.ToString
             Common.fnDebug("Get Deleted List info Exit " & bRetBool & " " & pOutReason & EMsgOut, 5, False, True, False, False, False, False, 3000000)
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload Deleted List info " & " " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
 
@@ -260,7 +260,7 @@ Partial Module UploadsSub
             ' Counts the terms fetched, not RecCount, so the logged count can be non-zero on a
             ' failed or canceled run.
             EMsgOut = " Count=" & mPaymentTermList.Count.ToString
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Terms " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
             Common.fnDebug("Update RALRIREN Terms Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Terms - count " & EMsgOut, 5, False, True, False, False, False, False, 3000000)
@@ -366,7 +366,7 @@ Partial Module UploadsSub
             SyncIDUploadAR(3) = 0
             ' Uses the fetched list size, which can be non-zero when the run did not complete.
             EMsgOut = " Count=" & mSalesRepList.Count.ToString
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN Sales Reps " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
             Common.fnDebug("Update RALRIREN Sales Reps Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN Sales Reps - count" & EMsgOut, 5, False, True, False, False, False, False, 3000000)
@@ -453,7 +453,7 @@ Partial Module UploadsSub
             If SyncIDUploadAR(4) > 0 Then client.UpdateSyncStatus(MyCompanyId, MyPW, MySPID, MySPPW, SyncIDUploadAR(4), "UpdateShipMethodsFromQB2RALRIREN", gblSyncType, "", pOutReason.Trim.Substring(0, If(pOutReason.Trim.Length > intSyncMessageMaxLength, intSyncMessageMaxLength, pOutReason.Trim.Length)))
             SyncIDUploadAR(4) = 0
             EMsgOut = " Count=" & mShipMethodList.Count.ToString
-            If intLogVerbosity >= 3 Then
+            If intLogVerbosity >= eLogVerbosity.Debug Then
                 ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload RALRIREN ShipMethods " & EMsgOut, False, "", "", "", "", "", "", "Added")
             End If
             Common.fnDebug("Update RALRIREN ShipMethods Exit " & bRetBool & " " & pOutReason & "Upload RALRIREN ShipMethods - count" & EMsgOut, 5, False, True, False, False, False, False, 3000000)

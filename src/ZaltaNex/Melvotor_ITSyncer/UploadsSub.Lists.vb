@@ -125,7 +125,7 @@ Partial Module UploadsSub
                             FromModDateTimeQBDtAR(16) = Now.AddSeconds(-ListBackSeconds)
                             ' Below verbosity 3 the label keeps its starting text, and that text
                             ' is what the next log line records.
-                            If intLogVerbosity >= 3 Then
+                            If intLogVerbosity >= eLogVerbosity.Debug Then
                                 formMain.lblMsg.Text = "Doing Upload Deleted Lists Sync Complete"
                                 formMain.lblMsg.Refresh()
                             End If
