@@ -216,7 +216,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
                 ' After a normal run with an empty pOutReason this leaves e.g. "Customers: 250".
                 ' After a failed batch the count follows the error text with no separator.
                 pOutReason = pOutReason & pInfo
-                sSp = " None "
                 ' Only this value reaches the logs, e.g. " Count=250". It counts records sent, not
                 ' records the service confirmed.
                 sSp = " Count=" & iCustomerDetailCntr.ToString
@@ -420,7 +419,6 @@ DoUploadCustomersSubExit:
                 End Try
             Finally
                 pOutReason = pOutReason & pInfo
-                sSp = " None "
                 ' For example " Count=1200". Only this value is logged.
                 sSp = " Count=" & iItemDetailCntr.ToString
                 '''' Above may or may not be useful. Assumes all were successful, or the first was. Does NOT iterate through the result of all attempted adds/upserts.
@@ -548,7 +546,6 @@ DoUploadItemsSubExit:
                 End Try
             Finally
                 pOutReason = pOutReason & pInfo
-                sSp = " None "
                 ' For example " Count=12". It counts sites sent, not sites confirmed.
                 sSp = " Count=" & iInventorySiteListCntr.ToString
                 '''' Above may or may not be useful. Assumes all were successful, or the first was. Does NOT iterate through the result of all attempted adds/upserts.
@@ -698,7 +695,6 @@ DoUploadInventorySitesSubExit:
                 End Try
             Finally
                 pOutReason = pOutReason & pInfo
-                sSp = " None "
                 ' For example " Count=3400". Only this value is logged.
                 sSp = " Count=" & ItemSiteListCntr.ToString
                 '''' Above may or may not be useful. Assumes all were successful, or the first was. Does NOT iterate through the result of all attempted adds/upserts.

@@ -94,7 +94,6 @@ Partial Module UploadsSub
             pOutReason += msg
             formMain.lblMsg.Text = "Doing Upload Deleted Transactions Sync Completed "
             formMain.lblMsg.Refresh()
-            msglog = " None "
             msglog = " Count=" + msgCount.ToString
 
             Dim msg1 As String = "Get Deleted transaction info Exit " & DoUploadDeletedTransactions & " " + pOutReason + msglog : fnDebug(msg1, 5, False, True, False, False, False, False, 3000000)

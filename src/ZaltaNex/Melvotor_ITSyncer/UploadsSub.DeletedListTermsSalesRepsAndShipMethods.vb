@@ -130,7 +130,6 @@ Partial Module UploadsSub
             ' after any error or cancel text.
             pOutReason = pOutReason + RecText
 
-            EMsgOut = " None "
             EMsgOut = " Count=" & RecCount.ToString
             Common.fnDebug("Get Deleted List info Exit " & bRetBool & " " & pOutReason & EMsgOut, 5, False, True, False, False, False, False, 3000000)
             If intLogVerbosity >= eLogVerbosity.Debug Then

@@ -104,7 +104,6 @@ Partial Module UploadsSub
             ' Finally also runs on the GoTo exits, so the summary, debug line and INFO log are
             ' written on success, cancel and failure alike.
             pOutReason = pOutReason + jHtmlF
-            jRes = " None "
             jRes = " Count=" & lRecCount.ToString
             fnDebug("Get Price Levels Exit " & DoUploadPriceLevelsSub & " " & pOutReason & jRes, 5, False, True, False, False, False, False, 3000000)
             ErrorLogHandling.WriteLog("INFO" & vbTab & vbTab & vbTab & "Upload Price Levels  " & jRes, False, "", "", "", "", "", "", "Added")

@@ -596,7 +596,6 @@ Partial Module UploadsSub
             Catch ex2 As Exception
             End Try
         Finally
-            strMsg = " None "
             ' The count in both log lines is TotalTrxCnt, the headers sent in this call. Linked
             ' rows are not included.
             strMsg = " Count=" & TotalTrxCnt.ToString
