@@ -139,8 +139,7 @@ Partial Module QBDAccess
                 DeletedTransactionQuerySub = True
                 GoTo ErrHandx
             ElseIf StatusCode > 1 And StatusCode <> 530 Then
-                ' The failing status code is kept in pOutReason before the handler runs.
-                pOutReason = CStr(StatusCode) & " " & StatusMessage
+                ' The handler puts the failing status code and message in pOutReason.
                 Err.Raise(StatusCode, "DeletedTransactionQuerySub", StatusMessage)
             End If
 

@@ -126,12 +126,10 @@ Partial Module QBDAccess
                             End If
                         End If
                         If pFromModTime <> "" Then
-                            If pFromModTime <> "" Then
-                                s = Trim(pFromModDate & " " & pFromModTime)
-                                If IsDate(s) Then
-                                    RightNow = CDate(s)
-                                    bDateOnly = False
-                                End If
+                            s = Trim(pFromModDate & " " & pFromModTime)
+                            If IsDate(s) Then
+                                RightNow = CDate(s)
+                                bDateOnly = False
                             End If
                         End If
                         EstimateQueryRq.ORTxnQuery.TxnFilter.ORDateRangeFilter.ModifiedDateRangeFilter.FromModifiedDate.SetValue(RightNow, bDateOnly)

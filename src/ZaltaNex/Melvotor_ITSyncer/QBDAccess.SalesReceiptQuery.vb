@@ -195,7 +195,6 @@ Namespace ZaltaNex.Melvotor_ITSyncer
             End If
             ' Status 530 is let through like 0. Any other positive code goes to the error handler.
             If StatusCode > 1 And StatusCode <> 530 Then
-                pOutReason = StatusCode & " " & StatusCode
                 Err.Raise(StatusCode, "SalesReceiptQuerySub", StatusMessage)
             End If
             If bIteratorInUse = True Then

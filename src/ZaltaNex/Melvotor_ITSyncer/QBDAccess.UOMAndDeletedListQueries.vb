@@ -280,7 +280,6 @@ sowErr:
 
 
                 ElseIf qbStatusCode > 1 And qbStatusCode <> 530 Then  ' : 'An error occurred
-                    pOutReason = qbStatusCode & " " & qbStatusMessage
                     Err.Raise(qbStatusCode, "DeletedListQuerySub", qbStatusMessage)
                 End If
 
