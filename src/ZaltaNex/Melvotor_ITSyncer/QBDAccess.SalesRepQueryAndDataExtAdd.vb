@@ -369,6 +369,7 @@ Err1:
         Dim i As Integer = Nothing
         RetB = 0
         pOutReason = ""
+        On Error GoTo ErrLabel
 
         If Len(pData) = 0 Then
             Exit Function
@@ -459,7 +460,7 @@ ErrLabel:
         Ern = Err.Number
         Erd = Err.Description
 
-        pOutReason = "Data Ext Mod Txn Sub err " & Ern & " " & Erd
+        pOutReason = "Data Ext Add Txn Sub err " & Ern & " " & Erd
         If MyTesting Then
             Dim DebugChoice As Integer
             Select Case DebugChoice
